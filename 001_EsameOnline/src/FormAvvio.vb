@@ -1,0 +1,78 @@
+Option Compare Text
+
+Imports System
+
+Public Class FormAvvio
+
+    Public Sub New()
+
+        ' Chiamata richiesta dalla finestra di progettazione.
+        InitializeComponent()
+
+        ' Aggiungere le eventuali istruzioni di inizializzazione.
+        Me.Visible = False
+
+        ' When the updater has been started, the process ends here and the login window never
+        ' opens.
+        If ApplicazioneDaAggiornare() Then
+            End
+        End If
+
+    End Sub
+
+    Private Sub FormAvvio_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Try
+            Dim f As New frmAccesso
+            f.Show()
+            Me.Close()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Public Function ApplicazioneDaAggiornare() As Boolean
+        Dim stringaRitorno As Boolean = False
+        Try
+            ' Element 0 is the executable path, so the first real argument is at index 1.
+            Dim args() As String = System.Environment.GetCommandLineArgs()
+
+            Dim comm As String = ""
+            Try
+                If args.Length > 1 Then
+                    comm = args(1)
+                Else
+                    comm = "standard"
+                End If
+            Catch ex As Exception
+                comm = "standard"
+            End Try
+
+            ' With Option Compare Text these checks ignore case; any argument other than these two
+            ' returns False.
+            If comm = "standard" Then
+                Dim pathUpdater As String = Application.StartupPath
+
+                ' A newer updater replaces the current one before it is started.
+                If System.IO.File.Exists(IO.Path.Combine(Application.StartupPath, "updaterNext.exe")) Then
+                    IO.File.Copy(IO.Path.Combine(Application.StartupPath, "updaterNext.exe"), IO.Path.Combine(Application.StartupPath, "updater.exe"), True)
+                    System.Windows.Forms.Application.DoEvents()
+                    IO.File.Delete(IO.Path.Combine(Application.StartupPath, "updaterNext.exe"))
+                End If
+
+                If System.IO.File.Exists(IO.Path.Combine(Application.StartupPath, "updater.exe")) Then
+                    ' The updater receives this executable's file name.
+                    Process.Start(New ProcessStartInfo("updater.exe", System.IO.Path.GetFileName(Application.ExecutablePath)) With {.UseShellExecute = False, .Verb = "runas"})
+                    System.Windows.Forms.Application.DoEvents()
+                    stringaRitorno = True
+                Else
+                    stringaRitorno = False
+                End If
+
+            ElseIf comm = "passed" Then
+                stringaRitorno = False
+            End If
+        Catch ex As Exception
+            stringaRitorno = False
+        End Try
+        Return stringaRitorno
+    End Function
+End Class

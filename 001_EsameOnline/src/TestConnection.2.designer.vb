@@ -1,0 +1,4 @@
+Partial Class TestConnection
+    Inherits System.Windows.Forms.Form
+
+End Class

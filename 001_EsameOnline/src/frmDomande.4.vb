@@ -1,0 +1,551 @@
+Option Compare Text
+
+Imports WMPLib
+
+
+Partial Public Class frmDomande
+    Inherits System.Windows.Forms.Form
+
+#Region "Enum Public"
+
+    Private Structure KBDLLHOOKSTRUCT
+        Public vkCode As Keys
+        Public scanCode As Integer
+        Public flags As Integer
+        Public time As Integer
+        Public dwExtraInfo As IntPtr
+    End Structure
+
+    Public Enum enTipoDomRisp
+        D = 0
+        R1 = 1
+        R2 = 2
+        R3 = 3
+        R4 = 4
+    End Enum
+
+    Public Enum enTipoVelocita
+        MoltoLento
+        Lento
+        Normale
+        Veloce
+        MoltoVeloce
+    End Enum
+
+    Private Delegate Function LowLevelKeyboardProc(ByVal nCode As Integer, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As IntPtr
+#End Region
+
+
+#Region "Var Private"
+
+    Private tPMRwbUWj2 As Integer
+    Private vBfRfw4GiY As frmWait
+
+#End Region
+
+#Region "Var Public"
+
+    Private Dg9RFSgFd6 As String
+    Private cZaRPN1Twk As String
+    Private xwWRHQgBmR As String
+    Private nx3RJfSV4O As String
+    Private ENbRXO4Zg5 As String
+
+    Public ultimoFileRiprodotto As String
+    Private fbBRoVxNd2 As enTipoVelocita
+
+    Private bQ8RAgN2ZJ As Color
+
+    Private WxbRuIrwod As Integer
+    Private NpdRbX8TMj As Integer
+
+    Private K6kROXVESv As Boolean
+
+#End Region
+
+    ''' <summary>
+    ''' Dispatches toolbar state by command string; under Option Compare Text the Case labels match
+    ''' regardless of case, and an unknown value changes nothing.
+    ''' </summary>
+    Sub GestioneLbl(ByRef a As String)
+
+        Try
+            Select Case a
+
+                Case "USER_CLICK"
+
+                    rn2KfLg7lu().controls.play()
+
+                    'imposto
+                    tlsbStop.Enabled = True
+                    tlsbPausa.Enabled = True
+                    tlsbAcolta.Enabled = False
+                    tlsbAvanza.Enabled = True
+                    tlsbArretra.Enabled = True
+                    ' Restores the normal colour that USER_CLICK_PAUSE replaced with bQ8RAgN2ZJ.
+                    tlsbPausa.BackColor = System.Drawing.SystemColors.Control
+
+                Case "USER_CLICK_PAUSE"
+
+                    tlsbPausa.Enabled = True
+                    tlsbStop.Enabled = False
+                    'imposto
+                    tlsbAcolta.Enabled = False
+                    tlsbPausa.BackColor = bQ8RAgN2ZJ
+
+                    rn2KfLg7lu().controls.pause()
+
+                ' Only the buttons change here; each caller stops the player itself before calling
+                ' this.
+                Case "USER_CLICK_STOP"
+
+                    tlsbPausa.Enabled = False
+                    tlsbStop.Enabled = False
+                    tlsbAcolta.Enabled = True
+                    tlsbAvanza.Enabled = False
+                    tlsbArretra.Enabled = False
+
+                ' Disables every button, including Ascolta, and clears the URL, so nothing can be
+                ' replayed until a new file is loaded.
+                Case "WMPP_STOP"
+
+                    tlsbPausa.Enabled = False
+                    tlsbStop.Enabled = False
+                    tlsbAcolta.Enabled = False
+                    tlsbAvanza.Enabled = False
+                    tlsbArretra.Enabled = False
+
+                    rn2KfLg7lu().URL = Nothing
+
+            End Select
+        Catch ex As Exception
+            MsgBox(ex.Message & System.Environment.NewLine & ex.StackTrace)
+        End Try
+    End Sub
+
+    Private Sub displayMedia()
+        Try
+
+            Dim _Media As IWMPMedia
+            _Media = rn2KfLg7lu().currentMedia
+
+            If _Media IsNot Nothing Then
+                Dim __Secondi As Integer = WxbRuIrwod
+
+                If __Secondi <> NpdRbX8TMj Then
+                End If
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message & System.Environment.NewLine & ex.StackTrace)
+        End Try
+    End Sub
+
+    Private Function CaricaProssimoFile(ByVal path As String) As Boolean
+
+        Try
+
+            ' Builds pFilename_tPMRwbUWj2_path.mp3, for example "C:\q" with 7 and "R2" giving
+            ' "C:\q_7_R2.mp3"; a Nothing path gives "C:\q_7_.mp3".
+            Dim pathTEMP As String = pFilename & "_" & tPMRwbUWj2 & "_" & path & ".mp3"
+            ' And evaluates both sides; with a Nothing path and a loaded URL, the current file is
+            ' replayed instead.
+            If ((path Is Nothing) And (Not rn2KfLg7lu().URL Is Nothing)) Then
+                pathTEMP = rn2KfLg7lu().URL
+            End If
+            ' A missing file skips every later step, so the buttons and ultimoFileRiprodotto keep
+            ' their previous state.
+            If (Not IO.File.Exists(pathTEMP)) Then
+                Throw New Exception("File Audio Mancante")
+            End If
+
+            ' The toolbar is switched to the playing state before the new URL is assigned.
+            GestioneLbl("USER_CLICK")
+
+            ' Records the resolved path, including the replay case.
+            ultimoFileRiprodotto = pathTEMP
+            rn2KfLg7lu().URL = pathTEMP
+
+            displayMedia()
+            rn2KfLg7lu().controls.play()
+
+
+            Return True
+
+        Catch ex As Exception
+            MsgBox(ex.Message & System.Environment.NewLine & ex.StackTrace)
+        End Try
+
+    End Function
+
+
+    Private Sub tsbChiudi_Click(sender As System.Object, e As System.EventArgs)
+
+    End Sub
+
+    Private Sub tlsbStop_Click(sender As System.Object, e As System.EventArgs) Handles tlsbStop.Click
+
+        Try
+
+            rn2KfLg7lu().controls.stop()
+            GestioneLbl("USER_CLICK_STOP")
+
+            ' Blocks the UI thread for half a second, so no clicks are handled meanwhile.
+            Threading.Thread.Sleep(500)
+
+        Catch ex As Exception
+            MsgBox(ex.Message & System.Environment.NewLine & ex.StackTrace)
+        End Try
+
+    End Sub
+
+    Private Sub tlsbPausa_Click(sender As System.Object, e As System.EventArgs) Handles tlsbPausa.Click
+
+        Try
+            ' Only the paused state resumes; any other state, including stopped, goes to pause.
+            If rn2KfLg7lu().playState = WMPLib.WMPPlayState.wmppsPaused Then
+                GestioneLbl("USER_CLICK")
+            Else
+                GestioneLbl("USER_CLICK_PAUSE")
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message & System.Environment.NewLine & ex.StackTrace)
+        End Try
+    End Sub
+
+    Private Sub tlsbAcolta_Click(sender As System.Object, e As System.EventArgs) Handles tlsbAcolta.Click
+
+        Try
+            GestioneLbl("USER_CLICK")
+
+        Catch ex As Exception
+            MsgBox(ex.Message & System.Environment.NewLine & ex.StackTrace)
+        End Try
+
+    End Sub
+
+    Private Sub wmpCV_PlayStateChange(ByVal NewState As Integer)
+        Try
+
+            ' A Static local is initialised once, on the first call, so later changes to
+            ' K6kROXVESv do not reach it.
+            Static prevState As Boolean = K6kROXVESv
+
+            Select Case CType(NewState, WMPLib.WMPPlayState)
+                ' Stopping at the end re-enables Ascolta so the same file can be played again.
+                Case WMPLib.WMPPlayState.wmppsMediaEnded
+                    rn2KfLg7lu().controls.stop()
+                    GestioneLbl("USER_CLICK_STOP")
+                Case WMPLib.WMPPlayState.wmppsReady
+                    If K6kROXVESv Then
+                        ' A failed automatic play is ignored so the state change does not open a
+                        ' message box.
+                        Try
+                            rn2KfLg7lu().controls.play()
+
+                        Catch ex As Exception
+                        End Try
+                    End If
+            End Select
+        Catch ex As Exception
+            MsgBox(ex.Message & System.Environment.NewLine & ex.StackTrace)
+        End Try
+    End Sub
+
+    Private Sub InizializzaPlayer()
+        Try
+
+            tlsbStop.Enabled = False
+            tlsbPausa.Enabled = False
+            tlsbAcolta.Enabled = False
+            ' With autoStart off, assigning a URL does not start playback; CaricaProssimoFile
+            ' calls play explicitly.
+            rn2KfLg7lu().settings.autoStart = False
+            rn2KfLg7lu().enableContextMenu = False
+
+            rn2KfLg7lu().controls.stop()
+
+            Dim mytimer As Timer = fVsK4gleDv()
+            ' The timer ticks every 500 ms.
+            mytimer.Interval = 500
+            mytimer.Start()
+            mytimer.Enabled = True
+
+        Catch ex As Exception
+            MsgBox(ex.Message & System.Environment.NewLine & ex.StackTrace)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Resets the player, then deletes the top-level .wav files in AudioApp; one failed delete
+    ''' leaves the remaining files in place.
+    ''' </summary>
+    Private Sub RimuoviWav()
+        Try
+
+            InizializzaPlayer()
+
+            Dim path As String = Application.StartupPath & "/AudioApp/"
+            ' Creating the folder first keeps GetFiles from throwing on a first run.
+            If Not IO.Directory.Exists(path) Then IO.Directory.CreateDirectory(path)
+            Dim FilesToDelete() As String = IO.Directory.GetFiles(path, "*.wav", IO.SearchOption.TopDirectoryOnly)
+
+            For Each fls As String In FilesToDelete
+                IO.File.Delete(fls)
+            Next
+
+        Catch ex As Exception
+            MsgBox(ex.Message & System.Environment.NewLine & ex.StackTrace)
+        End Try
+    End Sub
+
+    Private Sub ChiudiCD(sender As Object, e As EventArgs)
+    End Sub
+
+    Private Sub tlsbArretra_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tlsbArretra.Click
+
+        Try
+            With rn2KfLg7lu().controls
+                ' Positions are in seconds, so this steps back 5 seconds.
+                .currentPosition -= 5
+            End With
+
+            ' Skipping while paused also resumes playback.
+            If rn2KfLg7lu().playState = WMPLib.WMPPlayState.wmppsPaused Then
+                GestioneLbl("USER_CLICK")
+
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message & System.Environment.NewLine & ex.StackTrace)
+        End Try
+
+    End Sub
+
+    Private Sub tlsbAvanza_Click(sender As System.Object, e As System.EventArgs) Handles tlsbAvanza.Click
+
+        Try
+            With rn2KfLg7lu().controls
+                ' Steps forward 5 seconds; as with Arretra, a paused player resumes.
+                .currentPosition += 5
+            End With
+
+            If rn2KfLg7lu().playState = WMPLib.WMPPlayState.wmppsPaused Then
+                GestioneLbl("USER_CLICK")
+
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message & System.Environment.NewLine & ex.StackTrace)
+        End Try
+    End Sub
+
+    Private Sub btnAudioRisp1_Click(sender As Object, e As EventArgs) Handles btnAudioRisp1.Click
+        ' ToString yields "R1", which becomes the file-name suffix in CaricaProssimoFile.
+        CaricaProssimoFile(enTipoDomRisp.R1.ToString)
+    End Sub
+
+    Private Sub btnAudioRisp2_Click(sender As Object, e As EventArgs) Handles btnAudioRisp2.Click
+        CaricaProssimoFile(enTipoDomRisp.R2.ToString)
+    End Sub
+
+    Private Sub btnAudioRisp3_Click(sender As Object, e As EventArgs) Handles btnAudioRisp3.Click
+        CaricaProssimoFile(enTipoDomRisp.R3.ToString)
+    End Sub
+
+    Private Sub btnAudioRisp4_Click(sender As Object, e As EventArgs) Handles btnAudioRisp4.Click
+        CaricaProssimoFile(enTipoDomRisp.R4.ToString)
+    End Sub
+
+    ''' <summary>
+    ''' Regenerates the question (D) and the four answers with the same tPMRwbUWj2; an error ends
+    ''' the run silently, and later files are not produced.
+    ''' </summary>
+    Public Sub RileggiTesti()
+
+        Try
+
+            GenerateVoiceWavFromText(Dg9RFSgFd6, CStr(tPMRwbUWj2), enTipoDomRisp.D.ToString)
+            GenerateVoiceWavFromText(cZaRPN1Twk, CStr(tPMRwbUWj2), enTipoDomRisp.R1.ToString)
+            GenerateVoiceWavFromText(xwWRHQgBmR, CStr(tPMRwbUWj2), enTipoDomRisp.R2.ToString)
+            GenerateVoiceWavFromText(nx3RJfSV4O, CStr(tPMRwbUWj2), enTipoDomRisp.R3.ToString)
+            GenerateVoiceWavFromText(ENbRXO4Zg5, CStr(tPMRwbUWj2), enTipoDomRisp.R4.ToString)
+
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The wait form is shown and DoEvents lets it paint before the blocking regeneration starts.
+    ''' </summary>
+    Private Sub MoltoLentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MoltoLentoToolStripMenuItem.Click
+
+        Try
+            vBfRfw4GiY = New frmWait
+            vBfRfw4GiY.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
+            vBfRfw4GiY.Show()
+            vBfRfw4GiY.BringToFront()
+            Application.DoEvents()
+
+
+            ' Only one speed item stays checked.
+            MoltoLentoToolStripMenuItem.Checked = True
+            LentoToolStripMenuItem.Checked = False
+            NormaleToolStripMenuItem.Checked = False
+            VeloceToolStripMenuItem.Checked = False
+            MoltoVeloceToolStripMenuItem.Checked = False
+
+            ' The speed is stored before RileggiTesti runs.
+            fbBRoVxNd2 = enTipoVelocita.MoltoLento
+
+            ' Playback is stopped before the folder holding the audio is deleted.
+            rn2KfLg7lu().controls.stop()
+            GestioneLbl("USER_CLICK_STOP")
+
+            ' The whole folder is removed, so every file is regenerated at the new speed.
+            My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
+            RileggiTesti()
+            ' Nothing makes CaricaProssimoFile replay the URL that was loaded before the change.
+            CaricaProssimoFile(Nothing)
+
+        Catch ex As Exception
+        Finally
+
+            ' Finally closes the wait form even when regeneration fails, because errors are
+            ' swallowed above.
+            vBfRfw4GiY.Close()
+
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Same steps as MoltoLento; only the checked item and the stored speed differ.
+    ''' </summary>
+    Private Sub LentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LentoToolStripMenuItem.Click
+
+        Try
+            vBfRfw4GiY = New frmWait
+            vBfRfw4GiY.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
+            vBfRfw4GiY.Show()
+            vBfRfw4GiY.BringToFront()
+            Application.DoEvents()
+
+
+            MoltoLentoToolStripMenuItem.Checked = False
+            LentoToolStripMenuItem.Checked = True
+            NormaleToolStripMenuItem.Checked = False
+            VeloceToolStripMenuItem.Checked = False
+            MoltoVeloceToolStripMenuItem.Checked = False
+
+            fbBRoVxNd2 = enTipoVelocita.Lento
+            rn2KfLg7lu().controls.stop()
+            GestioneLbl("USER_CLICK_STOP")
+
+            My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
+            RileggiTesti()
+            CaricaProssimoFile(Nothing)
+
+        Catch ex As Exception
+        Finally
+
+            vBfRfw4GiY.Close()
+
+        End Try
+
+    End Sub
+
+    Private Sub NormaleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NormaleToolStripMenuItem.Click
+
+        Try
+            vBfRfw4GiY = New frmWait
+            vBfRfw4GiY.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
+            vBfRfw4GiY.Show()
+            vBfRfw4GiY.BringToFront()
+            Application.DoEvents()
+
+            MoltoLentoToolStripMenuItem.Checked = False
+            LentoToolStripMenuItem.Checked = False
+            NormaleToolStripMenuItem.Checked = True
+            VeloceToolStripMenuItem.Checked = False
+            MoltoVeloceToolStripMenuItem.Checked = False
+
+            fbBRoVxNd2 = enTipoVelocita.Normale
+            rn2KfLg7lu().controls.stop()
+            GestioneLbl("USER_CLICK_STOP")
+
+            My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
+            RileggiTesti()
+            CaricaProssimoFile(Nothing)
+
+        Catch ex As Exception
+        Finally
+
+            vBfRfw4GiY.Close()
+
+        End Try
+
+    End Sub
+
+    Private Sub VeloceToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VeloceToolStripMenuItem.Click
+        Try
+            vBfRfw4GiY = New frmWait
+            vBfRfw4GiY.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
+            vBfRfw4GiY.Show()
+            vBfRfw4GiY.BringToFront()
+            Application.DoEvents()
+
+            MoltoLentoToolStripMenuItem.Checked = False
+            LentoToolStripMenuItem.Checked = False
+            NormaleToolStripMenuItem.Checked = False
+            VeloceToolStripMenuItem.Checked = True
+            MoltoVeloceToolStripMenuItem.Checked = False
+
+            fbBRoVxNd2 = enTipoVelocita.Veloce
+            rn2KfLg7lu().controls.stop()
+            GestioneLbl("USER_CLICK_STOP")
+
+            My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
+            RileggiTesti()
+            CaricaProssimoFile(Nothing)
+
+        Catch ex As Exception
+        Finally
+
+            vBfRfw4GiY.Close()
+
+        End Try
+    End Sub
+
+    Private Sub MoltoVeloceToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MoltoVeloceToolStripMenuItem.Click
+        Try
+            vBfRfw4GiY = New frmWait
+            vBfRfw4GiY.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
+            vBfRfw4GiY.Show()
+            vBfRfw4GiY.BringToFront()
+            Application.DoEvents()
+
+            MoltoLentoToolStripMenuItem.Checked = False
+            LentoToolStripMenuItem.Checked = False
+            NormaleToolStripMenuItem.Checked = False
+            VeloceToolStripMenuItem.Checked = False
+            MoltoVeloceToolStripMenuItem.Checked = True
+
+            fbBRoVxNd2 = enTipoVelocita.MoltoVeloce
+            rn2KfLg7lu().controls.stop()
+            GestioneLbl("USER_CLICK_STOP")
+
+            My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
+            RileggiTesti()
+            CaricaProssimoFile(Nothing)
+
+        Catch ex As Exception
+        Finally
+
+            vBfRfw4GiY.Close()
+
+        End Try
+    End Sub
+
+    End Class

@@ -1,0 +1,72 @@
+Imports System.Runtime.InteropServices
+
+Partial Public Class frmDomande
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents htxtRisp2 As System.Windows.Forms.HtmlPanel
+    Friend WithEvents htxtRisp1 As System.Windows.Forms.HtmlPanel
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents grpNumDomande As System.Windows.Forms.GroupBox
+    Friend WithEvents btnCalcolatrice As System.Windows.Forms.Button
+    Friend WithEvents htxtRisp4 As System.Windows.Forms.HtmlPanel
+    Friend WithEvents btnRisp4 As System.Windows.Forms.Button
+    Friend WithEvents picFotoExt As System.Windows.Forms.PictureBox
+    Friend WithEvents lblQRcodeCredenziali As System.Windows.Forms.Label
+    Friend WithEvents picQRCodeCredenziali As System.Windows.Forms.PictureBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents lblTempoTotaleProva As System.Windows.Forms.Label
+    Friend WithEvents lblAlertTempoMax As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents btnAudioRisp1 As System.Windows.Forms.Button
+    Friend WithEvents btnAudioRisp4 As System.Windows.Forms.Button
+    Friend WithEvents btnAudioRisp3 As System.Windows.Forms.Button
+    Friend WithEvents btnAudioRisp2 As System.Windows.Forms.Button
+    Friend WithEvents btnAudioDomanda As System.Windows.Forms.Button
+    Friend WithEvents tsAudio As System.Windows.Forms.ToolStrip
+    Friend WithEvents tlsbArretra As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tlsbAcolta As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tlsbPausa As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tlsbStop As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tlsbAvanza As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents tsddbVelocitaLettura As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents MoltoLentoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LentoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NormaleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VeloceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MoltoVeloceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+
+    Private WithEvents _Mic As CommonFunction.Mic
+    Private uf8RV5Sp9i As Boolean
+    Private JeYRriSPkb As IntPtr
+
+    Public ReadOnly Property IsReady As Boolean
+        Get
+            Return Me.uf8RV5Sp9i
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Keyboard hook callback. Whatever the key, it always ends by returning DKvITnlVnt called with
+    ''' the stored handle and the unchanged arguments.
+    ''' </summary>
+    Private Function KeyboardHookProc(ByVal nCode As Integer, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As IntPtr
+        ' By the Windows hook convention, a negative nCode means the message must be passed on
+        ' without being read, so lParam is only unpacked here.
+        If nCode >= 0 Then
+            ' PtrToStructure copies the native struct at lParam into a managed value; the copy is
+            ' only valid for this call.
+            Dim str As RGJnWsVh8n6JX32myr = CType(Marshal.PtrToStructure(lParam, GetType(RGJnWsVh8n6JX32myr)), RGJnWsVh8n6JX32myr)
+            If str.lMZPcMrvo7 <> Keys.RWin AndAlso str.lMZPcMrvo7 <> Keys.LWin AndAlso str.lMZPcMrvo7 <> Keys.Tab AndAlso str.lMZPcMrvo7 <> Keys.Cancel AndAlso str.lMZPcMrvo7 <> Keys.ControlKey Then
+
+            End If
+        End If
+        ' JeYRriSPkb must hold the handle in use when this runs. Every path reaches this line,
+        ' including negative nCode.
+        Return DKvITnlVnt(Me.JeYRriSPkb, nCode, wParam, lParam)
+    End Function
+End Class
