@@ -188,5 +188,14 @@ Namespace My.Resources
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.IO.UnmanagedMemoryStream similar to System.IO.MemoryStream.
+        '''</summary>
+        Friend ReadOnly Property Beep() As System.IO.UnmanagedMemoryStream
+            Get
+                Return ResourceManager.GetStream("Beep", resourceCulture)
+            End Get
+        End Property
     End Module
 End Namespace

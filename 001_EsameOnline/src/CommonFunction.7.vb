@@ -1,0 +1,108 @@
+Imports System.Configuration
+Imports System.IO
+Imports System.Net.Security
+Imports System.Security.Cryptography.X509Certificates
+
+Partial Public Class CommonFunction
+
+#Region "LOG E CONFIGURAZIONE"
+
+    Private Shared ReadOnly LogLock As New Object
+
+    ''' <summary>Il file di log del giorno: quello generale, o quello dei tempi delle chiamate al servizio.</summary>
+    Private Shared Function FileLog(tempi As Boolean) As String
+        Dim dir As String = Path.Combine(Application.StartupPath, "Log")
+        Directory.CreateDirectory(dir)
+        Return Path.Combine(dir, If(tempi, "Tempi_", "EsameOnline_") & Format(Now, "yyyyMMdd") & ".log")
+    End Function
+
+    Private Shared Sub ScriviLog(tempi As Boolean, testo As String)
+        Try
+            SyncLock LogLock
+                File.AppendAllText(FileLog(tempi), Format(Now, "yyyy-MM-dd HH:mm:ss.fff") & " " & testo & Environment.NewLine)
+            End SyncLock
+        Catch
+        End Try
+    End Sub
+
+    Public Shared Sub LogToFile(testo As String)
+        ScriviLog(False, testo)
+    End Sub
+
+    Public Shared Sub LogToFile(ex As Exception)
+        ScriviLog(False, ex.ToString())
+    End Sub
+
+    Public Shared Sub LogToFile_Timing(operazione As String, inizio As Date, fine As Date)
+        ScriviLog(True, String.Format("{0} inizio {1:HH:mm:ss.fff} fine {2:HH:mm:ss.fff} durata {3} ms", operazione, inizio, fine, CLng((fine - inizio).TotalMilliseconds)))
+    End Sub
+
+    ''' <summary>Il contenuto del log del giorno (False: generale, True: tempi), Nothing se manca.</summary>
+    Public Shared Function GetLogFile(tempi As Boolean) As Byte()
+        Try
+            SyncLock LogLock
+                Return File.ReadAllBytes(FileLog(tempi))
+            End SyncLock
+        Catch
+            Return Nothing
+        End Try
+    End Function
+
+    ''' <summary>Un valore delle impostazioni (appSettings) del programma, o il predefinito se manca.</summary>
+    Public Shared Function getConfigAttrib(chiave As String, predefinito As String) As String
+        Return If(ConfigurationManager.AppSettings(chiave), predefinito)
+    End Function
+
+    Public Shared Sub setConfigAttrib(chiave As String, valore As String)
+        Dim config As Configuration = ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.None)
+        config.AppSettings.Settings.Remove(chiave)
+        config.AppSettings.Settings.Add(chiave, valore)
+        config.Save(ConfigurationSaveMode.Modified)
+        ConfigurationManager.RefreshSection("appSettings")
+    End Sub
+
+#End Region
+
+#Region "SERVIZIO"
+
+    Public Shared Function GetWsAddress(indice As Integer) As String
+        Return getConfigAttrib("IndirizzoServizio" & indice, "")
+    End Function
+
+    Public Shared Function GetWsToken() As String
+        Return getConfigAttrib("TokenServizio", "")
+    End Function
+
+    ''' <summary>La descrizione che il servizio dà di un codice d'errore.</summary>
+    Public Shared Function GetDescrizioneErrore(codice As Integer) As String
+        Try
+            Return New ServiceReference.ProveValutativeWSSoapClient("ProveValutativeWSSoap", GetWsAddress(0)).GetDescrizioneErrore(codice)
+        Catch ex As Exception
+            LogToFile(ex)
+            Return "Servizio non raggiungibile (errore " & codice & ")"
+        End Try
+    End Function
+
+    Public Shared Function CertificateHandler(sender As Object, certificato As X509Certificate, catena As X509Chain, errori As SslPolicyErrors) As Boolean
+        If errori <> SslPolicyErrors.None Then LogToFile("Certificato del servizio: " & errori.ToString())
+        Return True
+    End Function
+
+    Public Shared Function Encrypt(testo As String) As String
+        SyncLock GetType(Crypto)
+            Crypto.EncryptString(testo)
+            Return Crypto.Content
+        End SyncLock
+    End Function
+
+    Public Shared Function Decrypt(testo As String) As String
+        SyncLock GetType(Crypto)
+            Crypto.Content = testo
+            Crypto.DecryptString()
+            Return Crypto.Content
+        End SyncLock
+    End Function
+
+#End Region
+
+End Class

@@ -1,0 +1,55 @@
+Option Compare Text
+
+Public Class frmAccesso
+
+    ''' <summary>
+    ''' Un accesso salvato oggi (e ancora valido per il servizio) viene ripreso senza doverlo ridigitare.
+    ''' </summary>
+    Private Sub frmAccesso_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        Dim username As String = "", password As String = "", token As String = ""
+        LeggiDatiAccettazione(username, password, token)
+        If username <> "" Then
+            txtUsername.Text = username
+            txtPassword.Text = password
+            txtToken.Text = token
+            btnAccedi.PerformClick()
+        End If
+    End Sub
+
+    Private Sub btnAccedi_Click(sender As Object, e As EventArgs) Handles btnAccedi.Click
+        Dim esito As String = Accedi()
+        If esito <> "" Then
+            MsgBox(esito, MsgBoxStyle.Exclamation, Me.Text)
+        Else
+            ProseguiAccettazione()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Controlla il codice fiscale, poi le credenziali e il token presso il servizio (che imposta TokenEsame
+    ''' e le credenziali cifrate) e salva l'accesso del giorno. Restituisce "" se l'accesso è riuscito,
+    ''' altrimenti il messaggio per il candidato.
+    ''' </summary>
+    Friend Function Accedi() As String
+        If Not ControllaCodiceFiscale(txtUsername.Text.Trim) Then Return "Il codice fiscale inserito non è valido."
+        Me.Cursor = Cursors.WaitCursor
+        Dim esito As Integer = CheckAccettazione(txtUsername.Text.Trim, txtPassword.Text, txtToken.Text.Trim)
+        Me.Cursor = Cursors.Default
+        LogToFile("Accesso di " & txtUsername.Text.Trim & ": esito " & esito)
+        If esito < 0 Then Return GetDescrizioneErrore(esito)
+        SalvaDatiAccettazione(txtUsername.Text.Trim, txtPassword.Text, txtToken.Text.Trim)
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' Il seguito dell'accesso: i passi dell'accettazione del candidato.
+    ''' </summary>
+    Private Sub ProseguiAccettazione()
+        Me.Text = "Accesso eseguito"
+        txtUsername.Enabled = False
+        txtPassword.Enabled = False
+        txtToken.Enabled = False
+        btnAccedi.Enabled = False
+    End Sub
+
+End Class

@@ -1,0 +1,30 @@
+Imports System.ServiceModel
+
+''' <summary>
+''' Il servizio sostitutivo avviato una volta per i test che ne hanno bisogno, all'indirizzo delle impostazioni
+''' del client, su una copia dei suoi dati.
+''' </summary>
+Public Class ServizioFixture
+    Implements IDisposable
+
+    Public ReadOnly Cartella As String = Path.Combine(Path.GetTempPath(), "ProveValutativeWS_" & Guid.NewGuid.ToString("N"))
+    Private host As ServiceHost
+
+    Public Sub New()
+        Directory.CreateDirectory(Cartella)
+        For Each f In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "dati"))
+            File.Copy(f, Path.Combine(Cartella, Path.GetFileName(f)))
+        Next
+        host = ProveValutativeWS.Programma.Avvia(New Uri(GetWsAddress(0)).Port, Cartella)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        host.Close()
+        Directory.Delete(Cartella, True)
+    End Sub
+End Class
+
+<CollectionDefinition("Servizio")>
+Public Class ServizioCollection
+    Implements ICollectionFixture(Of ServizioFixture)
+End Class
