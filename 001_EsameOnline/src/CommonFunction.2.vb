@@ -127,7 +127,7 @@ Partial Public Class CommonFunction
                     ' With KillProcess False the program is only reported. With KillProcess True,
                     ' OrElse ensures KillProcessById is called, and the program is reported only
                     ' when that call returns False.
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato AnyDesk, processo non autorizzato"
                         ' Different process names share one label, for example teamviewer, tv_x64
@@ -137,7 +137,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.MainWindowTitle.ToLower.EndsWith("teamviewer") Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato TeamViewer, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -145,7 +145,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.MainWindowTitle.ToLower.EndsWith("vnc viewer") Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato VNCViewer, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -153,7 +153,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.MainWindowTitle.ToLower.EndsWith("vnc server") Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato VNCServer, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -161,7 +161,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.ProcessName.ToLower = "anydesk" Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato AnyDesk, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -169,7 +169,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.ProcessName.ToLower = "v_s" Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato TeamViewer, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -177,7 +177,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.ProcessName.ToLower = "teamviewer" Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato TeamViewer, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -185,7 +185,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.ProcessName.ToLower = "teamviewer_desktop" Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato TeamViewer, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -193,7 +193,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.ProcessName.ToLower = "vncviewer" Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato VNCViewer, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -201,7 +201,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.ProcessName.ToLower = "winvnc4" Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato VNCServer, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -209,7 +209,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.ProcessName.ToLower = "bandicam" Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato Bandicam, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -217,7 +217,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.ProcessName.ToLower = "camtasia" Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato Camtasia, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -225,7 +225,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.ProcessName.ToLower.StartsWith("logmein") Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato LogMein, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -233,7 +233,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.ProcessName.ToLower = "gotomypc" Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato GoToMypc, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -241,7 +241,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.ProcessName.ToLower = "chromeremotedesktophost" Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato ChromeRemoteDesktop, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -249,7 +249,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.ProcessName.ToLower = "crd" Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato ChromeRemoteDesktop, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -257,7 +257,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.ProcessName.ToLower = "tv_x64" Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato TeamViewer, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -265,7 +265,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.ProcessName.ToLower = "tv_x32" Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato TeamViewer, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -273,7 +273,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.ProcessName.ToLower = "sn_teamviewer" Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato TeamViewer, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -281,7 +281,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.ProcessName.ToLower = "remote" Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato RemotePC, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -289,7 +289,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.ProcessName.ToLower = "remotepc" Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato RemotePC, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -297,7 +297,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.ProcessName.ToLower = "ic_controlpanel" Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato ICap, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -305,7 +305,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.ProcessName.ToLower = "chrome" Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato Chrome, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -313,7 +313,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.MainWindowTitle.ToLower.Contains("chrome") Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato Chrome, processo non autorizzato"
                         If Not msg.Contains(itemText) Then
@@ -321,7 +321,7 @@ Partial Public Class CommonFunction
                         End If
                     End If
                 ElseIf p.ProcessName.ToLower = "chrome.exe" Then
-                    If KillProcess = False OrElse (KillProcess AndAlso KillProcessById(p) = False) Then
+                    If KillProcess = False OrElse (KillProcess AndAlso TerminaProcesso(p) = False) Then
                         ret = True
                         itemText = "Rilevato Chrome, processo non autorizzato"
                         If Not msg.Contains(itemText) Then

@@ -105,4 +105,11 @@ Partial Public Class CommonFunction
 
 #End Region
 
+#Region "AUDIO"
+
+    ''' <summary>L'alias del dispositivo MCI con cui si registra il microfono.</summary>
+    Private Const AUDIO_ALIAS As String = "registrazione"
+
+#End Region
+
 End Class

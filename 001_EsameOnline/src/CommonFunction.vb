@@ -122,11 +122,11 @@ Public Shared Function DecriptaHexString(ByVal Value As String) As String
                 Dim audioDevice As New Mic
                 Dim lastMicID As String = getConfigAttrib("AUDIO_DEVICE_INPUT_ID", "")
                 Dim lastMicNAME As String = ""
-                For i As Integer = 0 To audioDevice.AudioAPI.AudioDevices.Count - 1
+                For i As Integer = 0 To audioDevice.AudioAPI.myDeviceCollection.Count - 1
                     ' When the saved ID is present, its ID (not a name) is what InitMic receives.
                     ' Otherwise it gets an empty string.
-                    If audioDevice.AudioAPI.AudioDevices(i).ID = lastMicID Then
-                        lastMicNAME = audioDevice.AudioAPI.AudioDevices(i).ID
+                    If audioDevice.AudioAPI.myDeviceCollection(i).ID = lastMicID Then
+                        lastMicNAME = audioDevice.AudioAPI.myDeviceCollection(i).ID
                     End If
                 Next
                 audioDevice.InitMic(lastMicNAME)

@@ -60,7 +60,7 @@ Public Class FormAvvio
 
                 If System.IO.File.Exists(IO.Path.Combine(Application.StartupPath, "updater.exe")) Then
                     ' The updater receives this executable's file name.
-                    Process.Start(New ProcessStartInfo("updater.exe", System.IO.Path.GetFileName(Application.ExecutablePath)) With {.UseShellExecute = False, .Verb = "runas"})
+                    Process.Start(New ProcessStartInfo(IO.Path.Combine(Application.StartupPath, "updater.exe"), System.IO.Path.GetFileName(Application.ExecutablePath)) With {.UseShellExecute = False, .Verb = "runas"})
                     System.Windows.Forms.Application.DoEvents()
                     stringaRitorno = True
                 Else

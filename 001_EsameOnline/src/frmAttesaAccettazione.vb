@@ -331,4 +331,11 @@ Public Class frmAttesaAccettazione
             LogToFile(ex.Message & vbCrLf & ex.StackTrace)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' I testi di questa finestra sono nascosti: t(n) ne è solo il riferimento e non li ricostruisce.
+    ''' </summary>
+    Private Shared Function t(n As Integer) As String
+        Return ""
+    End Function
 End Class

@@ -15,6 +15,9 @@ Public Class ServizioFixture
         For Each f In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "dati"))
             File.Copy(f, Path.Combine(Cartella, Path.GetFileName(f)))
         Next
+        ' PORTA_TEST sposta il servizio (e l'indirizzo del client) su un'altra porta, per più prove in parallelo.
+        Dim porta As String = Environment.GetEnvironmentVariable("PORTA_TEST")
+        If porta <> "" Then setConfigAttrib("IndirizzoServizio0", "http://127.0.0.1:" & porta & ProveValutativeWS.Programma.Percorso)
         host = ProveValutativeWS.Programma.Avvia(New Uri(GetWsAddress(0)).Port, Cartella)
     End Sub
 
