@@ -175,17 +175,6 @@ Partial Public Class frmCalcolatrice
     End Sub
 
     '-------------------------------COS BUTTON ----------------------
-    Private Sub btnCos_Click(sender As Object, e As EventArgs)
-    End Sub
-
-    Private Sub btnCos_MouseDown(sender As Object, e As MouseEventArgs)
-        MDown_MHover(27, 1)
-    End Sub
-
-    Private Sub btnCos_MouseHover(sender As Object, e As EventArgs)
-        MDown_MHover(27, 2)
-    End Sub
-
     Private Sub btnCos_MouseLeave(sender As Object, e As EventArgs)
     End Sub
 
@@ -350,41 +339,7 @@ Partial Public Class frmCalcolatrice
     End Sub
 
     '---------------------------------x2----------------------------------------
-    Private Sub btnx2_Click(sender As Object, e As EventArgs)
-    End Sub
-
-    Private Sub btnx2_MouseDown(sender As Object, e As MouseEventArgs)
-        MDown_MHover(34, 1)
-    End Sub
-
-    Private Sub btnx2_MouseHover(sender As Object, e As EventArgs)
-        MDown_MHover(34, 2)
-    End Sub
-
-    Private Sub btnx2_MouseLeave(sender As Object, e As EventArgs)
-    End Sub
-
-    Private Sub btnx2_MouseUp(sender As Object, e As MouseEventArgs)
-    End Sub
-
     '---------------------------------x3----------------------------------------
-    Private Sub btnx3_Click(sender As Object, e As EventArgs)
-    End Sub
-
-    Private Sub btnx3_MouseDown(sender As Object, e As MouseEventArgs)
-        MDown_MHover(35, 1)
-    End Sub
-
-    Private Sub btnx3_MouseHover(sender As Object, e As EventArgs)
-        MDown_MHover(35, 2)
-    End Sub
-
-    Private Sub btnx3_MouseLeave(sender As Object, e As EventArgs)
-    End Sub
-
-    Private Sub btnx3_MouseUp(sender As Object, e As MouseEventArgs)
-    End Sub
-
     '---------------------------------log----------------------------------------
     Private Sub btnlog_Click(sender As Object, e As EventArgs) Handles btnlog.Click
 

@@ -23,4 +23,14 @@ Partial Class frmCalcolatrice
     Friend WithEvents btnln As System.Windows.Forms.Button
     Friend WithEvents btnEX As System.Windows.Forms.Button
     Friend WithEvents btnPi As System.Windows.Forms.Button
+    Friend WithEvents btn4 As System.Windows.Forms.Button
+    Friend WithEvents btn5 As System.Windows.Forms.Button
+    Friend WithEvents btn6 As System.Windows.Forms.Button
+    Friend WithEvents btn7 As System.Windows.Forms.Button
+    Friend WithEvents btn8 As System.Windows.Forms.Button
+    Friend WithEvents btn9 As System.Windows.Forms.Button
+    Friend WithEvents btnMinus As System.Windows.Forms.Button
+    Friend WithEvents btnMulti As System.Windows.Forms.Button
+    Friend WithEvents btnDivide As System.Windows.Forms.Button
+    Friend WithEvents btnMod As System.Windows.Forms.Button
 End Class
