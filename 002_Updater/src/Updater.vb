@@ -50,7 +50,7 @@ Public Class Updater
                     End If
                 Else
                     ServiceCustomIstanceName = ""
-                    Applicazione = args(1).ToUpper
+                    Applicazione = args(1)
                     If (args.Length > 2) AndAlso args(2) IsNot Nothing Then
                         If args(2).Trim.ToLower() = "onlyrestart" Then
                             OnlyRestart = True
@@ -96,6 +96,8 @@ Public Class Updater
     End Sub
     Private Sub Updater_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Try
+            ' Con onlyrestart il Load ha già avviato l'applicazione e chiuso il form (sotto Mono Shown arriva lo stesso).
+            If OnlyRestart Then Exit Sub
             ProgressBar("Verifica disponibilità aggiornamento in corso...")
         Catch ex As Exception
             LogWrite(ex.Message & " - " & ex.StackTrace)
@@ -170,7 +172,7 @@ Public Class Updater
     Private Sub BackgroundWorker1_ProgressChanged(sender As Object, e As ProgressChangedEventArgs) Handles BackgroundWorker1.ProgressChanged
         Try
             lbupdate.Text = e.UserState.ToString
-            Application.DoEvents()
+            ' Niente DoEvents qui: sotto Mono eseguirebbe dentro questo gestore RunWorkerCompleted, e il suo Me.Close perderebbe l'uscita dal ciclo dei messaggi.
         Catch ex As Exception
             LogWrite(ex.Message & " - " & ex.StackTrace)
         End Try
@@ -356,8 +358,8 @@ Public Class Updater
                     End If
                 Loop
             End Using
-            pathfilenew = pathfileFTP & IIf(FTPUpdater, "/", "\").ToString & "Updater.exe"
-            pathfileoldComplete = Path.Combine(PathCurrentUpdater, "Updater.exe")
+            pathfilenew = pathfileFTP & IIf(FTPUpdater, "/", "\").ToString & "updater.exe"
+            pathfileoldComplete = Path.Combine(PathCurrentUpdater, "updater.exe")
             oFileVersionOLD = FileVersionInfo.GetVersionInfo(pathfileoldComplete)
             Dim objfileinfo2 As New System.IO.FileInfo(pathfileoldComplete)
             fileDateFTP = objfileinfo2.LastWriteTime
@@ -368,14 +370,14 @@ Public Class Updater
                 Dim response As FtpWebResponse = DirectCast(ftpRequest.GetResponse(), FtpWebResponse)
                 Dim lastModifiedDate As DateTime = response.LastModified
                 If lastModifiedDate > fileDateFTP Then
-                    CopyFile(pathfilenew, pathfileoldComplete & ".new")
+                    CopyFile(pathfilenew, Path.Combine(PathCurrentUpdater, "updaterNext.exe"))
                 End If
             Else
                 oFileVersionNEW = FileVersionInfo.GetVersionInfo(pathfilenew)
                 Dim objfileinfo As New System.IO.FileInfo(pathfilenew)
                 dateNew = objfileinfo.LastWriteTime
                 If oFileVersionNEW.FileVersion > oFileVersionOLD.FileVersion OrElse dateNew > fileDateFTP Then
-                    CopyFile(pathfilenew, pathfileoldComplete & ".new")
+                    CopyFile(pathfilenew, Path.Combine(PathCurrentUpdater, "updaterNext.exe"))
                 End If
             End If
             If bUpdatePartial Then LogWrite("Aggiornamento effettuato parzialmente!")
