@@ -33,4 +33,5 @@ Partial Class frmCalcolatrice
     Friend WithEvents btnMulti As System.Windows.Forms.Button
     Friend WithEvents btnDivide As System.Windows.Forms.Button
     Friend WithEvents btnMod As System.Windows.Forms.Button
+    Friend WithEvents pnlScientifica As System.Windows.Forms.Panel
 End Class
