@@ -175,10 +175,10 @@ Partial Public Class frmCalcolatrice
     End Sub
 
     '-------------------------------COS BUTTON ----------------------
-    Private Sub btnCos_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub btnCos_MouseLeave(sender As Object, e As EventArgs) Handles btncos.MouseLeave
     End Sub
 
-    Private Sub btnCos_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub btnCos_MouseUp(sender As Object, e As MouseEventArgs) Handles btncos.MouseUp
     End Sub
 
     Private Sub btnPi_Click(sender As Object, e As EventArgs) Handles btnPi.Click

@@ -25,13 +25,13 @@ Partial Public Class frmCalcolatrice
         Try
             ' The operand is logged before the display is overwritten, so the history shows the
             ' input, e.g. "5!". The entry is written even if the calculation below fails.
-            txtHistory.Text = txtHistory.Text & Val(txtDisplay.Text.Replace(".", ",")) & "!" & vbCrLf
+            txtHistory.Text = txtHistory.Text & Val(txtDisplay.Text.Replace(",", ".")) & "!" & vbCrLf
             txtHistory.SelectionStart = txtHistory.TextLength
             txtHistory.ScrollToCaret()
 
             ' Val returns 0 for text it cannot read rather than throwing, so such text gives 1
             ' here.
-            Dim tmpN As Double = Val(txtDisplay.Text.Replace(".", ","))
+            Dim tmpN As Double = Val(txtDisplay.Text.Replace(",", "."))
             Dim tmpResult As Double = 1
             ' This multiplies n, n-1, n-2 while the value stays above 1. For 5 that is 5*4*3*2 =
             ' 120. For 4.5 it is 4.5*3.5*2.5*1.5 = 59.0625. Zero, one and negatives leave the
@@ -151,13 +151,13 @@ Partial Public Class frmCalcolatrice
         If bAudioFeedBack = True Then
         End If
         Try
-            txtHistory.Text = txtHistory.Text & "Round(" & Val(txtDisplay.Text.Replace(".", ",")) & ")" & vbCrLf
+            txtHistory.Text = txtHistory.Text & "Round(" & Val(txtDisplay.Text.Replace(",", ".")) & ")" & vbCrLf
             ' Moving the caret to the end and scrolling keeps the newest history line in view.
             txtHistory.SelectionStart = txtHistory.TextLength
             txtHistory.ScrollToCaret()
 
             ' Math.Round uses round-half-to-even by default: 2.5 becomes 2 and 3.5 becomes 4.
-            txtDisplay.Text = Math.Round(Val(txtDisplay.Text.Replace(".", ",")))
+            txtDisplay.Text = Math.Round(Val(txtDisplay.Text.Replace(",", ".")))
         Catch ex As Exception
             ' This is the only handler here that shows the full exception text to the user. The
             ' others either swallow errors or write "Error".
@@ -186,12 +186,12 @@ Partial Public Class frmCalcolatrice
         If bAudioFeedBack = True Then
         End If
         Try
-            txtHistory.Text = txtHistory.Text & "Floor(" & Val(txtDisplay.Text.Replace(".", ",")) & ")" & vbCrLf
+            txtHistory.Text = txtHistory.Text & "Floor(" & Val(txtDisplay.Text.Replace(",", ".")) & ")" & vbCrLf
             txtHistory.SelectionStart = txtHistory.TextLength
             txtHistory.ScrollToCaret()
 
             ' This rounds to two decimal places, e.g. 3.14159 becomes 3.14.
-            txtDisplay.Text = Math.Round(Val(txtDisplay.Text.Replace(".", ",")), 2)
+            txtDisplay.Text = Math.Round(Val(txtDisplay.Text.Replace(",", ".")), 2)
         Catch ex As Exception
         End Try
         btnEquals.Select()
@@ -213,58 +213,58 @@ Partial Public Class frmCalcolatrice
 
     End Sub
 
-    Private Sub btnTruncate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTruncate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTruncate.Click
         If bAudioFeedBack = True Then
         End If
         Try
             ' Truncate cuts toward zero: 2.7 becomes 2 and -2.7 becomes -2. No history line is
             ' written for this operation.
-            txtDisplay.Text = Math.Truncate(Val(txtDisplay.Text.Replace(".", ",")))
+            txtDisplay.Text = Math.Truncate(Val(txtDisplay.Text.Replace(",", ".")))
         Catch ex As Exception
         End Try
 
     End Sub
 
-    Private Sub btnTruncate_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnTruncate_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnTruncate.MouseDown
         MDown_MHover(56, 1)
     End Sub
 
-    Private Sub btnTruncate_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTruncate_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTruncate.MouseHover
         MDown_MHover(56, 2)
     End Sub
 
-    Private Sub btnTruncate_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTruncate_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTruncate.MouseLeave
 
     End Sub
 
-    Private Sub btnTruncate_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnTruncate_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnTruncate.MouseUp
 
     End Sub
 
-    Private Sub btnCeiling_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCeiling_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCeiling.Click
         If bAudioFeedBack = True Then
         End If
         Try
             ' Ceiling goes toward positive infinity: 2.1 becomes 3 and -2.7 becomes -2.
-            txtDisplay.Text = Math.Ceiling(Val(txtDisplay.Text.Replace(".", ",")))
+            txtDisplay.Text = Math.Ceiling(Val(txtDisplay.Text.Replace(",", ".")))
         Catch ex As Exception
         End Try
 
     End Sub
 
-    Private Sub btnCeiling_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnCeiling_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnCeiling.MouseDown
         MDown_MHover(57, 1)
     End Sub
 
-    Private Sub btnCeiling_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCeiling_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCeiling.MouseHover
         MDown_MHover(57, 2)
     End Sub
 
-    Private Sub btnCeiling_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCeiling_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCeiling.MouseLeave
 
     End Sub
 
-    Private Sub btnCeiling_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnCeiling_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnCeiling.MouseUp
 
     End Sub
 
@@ -275,10 +275,10 @@ Partial Public Class frmCalcolatrice
             btnOperatorPressed = True
             ' The base is captured before the display is cleared, so the next number typed is the
             ' exponent.
-            secondValue = Val(txtDisplay.Text.Replace(".", ","))
-            ' If myNextOperator is Nothing, Trim throws. The catch then skips the reset and
-            ' clearing steps, and the display keeps its text.
-            If myNextOperator.Trim <> "" Then
+            secondValue = Val(txtDisplay.Text.Replace(",", "."))
+            percentOf = True
+            percentBase = secondValue
+            If Trim(myNextOperator) <> "" Then
                 ' No line break is added here, so the exponent is expected to complete this
                 ' history line.
                 txtHistory.Text = txtHistory.Text & resultOperation & "^"
@@ -314,11 +314,11 @@ Partial Public Class frmCalcolatrice
         Try
             ' The history line records the original operand, e.g. "3^2", before the display is
             ' replaced with 9.
-            txtHistory.Text = txtHistory.Text & Val(txtDisplay.Text.Replace(".", ",")) & "^" & 2 & vbCrLf
+            txtHistory.Text = txtHistory.Text & Val(txtDisplay.Text.Replace(",", ".")) & "^" & 2 & vbCrLf
             txtHistory.SelectionStart = txtHistory.TextLength
             txtHistory.ScrollToCaret()
 
-            txtDisplay.Text = Math.Pow(Val(txtDisplay.Text.Replace(".", ",")), 2)
+            txtDisplay.Text = Math.Pow(Val(txtDisplay.Text.Replace(",", ".")), 2)
         Catch ex As Exception
         End Try
         btnEquals.Select()
@@ -340,58 +340,58 @@ Partial Public Class frmCalcolatrice
 
     End Sub
 
-    Private Sub btnx3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnx3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnx3.Click
         Try
             If bAudioFeedBack = True Then
             End If
             ' Cubing and the fourth power update only the display; nothing is added to the
             ' history.
-            txtDisplay.Text = Math.Pow(Val(txtDisplay.Text.Replace(".", ",")), 3)
+            txtDisplay.Text = Math.Pow(Val(txtDisplay.Text.Replace(",", ".")), 3)
         Catch
 
         End Try
     End Sub
 
-    Private Sub btnx3_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnx3_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnx3.MouseDown
         MDown_MHover(60, 1)
     End Sub
 
-    Private Sub btnx3_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnx3_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnx3.MouseHover
         MDown_MHover(60, 2)
     End Sub
 
-    Private Sub btnx3_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnx3_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnx3.MouseLeave
 
     End Sub
 
-    Private Sub btnx3_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnx3_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnx3.MouseUp
 
     End Sub
 
-    Private Sub btnx4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnx4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnx4.Click
         Try
             If bAudioFeedBack = True Then
             End If
-            txtDisplay.Text = Math.Pow(Val(txtDisplay.Text.Replace(".", ",")), 4)
+            txtDisplay.Text = Math.Pow(Val(txtDisplay.Text.Replace(",", ".")), 4)
         Catch
 
         End Try
 
     End Sub
 
-    Private Sub btnx4_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnx4_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnx4.MouseDown
         MDown_MHover(61, 1)
     End Sub
 
-    Private Sub btnx4_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnx4_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnx4.MouseHover
         MDown_MHover(61, 2)
     End Sub
 
-    Private Sub btnx4_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnx4_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnx4.MouseLeave
 
     End Sub
 
-    Private Sub btnx4_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnx4_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnx4.MouseUp
 
     End Sub
 
@@ -418,11 +418,11 @@ Partial Public Class frmCalcolatrice
             ' An empty display is skipped entirely, so nothing is logged and the display stays
             ' empty. Any non-empty text that Val cannot read counts as 0, so Cos gives 1.
             If Len(txtDisplay.Text) <> 0 Then
-                txtHistory.Text = txtHistory.Text & "Cos(" & Val(txtDisplay.Text.Replace(".", ",")) & ")" & vbCrLf
+                txtHistory.Text = txtHistory.Text & "Cos(" & Val(txtDisplay.Text.Replace(",", ".")) & ")" & vbCrLf
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
                 ' Math.Cos takes radians: an input of 3.14159 gives about -1.
-                txtDisplay.Text = Math.Cos(Val(txtDisplay.Text.Replace(".", ",")))
+                txtDisplay.Text = Math.Cos(Val(txtDisplay.Text.Replace(",", ".")))
             End If
 
         Catch ex As Exception
@@ -445,12 +445,12 @@ Partial Public Class frmCalcolatrice
         Try
             ' The same empty-display guard applies as for cosine.
             If Len(txtDisplay.Text) <> 0 Then
-                txtHistory.Text = txtHistory.Text & "Tan(" & Val(txtDisplay.Text.Replace(".", ",")) & ")" & vbCrLf
+                txtHistory.Text = txtHistory.Text & "Tan(" & Val(txtDisplay.Text.Replace(",", ".")) & ")" & vbCrLf
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
                 ' The input is in radians. Near pi/2 Tan returns a very large finite number rather
                 ' than raising an error.
-                txtDisplay.Text = Math.Tan(Val(txtDisplay.Text.Replace(".", ",")))
+                txtDisplay.Text = Math.Tan(Val(txtDisplay.Text.Replace(",", ".")))
             End If
 
         Catch

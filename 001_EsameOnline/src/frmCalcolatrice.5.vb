@@ -146,7 +146,7 @@ Partial Public Class frmCalcolatrice
 
     End Sub
 
-    Private Sub btnsinh_MouseLeave(a As Object, e As System.EventArgs)
+    Private Sub btnsinh_MouseLeave(a As Object, e As System.EventArgs) Handles btnsinh.MouseLeave
 
     End Sub
 
@@ -192,7 +192,7 @@ Partial Public Class frmCalcolatrice
         End Try
     End Sub
 
-    Private Sub frmCalculator_KeyPress(a As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub frmCalculator_KeyPress(a As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Try
             Select Case e.KeyChar.ToString
                 Case Chr(49)
@@ -217,13 +217,13 @@ Partial Public Class frmCalcolatrice
                     btn0.PerformClick()
                 Case vbCrLf
                     btnEquals.PerformClick()
-                Case ""
+                Case btnPlus.Text
                     btnPlus.PerformClick()
-                Case ""
+                Case btnMinus.Text
                     btnMinus.PerformClick()
-                Case ""
+                Case btnMulti.Text
                     btnMulti.PerformClick()
-                Case ""
+                Case btnDivide.Text
                     btnDivide.PerformClick()
                 Case "%"
                     btnMod.PerformClick()

@@ -49,7 +49,7 @@ Partial Public Class frmCalcolatrice
     ''' This is a full reset. Besides the display and both operands, it also clears memory, the
     ''' bracket counts and the mode flags, and it sets decrem and DegOn back to True.
     ''' </summary>
-    Private Sub btnClearAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnClearAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
         'Clear input field, numbers and operators
         Try
             ' Standard_Scientific(2) runs before any field is reset. If it or a later step throws,
@@ -76,6 +76,10 @@ Partial Public Class frmCalcolatrice
             prevFunc = ""
             Label3.Visible = False
             oprChosen = False
+            result = 0
+            lastOperator = Nothing
+            lastNumber = Nothing
+            percentOf = False
 
         Catch exception As Exception
 
@@ -92,13 +96,14 @@ Partial Public Class frmCalcolatrice
                 txtDisplay.Text &= ""
                 Exit Sub
             End If
-            ' Only the first digit after an operator clears the display. Resetting the flag here
+            ' Only the first digit after an operator or equals clears the display. Resetting the flag here
             ' makes the digits that follow append to that new number.
+            If isEqualClicked Then oprChosen = True : isEqualClicked = False
             If oprChosen Then
                 txtDisplay.Text = ""
                 oprChosen = False
             End If
-            txtDisplay.Text &= ""
+            txtDisplay.Text &= CType(sender, Button).Text
         Catch exception As Exception
 
         End Try
@@ -110,11 +115,12 @@ Partial Public Class frmCalcolatrice
                 txtDisplay.Text &= ""
                 Exit Sub
             End If
+            If isEqualClicked Then oprChosen = True : isEqualClicked = False
             If oprChosen Then
                 txtDisplay.Text = ""
                 oprChosen = False
             End If
-            txtDisplay.Text &= ""
+            txtDisplay.Text &= CType(sender, Button).Text
         Catch exception As Exception
 
         End Try
@@ -126,11 +132,12 @@ Partial Public Class frmCalcolatrice
                 txtDisplay.Text &= ""
                 Exit Sub
             End If
+            If isEqualClicked Then oprChosen = True : isEqualClicked = False
             If oprChosen Then
                 txtDisplay.Text = ""
                 oprChosen = False
             End If
-            txtDisplay.Text &= ""
+            txtDisplay.Text &= CType(sender, Button).Text
             ' Moves focus to btnEquals after the digit, so a following Enter key press activates
             ' equals rather than this button.
             btnEquals.Select()
@@ -145,11 +152,12 @@ Partial Public Class frmCalcolatrice
                 txtDisplay.Text &= ""
                 Exit Sub
             End If
+            If isEqualClicked Then oprChosen = True : isEqualClicked = False
             If oprChosen Then
                 txtDisplay.Text = ""
                 oprChosen = False
             End If
-            txtDisplay.Text &= ""
+            txtDisplay.Text &= CType(sender, Button).Text
         Catch exception As Exception
 
         End Try
@@ -161,11 +169,12 @@ Partial Public Class frmCalcolatrice
                 txtDisplay.Text &= ""
                 Exit Sub
             End If
+            If isEqualClicked Then oprChosen = True : isEqualClicked = False
             If oprChosen Then
                 txtDisplay.Text = ""
                 oprChosen = False
             End If
-            txtDisplay.Text &= ""
+            txtDisplay.Text &= CType(sender, Button).Text
         Catch exception As Exception
 
         End Try
@@ -177,11 +186,12 @@ Partial Public Class frmCalcolatrice
                 txtDisplay.Text &= ""
                 Exit Sub
             End If
+            If isEqualClicked Then oprChosen = True : isEqualClicked = False
             If oprChosen Then
                 txtDisplay.Text = ""
                 oprChosen = False
             End If
-            txtDisplay.Text &= ""
+            txtDisplay.Text &= CType(sender, Button).Text
         Catch exception As Exception
 
         End Try
@@ -193,11 +203,12 @@ Partial Public Class frmCalcolatrice
                 txtDisplay.Text &= ""
                 Exit Sub
             End If
+            If isEqualClicked Then oprChosen = True : isEqualClicked = False
             If oprChosen Then
                 txtDisplay.Text = ""
                 oprChosen = False
             End If
-            txtDisplay.Text &= ""
+            txtDisplay.Text &= CType(sender, Button).Text
             ' Focus goes to btnEquals, as in btn9_Click.
             btnEquals.Select()
         Catch exception As Exception
