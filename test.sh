@@ -12,7 +12,7 @@ runner=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')/
 passed=0; failed=0
 for p in tests/*/*.vbproj; do
   name=$(basename "$p" .vbproj)
-  out=$(cd "$(dirname "$p")/bin/Debug/net48" && timeout 1800 xvfb-run -a mono "$runner" "$name.dll" -noshadow 2>&1)
+  out=$(cd "$(dirname "$p")/bin/Debug/net48" && timeout 1800 xvfb-run -a mono "$runner" "$name.dll" -noshadow -parallel none 2>&1)
   echo "$out"
   total=$(echo "$out" | sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\).*/\1 \2 \3/p' | tail -1)
   set -- ${total:-0 1 0}

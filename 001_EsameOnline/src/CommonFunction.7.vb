@@ -55,8 +55,8 @@ Partial Public Class CommonFunction
 
     Public Shared Sub setConfigAttrib(chiave As String, valore As String)
         Dim config As Configuration = ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.None)
-        config.AppSettings.Settings.Remove(chiave)
-        config.AppSettings.Settings.Add(chiave, valore)
+        Dim voce As KeyValueConfigurationElement = config.AppSettings.Settings(chiave)
+        If voce Is Nothing Then config.AppSettings.Settings.Add(chiave, valore) Else voce.Value = valore
         config.Save(ConfigurationSaveMode.Modified)
         ConfigurationManager.RefreshSection("appSettings")
     End Sub

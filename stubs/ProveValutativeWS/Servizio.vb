@@ -1,5 +1,5 @@
 ' Sostituto del servizio d'esame ProveValutativeWS: accesso, impostazioni, ora e descrizioni degli errori.
-<ServiceBehavior(InstanceContextMode:=InstanceContextMode.Single, ConcurrencyMode:=ConcurrencyMode.Multiple)>
+<ServiceBehavior(InstanceContextMode:=InstanceContextMode.Single, ConcurrencyMode:=ConcurrencyMode.Multiple, UseSynchronizationContext:=False)>
 Partial Public Class ProveValutativeWS
     Implements IProveValutativeWS
 
