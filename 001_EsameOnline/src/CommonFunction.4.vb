@@ -34,12 +34,12 @@ Partial Public Class CommonFunction
                     Dim sVal As String = ""
                     oWS.GetValoreImpostazioneWS(GetWsToken, My.Resources.WS_ImpostazioneVelocitaMinimaAudio, sVal)
 
-                    _VelocitaMinimaAudio = Replace(sVal, ".mp3", ".")
+                    _VelocitaMinimaAudio = Val(Replace(sVal, ",", "."))
 
                     sVal = ""
                     oWS.GetValoreImpostazioneWS(GetWsToken, My.Resources.WS_ImpostazioneVelocitaUltimiNSecondi, sVal)
 
-                    _VelocitaUltimiNSecondi = Replace(sVal, ".mp3", ".")
+                    _VelocitaUltimiNSecondi = Val(Replace(sVal, ",", "."))
                 End If
                 'prendo i primi n secondi impostati
                 Dim firstTime = lstWaveValues.Take(_VelocitaUltimiNSecondi)
@@ -100,13 +100,13 @@ Partial Public Class CommonFunction
 #Region " AUDIO NOISE REDUCTION "
 
     Public Shared _AudioTestiPath As String
-    Private Shared _VelocitaUltimiNSecondi As Int32
-    Private Shared _SogliaSilenzio As Double
-    Private Shared _ParteAudioInEccesso As Double
-    Private Shared _QuantitaRiduzioneRumore As Double
-    Private Shared _RipetizioniSoglia As Int32
+    Private Shared _VelocitaUltimiNSecondi As Int32 = -1
+    Private Shared _SogliaSilenzio As Double = -1
+    Private Shared _ParteAudioInEccesso As Double = -1
+    Private Shared _QuantitaRiduzioneRumore As Double = -1
+    Private Shared _RipetizioniSoglia As Int32 = -1
 
-    Private Shared _VelocitaMinimaAudio As Integer
+    Private Shared _VelocitaMinimaAudio As Integer = -1
 
     ''' <summary>
     ''' Renders FileAudio as a waveform image with width 200. Returns the image bytes and the peak
@@ -186,23 +186,22 @@ Partial Public Class CommonFunction
                 Dim sVal As String = ""
                 oWS.GetValoreImpostazioneWS(GetWsToken, My.Resources.EsameOnline_CommonFunction_ImpostazioneSoglia, sVal)
 
-                _SogliaSilenzio = Replace(sVal, ".mp3", ".")
+                _SogliaSilenzio = Val(Replace(sVal, ",", "."))
 
                 sVal = ""
                 oWS.GetValoreImpostazioneWS(GetWsToken, My.Resources.NOTFOUND, sVal)
-                _ParteAudioInEccesso = Replace(sVal, ".mp3", ".")
+                _ParteAudioInEccesso = Val(Replace(sVal, ",", "."))
 
                 sVal = ""
                 oWS.GetValoreImpostazioneWS(GetWsToken, My.Resources.EsameOnline_CommonFunction_ImpostazioneMinSilenzioPercent, sVal)
-                _QuantitaRiduzioneRumore = Replace(sVal, ".mp3", ".")
+                _QuantitaRiduzioneRumore = Val(Replace(sVal, ",", "."))
 
                 sVal = ""
                 oWS.GetValoreImpostazioneWS(GetWsToken, My.Resources.EsameOnline_CommonFunction_ImpostazioneRipetizioneSogliaXSecondi, sVal)
                 _RipetizioniSoglia = sVal
             End If
             ' Path.Combine returns the second path when it is already rooted, so repeated calls
-            ' don't keep prefixing _AudioPath. _FileSilenzio must be set before the first call, or
-            ' Combine throws and the method returns False.
+            ' don't keep prefixing _AudioPath.
             _FileSilenzio = IO.Path.Combine(_AudioPath, _FileSilenzio)
 
             ' An existing silence file is reused as the noise sample, so measuring and trimming
@@ -277,12 +276,12 @@ Partial Public Class CommonFunction
                     If nTrimDuration > 0 Then
                         ' rifare il chopping
                         'se un chopping è eseguito, allora le letture già esistenti diventano errate
-                        commandline = " trim " & nTrimStart & " =" & nTrimDuration.ToString(My.Resources.FormatoNumerico, CultureInfo.InvariantCulture)
-                        If ExecSoxCommandLine(FileAudio, Replace(FileAudio, ".mp3", My.Resources.ResourcesAudioSox_Estensionetmpwav), commandline) Then
-                            commandline = " gain -n "
+                        commandline = " %s %d trim " & nTrimStart.ToString(My.Resources.FormatoNumerico, CultureInfo.InvariantCulture) & " =" & nTrimEnd.ToString(My.Resources.FormatoNumerico, CultureInfo.InvariantCulture)
+                        If ExecSoxCommandLine(FileAudio, FileAudio & My.Resources.ResourcesAudioSox_Estensionetmpwav, commandline) Then
+                            commandline = " %s %d gain -n "
                             ' The trimmed silence is normalized into _FileSilenzio, which later
                             ' serves as the noise sample.
-                            If ExecSoxCommandLine(Replace(FileAudio, ".mp3", My.Resources.ResourcesAudioSox_Estensionetmpwav), _FileSilenzio, commandline) Then
+                            If ExecSoxCommandLine(FileAudio & My.Resources.ResourcesAudioSox_Estensionetmpwav, _FileSilenzio, commandline) Then
                                 bAudioReductioned = True
                             Else
                                 retVal = False
@@ -299,11 +298,12 @@ Partial Public Class CommonFunction
             End If
             'AUDIO NOISE REDUCTION
             If bAudioReductioned Then
-                commandline = " noiseprof """ & _FileSilenzio & """ | sox ""%s"" -n noiseprof | sox " & Chr(34) & Chr(34) & " noisered --amount " & _QuantitaRiduzioneRumore.ToString(My.Resources.FormatoNumerico, CultureInfo.InvariantCulture)
-                If ExecSoxCommandLine(FileAudio, Replace(FileAudio, ".mp3", My.Resources.ResourcesAudioSox_Estensionetmp1wav), commandline) Then
+                ExecSoxCommandLine(_FileSilenzio, _FileSilenzio & ".prof", " %s -n noiseprof %d")
+                commandline = " %s %d noisered """ & _FileSilenzio & ".prof"" " & _QuantitaRiduzioneRumore.ToString(My.Resources.FormatoNumerico, CultureInfo.InvariantCulture)
+                If ExecSoxCommandLine(FileAudio, FileAudio & My.Resources.ResourcesAudioSox_Estensionetmp1wav, commandline) Then
                     ' The caller's path now points at the reduced .wav; on failure it keeps its
                     ' old value.
-                    FileAudio = Replace(FileAudio, ".mp3", My.Resources.ResourcesAudioSox_Estensionetmp1wav)
+                    FileAudio = FileAudio & My.Resources.ResourcesAudioSox_Estensionetmp1wav
                     retVal = True
                 Else
                     retVal = False
@@ -329,8 +329,9 @@ Partial Public Class CommonFunction
 #Region "SOX"
 
     ''' <summary>
-    ''' Runs SoX from My.Resources.Strumenti under _AudioPath. %s and %d in Arguments become the
-    ''' quoted input and output paths.
+    ''' Runs SoX (the setting SoxPath, else My.Resources.sox_exe) from My.Resources.Strumenti under
+    ''' _AudioPath; a rooted SoxPath is used as it is. %s and %d in Arguments become the quoted input
+    ''' and output paths.
     ''' </summary>
     Public Shared Function ExecSoxCommandLine(InputFile As String, OutputFile As String, Arguments As String) As Boolean
         Dim strError As String = ""
@@ -342,7 +343,7 @@ Partial Public Class CommonFunction
             sArguments = Replace(sArguments, "%d", """" & OutputFile & """")
             Dim oProcess As New Process
 
-            oProcess.StartInfo.FileName = IO.Path.Combine(_AudioPath, My.Resources.Strumenti, My.Resources.sox_exe)
+            oProcess.StartInfo.FileName = IO.Path.Combine(_AudioPath, My.Resources.Strumenti, getConfigAttrib("SoxPath", My.Resources.sox_exe))
             oProcess.StartInfo.Arguments = sArguments
             oProcess.StartInfo.CreateNoWindow = True
             oProcess.StartInfo.UseShellExecute = False
@@ -405,7 +406,7 @@ Partial Public Class CommonFunction
     End Function
 
 #Region "GESTIONE APPLICAZIONE"
-    Private Shared _FileSilenzio As String
+    Private Shared _FileSilenzio As String = getConfigAttrib("FileSilenzio", "silenzio.wav")
 #End Region
 
 #Region "COMUNI"

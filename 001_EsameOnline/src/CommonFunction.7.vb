@@ -59,6 +59,9 @@ Partial Public Class CommonFunction
         config.AppSettings.Settings.Add(chiave, valore)
         config.Save(ConfigurationSaveMode.Modified)
         ConfigurationManager.RefreshSection("appSettings")
+        ' Sotto Mono RefreshSection non fa nulla: si scarta la configurazione che tiene in memoria, così la prossima lettura vede il file.
+        Dim sistema As Object = GetType(ConfigurationManager).GetField("configSystem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)?.GetValue(Nothing)
+        sistema?.GetType().GetField("cfg", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.SetValue(sistema, Nothing)
     End Sub
 
 #End Region
@@ -109,6 +112,15 @@ Partial Public Class CommonFunction
 
     ''' <summary>L'alias del dispositivo MCI con cui si registra il microfono.</summary>
     Private Const AUDIO_ALIAS As String = "registrazione"
+
+#End Region
+
+#Region "DISPOSITIVI"
+
+    ''' <summary>La cartella delle registrazioni audio (impostazione "CartellaAudio", relativa alla cartella del programma), creata se manca.</summary>
+    Private Shared Function CartellaAudio() As String
+        Return Directory.CreateDirectory(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, getConfigAttrib("CartellaAudio", "Audio"))).FullName
+    End Function
 
 #End Region
 

@@ -25,7 +25,7 @@ Partial Public Class CommonFunction
     Public Shared _saveSnapShot As Boolean
     Public Shared VideoDevice_InStopping As Boolean
 
-    Public Shared _AudioPath As String
+    Public Shared _AudioPath As String = CartellaAudio()
 
 Public Shared Function DecriptaHexString(ByVal Value As String) As String
         Try
@@ -120,7 +120,7 @@ Public Shared Function DecriptaHexString(ByVal Value As String) As String
 
             Try
                 Dim audioDevice As New Mic
-                Dim lastMicID As String = getConfigAttrib("AUDIO_DEVICE_INPUT_ID", "")
+                Dim lastMicID As String = getConfigAttrib("WindowsAudioDeviceId", "")
                 Dim lastMicNAME As String = ""
                 For i As Integer = 0 To audioDevice.AudioAPI.myDeviceCollection.Count - 1
                     ' When the saved ID is present, its ID (not a name) is what InitMic receives.
@@ -465,7 +465,7 @@ Public Shared Function DecriptaHexString(ByVal Value As String) As String
         End Get
     End Property
 
-    Public Shared _LameEncoderFileName As String
+    Public Shared _LameEncoderFileName As String = getConfigAttrib("LamePath", "lame.exe")
     Private Shared _IsRecordingAudio As Boolean
     Public Shared ReadOnly Property IsRecordingAudio() As Boolean
         Get

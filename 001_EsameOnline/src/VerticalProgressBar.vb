@@ -14,4 +14,17 @@ Public NotInheritable Class VerticalProgressBar
             Return cp
         End Get
     End Property
+
+    ''' <summary>
+    ''' Mono draws a ProgressBar across, whatever its style: there the bar is drawn here, filling
+    ''' bottom to top.
+    ''' </summary>
+    Protected Overrides Sub OnPaint(e As PaintEventArgs)
+        MyBase.OnPaint(e)
+        If Type.GetType("Mono.Runtime") Is Nothing Then Return
+        e.Graphics.Clear(BackColor)
+        Dim alto As Integer = CInt((Height - 2) * (Value - Minimum) / Math.Max(1, Maximum - Minimum))
+        e.Graphics.FillRectangle(SystemBrushes.Highlight, 1, Height - 1 - alto, Width - 2, alto)
+        ControlPaint.DrawBorder3D(e.Graphics, ClientRectangle, Border3DStyle.SunkenOuter)
+    End Sub
 End Class

@@ -50,6 +50,10 @@ Public Class frmAccesso
         txtPassword.Enabled = False
         txtToken.Enabled = False
         btnAccedi.Enabled = False
+        ' 1. Configurazione di webcam e microfono.
+        Using config As New frmConfig
+            config.ShowDialog(Me)
+        End Using
     End Sub
 
 End Class

@@ -1,6 +1,6 @@
 Option Compare Text
 Imports System.Drawing.Printing
-Imports SimplifiedAudioAPI
+Imports EsameOnline.SimplifiedAudioAPI
 Imports CoreAudioApi
 Imports System.IO
 
@@ -20,9 +20,9 @@ Public Class frmConfig
     End Sub
     Private Sub ConfigMic()
         Try
-            ' The Core Audio API needs Windows Vista or later. On older systems Mic stays Nothing
+            ' The Core Audio API needs Windows Vista or later (on Unix, its stand-in). On older systems Mic stays Nothing
             ' and all test panels are hidden.
-            If Environment.OSVersion.Version.Major >= 6 Then
+            If Environment.OSVersion.Version.Major >= 6 OrElse Environment.OSVersion.Platform = PlatformID.Unix Then
                 'ELENCO DISPOSITIVI AUDIO INPUT (MICROFONI)
                 Mic = New CommonFunction.Mic()
                 Dim pos As Integer
@@ -35,15 +35,15 @@ Public Class frmConfig
                 ' Mic.InitMic, so Mic must be created before the list is filled. If no ID matches,
                 ' nothing is selected.
                 If defaultDeviceID IsNot Nothing AndAlso defaultDeviceID.Length > 0 Then
-                    For var As Integer = 0 To Mic.AudioAPI.ListaUscita.Count - 1
-                        pos = cboMic.Items.Add(Mic.AudioAPI.ListaUscita(var))
-                        If Mic.AudioAPI.ListaUscita(var).ID = defaultDeviceID Then
+                    For var As Integer = 0 To Mic.AudioAPI.myDeviceCollection.Count - 1
+                        pos = cboMic.Items.Add(Mic.AudioAPI.myDeviceCollection(var))
+                        If Mic.AudioAPI.myDeviceCollection(var).ID = defaultDeviceID Then
                             cboMic.SelectedIndex = pos
                         End If
                     Next
                 Else
-                    For var As Integer = 0 To Mic.AudioAPI.ListaUscita.Count - 1
-                        pos = cboMic.Items.Add(Mic.AudioAPI.ListaUscita(var))
+                    For var As Integer = 0 To Mic.AudioAPI.myDeviceCollection.Count - 1
+                        pos = cboMic.Items.Add(Mic.AudioAPI.myDeviceCollection(var))
                     Next
                     ' A device is preselected only when exactly one exists; otherwise the student
                     ' must choose.
@@ -181,7 +181,7 @@ Public Class frmConfig
     Private Sub btnStep1_Click(sender As Object, e As EventArgs) Handles btnStep1.Click
         Try
             ' The test cannot start until a microphone has been initialised through the combo box.
-            If Me.Mic.AudioAPI.SuggestASIODevice Is Nothing Then
+            If Me.Mic.AudioAPI.myMMDevice_IN Is Nothing Then
                 MsgBox("Nessun microfono selezionato", MsgBoxStyle.Information, "Attenzione")
                 Exit Sub
             End If
@@ -214,6 +214,12 @@ Public Class frmConfig
     Private Sub FineTestMic()
         Try
             CommonFunction.StopAudioRecord()
+            ' Until a recording passes, the last panel shows the failing verdict.
+            picMicOK.Visible = False
+            txtFineReg.Visible = False
+            btnPlayRecMic.Visible = False
+            picMicKO.Visible = True
+            txtFineRegKO.Visible = True
             Dim file As String
             Dim file2 As String
             ' No peak events arrived during the recording, so there is nothing to judge and no

@@ -1,7 +1,8 @@
 ' Stand-in for CoreAudioApi.dll (a .NET wrapper of Windows Core Audio): the audio endpoints of this
 ' machine are one stand-in microphone and one loudspeaker. The microphone hears the WAV file named by
 ' the appSetting "MicrofonoWav" of the host program, played in real time and looping from the first
-' level read; without it the microphone hears silence. Nothing plays on the loudspeaker here.
+' level read (and again from the start when the setting names another file); without it the microphone
+' hears silence. Nothing plays on the loudspeaker here.
 Namespace CoreAudioApi
 
     <Flags>
@@ -124,6 +125,7 @@ Namespace CoreAudioApi
         Private ReadOnly volume As AudioEndpointVolume
         Private ReadOnly chiaveWav As String
         Private campioni As Single()
+        Private aperto As String
         Private canali, frequenza As Integer
         Private orologio As Stopwatch
 
@@ -136,7 +138,7 @@ Namespace CoreAudioApi
         Public ReadOnly Property PeakValues As Single()
             Get
                 Dim picchi(1) As Single
-                If orologio Is Nothing Then Apri()
+                If orologio Is Nothing OrElse FileWav() <> aperto Then Apri()
                 If campioni.Length = 0 OrElse volume.Mute Then Return picchi
                 Dim fotogrammi = campioni.Length \ canali
                 Dim fine = CLng(orologio.Elapsed.TotalSeconds * frequenza)
@@ -156,8 +158,13 @@ Namespace CoreAudioApi
             End Get
         End Property
 
+        Private Function FileWav() As String
+            Return If(chiaveWav Is Nothing, "", If(Configuration.ConfigurationManager.AppSettings(chiaveWav), ""))
+        End Function
+
         Private Sub Apri()
-            Dim file = If(chiaveWav Is Nothing, Nothing, Configuration.ConfigurationManager.AppSettings(chiaveWav))
+            Dim file = FileWav()
+            aperto = file
             Dim letti As New List(Of Single)
             If Not String.IsNullOrEmpty(file) AndAlso IO.File.Exists(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, file)) Then
                 Using r As New WaveFileReader(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, file))

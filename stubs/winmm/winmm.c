@@ -20,7 +20,8 @@ static double trascorso(void) {
     return (ora.tv_sec - inizio.tv_sec) + (ora.tv_nsec - inizio.tv_nsec) / 1e9;
 }
 
-/* The WAV named by key="MicrofonoWav" in the host program's config, or 0 (the caller frees it). */
+/* The WAV named by key="MicrofonoWav" in the config of the host program (the first .exe or .dll on
+   the command line whose config has the key: a test host runs a .dll), or 0 (the caller frees it). */
 static char *file_microfono(void) {
     static char cmd[4096], exe[4096];
     FILE *f = fopen("/proc/self/cmdline", "rb");
@@ -28,19 +29,21 @@ static char *file_microfono(void) {
     size_t n = fread(cmd, 1, sizeof cmd - 1, f);
     fclose(f);
     cmd[n] = 0;
-    exe[0] = 0;
-    for (char *a = cmd; a < cmd + n; a += strlen(a) + 1) {
+    char *testo = calloc(1, 1 << 20), *k = 0;
+    for (char *a = cmd; a < cmd + n && !k; a += strlen(a) + 1) {
         size_t l = strlen(a);
-        if (l > 4 && strcasecmp(a + l - 4, ".exe") == 0) { snprintf(exe, sizeof exe, "%s", a); break; }
+        if (l <= 4 || (strcasecmp(a + l - 4, ".exe") != 0 && strcasecmp(a + l - 4, ".dll") != 0)) continue;
+        char conf[4200];
+        snprintf(conf, sizeof conf, "%s.config", a);
+        if (!(f = fopen(conf, "rb"))) continue;
+        testo[fread(testo, 1, (1 << 20) - 1, f)] = 0;
+        fclose(f);
+        snprintf(exe, sizeof exe, "%s", a);
+        k = strstr(testo, "key=\"MicrofonoWav\"");
     }
-    if (!exe[0]) snprintf(exe, sizeof exe, "%s", cmd);
-    char conf[4200];
-    snprintf(conf, sizeof conf, "%s.config", exe);
-    if (!(f = fopen(conf, "rb"))) return 0;
-    char *testo = calloc(1, 1 << 20);
-    fread(testo, 1, (1 << 20) - 1, f);
-    fclose(f);
-    char *k = strstr(testo, "key=\"MicrofonoWav\""), *v = k ? strstr(k, "value=\"") : 0, *fine = v ? strchr(v + 7, '"') : 0;
+    char *v = k ? strstr(k, "value=\"") : 0;
+    if (v && strchr(k, '>') < v) v = 0; /* <add key="MicrofonoWav" />: no value */
+    char *fine = v ? strchr(v + 7, '"') : 0;
     char *ris = 0;
     if (fine && fine > v + 7) {
         *fine = 0;
