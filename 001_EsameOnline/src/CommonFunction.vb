@@ -496,7 +496,7 @@ Public Shared Function DecriptaHexString(ByVal Value As String) As String
 
                 _AudioFile = fn
 
-                Dim CommandString As String = "save " & AUDIO_ALIAS & " " & _AudioFile
+                Dim CommandString As String = "save " & AUDIO_ALIAS & " """ & _AudioFile & """"
                 Dim ErrString As String = ""
                 Dim ret As Integer = Audio.mciSendString(CommandString, ErrString, 0, 0)
 

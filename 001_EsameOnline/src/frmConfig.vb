@@ -20,8 +20,8 @@ Public Class frmConfig
     End Sub
     Private Sub ConfigMic()
         Try
-            ' The Core Audio API needs Windows Vista or later (on Unix, its stand-in). On older systems Mic stays Nothing
-            ' and all test panels are hidden.
+            ' The Core Audio API needs Windows Vista or later (on Unix, its stand-in). On older systems
+            ' Mic stays Nothing and all test panels are hidden.
             If Environment.OSVersion.Version.Major >= 6 OrElse Environment.OSVersion.Platform = PlatformID.Unix Then
                 'ELENCO DISPOSITIVI AUDIO INPUT (MICROFONI)
                 Mic = New CommonFunction.Mic()

@@ -87,7 +87,7 @@ Public Class DispositiviTests
             For x = 0 To 63
                 For y = 0 To 47
                     grigia.SetPixel(x, y, Color.Gray)
-                    scura.SetPixel(x, y, Color.FromArgb(x Mod 3, x Mod 3, x Mod 3))
+                    scura.SetPixel(x, y, If(x + y = 0, Color.White, Color.FromArgb(x Mod 3, x Mod 3, x Mod 3)))
                     varia.SetPixel(x, y, Color.FromArgb(x * 4, y * 5, (x + y) Mod 256))
                 Next
             Next
