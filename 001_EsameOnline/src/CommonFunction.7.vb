@@ -112,4 +112,23 @@ Partial Public Class CommonFunction
 
 #End Region
 
+#Region "ESAME"
+
+    ''' <summary>
+    ''' Una chiamata al servizio fatta senza il contesto di sincronizzazione del thread dell'interfaccia: sotto Mono
+    ''' la richiesta HTTP della chiamata sincrona vi accoda a volte il proprio seguito, che il thread, fermo ad
+    ''' aspettare la risposta, non esegue, e la chiamata finisce nel timeout.
+    ''' </summary>
+    Public Shared Function SenzaContestoUI(Of T)(chiamata As Func(Of T)) As T
+        Dim contesto As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+        Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
+        Try
+            Return chiamata()
+        Finally
+            Threading.SynchronizationContext.SetSynchronizationContext(contesto)
+        End Try
+    End Function
+
+#End Region
+
 End Class

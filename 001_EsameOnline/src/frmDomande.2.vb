@@ -3,8 +3,6 @@ Option Compare Text
 Partial Public Class frmDomande
     Inherits Form
 
-    Private idProiezione As Integer
-    Private numDomandaCorrente As Integer
     Private numDomandeTotali As Integer
     Private numRispostePerDomanda As Integer
     Private frmWaitView As frmWait
@@ -18,9 +16,9 @@ Partial Public Class frmDomande
             ' The operation timeout is TimeoutHeartbeat seconds.
             ws.InnerChannel.OperationTimeout = New TimeSpan(0, 0, ModMain.TimeoutHeartbeat)
             Try
-                risultato = ws.GetNumeroDomande(CommonFunction.GetWsToken(), idProiezione, numDomandeTotali)
+                risultato = SenzaContestoUI(Function() ws.GetNumeroDomande(CommonFunction.GetWsToken(), progDomandaFromDB, numDomandeTotali))
                 Dim valore As String = ""
-                risultato = ws.GetValoreImpostazione(Nothing, CommonFunction.GetWsToken(), "", valore)
+                risultato = SenzaContestoUI(Function() ws.GetValoreImpostazione(Nothing, CommonFunction.GetWsToken(), "", valore))
                 If IsNumeric(valore) Then
                     ' A non-numeric setting leaves numRispostePerDomanda at its previous value.
                     numRispostePerDomanda = CInt(valore)
@@ -41,12 +39,9 @@ Partial Public Class frmDomande
                 Else
                     numRighe = 2
                 End If
-                ' CInt rounds the quotient to the nearest even integer. For example, 15 questions
-                ' on 2 rows gives 7.5, which becomes 8. The remainder is 1, so there are 7
-                ' columns, and question 8 is placed after the loop.
-                numColonne = CInt(numDomandeTotali / numRighe)
-                resto = numDomandeTotali Mod numRighe
-                numColonne = numColonne - resto
+                ' Enough columns for every question: 15 questions on 2 rows give 8 columns, 1 to 8
+                ' on the top row and 9 to 15 below; numbers past the total get no button.
+                numColonne = CInt(Math.Ceiling(numDomandeTotali / numRighe))
                 Dim btn As Button
                 Dim sinistra As Integer = 10
                 Dim alto As Integer = 8
@@ -100,8 +95,6 @@ Partial Public Class frmDomande
                     pnlNumDomande.Controls.Add(btn)
                     btn = New Button()
                     If numColonne <= maxColonne Then
-                        ' Adding resto leaves one number out of the second row. For 15 questions
-                        ' this gives 9 to 15, and the skipped 8 becomes the extra top-row button.
                         btn.Name = "" & CStr(i + numColonneVisibili + resto)
                         btn.Text = CStr(i + numColonneVisibili + resto)
                     Else
@@ -120,7 +113,7 @@ Partial Public Class frmDomande
                     btn.TextAlign = ContentAlignment.TopCenter
                     btn.UseVisualStyleBackColor = True
                     AddHandler btn.Click, AddressOf btnNumDomanda_Click
-                    pnlNumDomande.Controls.Add(btn)
+                    If CInt(btn.Text) <= numDomandeTotali Then pnlNumDomande.Controls.Add(btn)
                     If numRighe = 3 Then
                         btn = New Button()
                         If numColonne <= maxColonne Then
@@ -142,7 +135,7 @@ Partial Public Class frmDomande
                         btn.TextAlign = ContentAlignment.TopCenter
                         btn.UseVisualStyleBackColor = True
                         AddHandler btn.Click, AddressOf btnNumDomanda_Click
-                        pnlNumDomande.Controls.Add(btn)
+                        If CInt(btn.Text) <= numDomandeTotali Then pnlNumDomande.Controls.Add(btn)
                     End If
                     ' The column pitch is 40 px for 34 px wide buttons.
                     sinistra = sinistra + 40
@@ -245,11 +238,10 @@ Partial Public Class frmDomande
 
     Private Sub btnNumDomanda_Click(sender As Object, e As EventArgs)
         Try
-            ' The question number is the part of the button name after the first underscore. A
-            ' name without an underscore throws, and the error is only logged.
-            Dim numDomanda As Integer = CInt(TryCast(sender, Button).Name.Split("_"c)(1))
+            ' The question number is the button's text.
+            Dim numDomanda As Integer = CInt(TryCast(sender, Button).Text)
             ' Clicking the question already shown does nothing.
-            If numDomanda = numDomandaCorrente Then
+            If numDomanda = progDomanda_Corrente Then
                 Return
             End If
             ' With unsaved answers, the user must confirm before leaving. Answering No keeps the
@@ -294,7 +286,7 @@ Partial Public Class frmDomande
             Dim fine As DateTime
             Try
                 Dim inizioWs As DateTime = Now
-                risultato = ws.GetRisposteDomande(CommonFunction.GetWsToken(), idProiezione, risposte)
+                risultato = SenzaContestoUI(Function() ws.GetRisposteDomande(CommonFunction.GetWsToken(), progDomandaFromDB, risposte))
                 Dim fineWs As DateTime = Now
                 ' The service call is timed on its own, separately from the whole update logged at
                 ' the end.
@@ -322,12 +314,13 @@ Partial Public Class frmDomande
                     ' States with no matching button, such as numbers outside the visible columns,
                     ' are skipped.
                     If btn IsNot Nothing Then
-                        ' These colours must match those in AggiornaStatoDomanda: green for the
-                        ' first state, yellow for the second, white otherwise.
-                        If valori(i + 2) = "" Then
+                        ' These colours must match those in AggiornaStatoDomanda: the state is the
+                        ' answer's TipoRisposta, green for certain, yellow for to review, white when empty.
+                        Dim certa As Boolean? = If(valori(i + 2) = "", New Boolean?, CBool(valori(i + 2)))
+                        If certa = True Then
                             btn.BackColor = Color.Green
                             btn.ForeColor = Color.White
-                        ElseIf valori(i + 2) = "" Then
+                        ElseIf certa = False Then
                             btn.BackColor = Color.Yellow
                             btn.ForeColor = Color.Black
                         Else
@@ -360,7 +353,7 @@ Partial Public Class frmDomande
             ws.InnerChannel.OperationTimeout = New TimeSpan(0, 0, ModMain.TimeoutHeartbeat)
             risposte = String.Empty
             Try
-                risultato = ws.GetRisposteDomande(CommonFunction.GetWsToken(), idProiezione, risposte)
+                risultato = SenzaContestoUI(Function() ws.GetRisposteDomande(CommonFunction.GetWsToken(), progDomandaFromDB, risposte))
             Catch ex As Exception
                 GestisciErroreWs(ex)
             End Try
@@ -389,13 +382,13 @@ Partial Public Class frmDomande
     Private Sub CaricaDomanda(numDomanda As Integer)
         Try
             ' While a load is running, new requests are ignored instead of being queued.
-            If Not bgwCaricaDomanda.IsBusy Then
+            If Not bgwGetDomanda.IsBusy Then
                 Try
                     ' Audio is stopped before the new question loads. Any failure here goes to the
                     ' outer handler, which re-enables the controls.
-                    wmpAudio.controls.stop()
+                    Player.controls.stop()
                     Dim messaggio As String = ""
-                    ImpostaStatoAudio(messaggio)
+                    GestioneLbl(messaggio)
                 Catch ex As Exception
                     Throw ex
                 End Try
@@ -408,7 +401,7 @@ Partial Public Class frmDomande
                 frmWaitView.lblMessage.Text = ""
                 frmWaitView.Show()
                 frmWaitView.BringToFront()
-                bgwCaricaDomanda.RunWorkerAsync(numDomanda)
+                bgwGetDomanda.RunWorkerAsync(numDomanda)
             End If
         Catch ex As Exception
             ' On failure the controls are re-enabled and any wait form is closed, so the screen
@@ -435,7 +428,7 @@ Partial Public Class frmDomande
             Dim fine As DateTime
             Try
                 Dim inizioWs As DateTime = Now
-                risultato = ws.GetRisposta(CommonFunction.GetWsToken(), idProiezione, numDomanda, idRisposta, corretta)
+                risultato = SenzaContestoUI(Function() ws.GetRisposta(CommonFunction.GetWsToken(), progDomandaFromDB, numDomanda, idRisposta, corretta))
                 Dim fineWs As DateTime = Now
                 CommonFunction.LogToFile_Timing("", inizioWs, fineWs)
             Catch ex As Exception
@@ -484,10 +477,8 @@ Partial Public Class frmDomande
             ' The highlight moves only when the question has a button. Otherwise it stays where it
             ' was.
             If btn IsNot Nothing Then
-                ' The first control with this name must be the selection panel added in
-                ' CreaPulsantiDomande.
-                controlli = pnlNumDomande.Controls.Find("", False)
-                Dim pnlSelezione As Panel = TryCast(controlli(0), Panel)
+                ' The selection panel added in CreaPulsantiDomande is the only panel of the grid.
+                Dim pnlSelezione As Panel = pnlNumDomande.Controls.OfType(Of Panel)().First()
                 pnlSelezione.Visible = True
                 pnlSelezione.Top = btn.Top - 3
                 pnlSelezione.Left = btn.Left - 3

@@ -21,8 +21,6 @@ Partial Public Class frmDomande
 
     Dim progDomandaFromDB As Integer   ' progressivo domanda da DB
     Dim progDomanda_Corrente As Integer  'progressivo della domanda corrente corrispondente alla relativa pagina
-    Dim numdom As Integer
-    Dim frmWaitDomande As frmWait
     Dim FormEsitoShowed As Boolean
     Dim vspChatOrigHeight As Integer
     Dim SpuntaEliminato As Boolean
@@ -207,7 +205,7 @@ Partial Public Class frmDomande
     ''' e.Argument is the question number to open. The result list is read by index in
     ''' RunWorkerCompleted.
     ''' </summary>
-    Private Sub BackgroundWorkerDomande_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub BackgroundWorkerDomande_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles bgwGetDomanda.DoWork
         Try
             Dim da As DateTime = Now
 
@@ -304,7 +302,7 @@ Partial Public Class frmDomande
     ''' If DoWork failed before setting e.Result, the reads below throw. Finally still re-enables
     ''' the panels and closes the wait form.
     ''' </summary>
-    Private Sub BackgroundWorkerDomande_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub BackgroundWorkerDomande_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwGetDomanda.RunWorkerCompleted
         Try
 
 
@@ -383,8 +381,8 @@ Partial Public Class frmDomande
                 If progDomanda_Corrente = OpenForm Then
                     btnDomPrec.Enabled = True
                     btnDomSucc.Enabled = True
-                    ' Next is disabled on the last question (numdom) and Previous on question 1.
-                    If progDomanda_Corrente = numdom Then
+                    ' Next is disabled on the last question and Previous on question 1.
+                    If progDomanda_Corrente = numDomandeTotali Then
                         btnDomSucc.Enabled = False
                     ElseIf progDomanda_Corrente = 1 Then
                         btnDomPrec.Enabled = False
@@ -402,7 +400,7 @@ Partial Public Class frmDomande
             grpDomanda.Enabled = True
             grpButtons.Enabled = True
 
-            frmWaitDomande.Close()
+            frmWaitView.Close()
 
             SpuntaEliminato = False
         End Try
@@ -446,7 +444,7 @@ Partial Public Class frmDomande
         calculatorForm.ShowDialog() '--------------------Calcolatrice: Apro la finestra di dialogo
     End Sub
 
-    Private Sub frmDomande_Load(sender As Object, e As EventArgs)
+    Private Sub frmDomande_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
 
         Panel1.Size = Me.Size

@@ -74,7 +74,7 @@ Partial Public Class frmDomande
 
                 Case "USER_CLICK"
 
-                    rn2KfLg7lu().controls.play()
+                    Player.controls.play()
 
                     'imposto
                     tlsbStop.Enabled = True
@@ -93,7 +93,7 @@ Partial Public Class frmDomande
                     tlsbAcolta.Enabled = False
                     tlsbPausa.BackColor = bQ8RAgN2ZJ
 
-                    rn2KfLg7lu().controls.pause()
+                    Player.controls.pause()
 
                 ' Only the buttons change here; each caller stops the player itself before calling
                 ' this.
@@ -115,7 +115,7 @@ Partial Public Class frmDomande
                     tlsbAvanza.Enabled = False
                     tlsbArretra.Enabled = False
 
-                    rn2KfLg7lu().URL = Nothing
+                    Player.URL = Nothing
 
             End Select
         Catch ex As Exception
@@ -127,7 +127,7 @@ Partial Public Class frmDomande
         Try
 
             Dim _Media As IWMPMedia
-            _Media = rn2KfLg7lu().currentMedia
+            _Media = Player.currentMedia
 
             If _Media IsNot Nothing Then
                 Dim __Secondi As Integer = WxbRuIrwod
@@ -150,8 +150,8 @@ Partial Public Class frmDomande
             Dim pathTEMP As String = pFilename & "_" & tPMRwbUWj2 & "_" & path & ".mp3"
             ' And evaluates both sides; with a Nothing path and a loaded URL, the current file is
             ' replayed instead.
-            If ((path Is Nothing) And (Not rn2KfLg7lu().URL Is Nothing)) Then
-                pathTEMP = rn2KfLg7lu().URL
+            If ((path Is Nothing) And (Not Player.URL Is Nothing)) Then
+                pathTEMP = Player.URL
             End If
             ' A missing file skips every later step, so the buttons and ultimoFileRiprodotto keep
             ' their previous state.
@@ -164,10 +164,10 @@ Partial Public Class frmDomande
 
             ' Records the resolved path, including the replay case.
             ultimoFileRiprodotto = pathTEMP
-            rn2KfLg7lu().URL = pathTEMP
+            Player.URL = pathTEMP
 
             displayMedia()
-            rn2KfLg7lu().controls.play()
+            Player.controls.play()
 
 
             Return True
@@ -187,7 +187,7 @@ Partial Public Class frmDomande
 
         Try
 
-            rn2KfLg7lu().controls.stop()
+            Player.controls.stop()
             GestioneLbl("USER_CLICK_STOP")
 
             ' Blocks the UI thread for half a second, so no clicks are handled meanwhile.
@@ -203,7 +203,7 @@ Partial Public Class frmDomande
 
         Try
             ' Only the paused state resumes; any other state, including stopped, goes to pause.
-            If rn2KfLg7lu().playState = WMPLib.WMPPlayState.wmppsPaused Then
+            If Player.playState = WMPLib.WMPPlayState.wmppsPaused Then
                 GestioneLbl("USER_CLICK")
             Else
                 GestioneLbl("USER_CLICK_PAUSE")
@@ -235,14 +235,14 @@ Partial Public Class frmDomande
             Select Case CType(NewState, WMPLib.WMPPlayState)
                 ' Stopping at the end re-enables Ascolta so the same file can be played again.
                 Case WMPLib.WMPPlayState.wmppsMediaEnded
-                    rn2KfLg7lu().controls.stop()
+                    Player.controls.stop()
                     GestioneLbl("USER_CLICK_STOP")
                 Case WMPLib.WMPPlayState.wmppsReady
                     If K6kROXVESv Then
                         ' A failed automatic play is ignored so the state change does not open a
                         ' message box.
                         Try
-                            rn2KfLg7lu().controls.play()
+                            Player.controls.play()
 
                         Catch ex As Exception
                         End Try
@@ -261,12 +261,12 @@ Partial Public Class frmDomande
             tlsbAcolta.Enabled = False
             ' With autoStart off, assigning a URL does not start playback; CaricaProssimoFile
             ' calls play explicitly.
-            rn2KfLg7lu().settings.autoStart = False
-            rn2KfLg7lu().enableContextMenu = False
+            Player.settings.autoStart = False
+            Player.enableContextMenu = False
 
-            rn2KfLg7lu().controls.stop()
+            Player.controls.stop()
 
-            Dim mytimer As Timer = fVsK4gleDv()
+            Dim mytimer As Timer = Timer1
             ' The timer ticks every 500 ms.
             mytimer.Interval = 500
             mytimer.Start()
@@ -306,13 +306,13 @@ Partial Public Class frmDomande
     Private Sub tlsbArretra_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tlsbArretra.Click
 
         Try
-            With rn2KfLg7lu().controls
+            With Player.controls
                 ' Positions are in seconds, so this steps back 5 seconds.
                 .currentPosition -= 5
             End With
 
             ' Skipping while paused also resumes playback.
-            If rn2KfLg7lu().playState = WMPLib.WMPPlayState.wmppsPaused Then
+            If Player.playState = WMPLib.WMPPlayState.wmppsPaused Then
                 GestioneLbl("USER_CLICK")
 
             End If
@@ -326,12 +326,12 @@ Partial Public Class frmDomande
     Private Sub tlsbAvanza_Click(sender As System.Object, e As System.EventArgs) Handles tlsbAvanza.Click
 
         Try
-            With rn2KfLg7lu().controls
+            With Player.controls
                 ' Steps forward 5 seconds; as with Arretra, a paused player resumes.
                 .currentPosition += 5
             End With
 
-            If rn2KfLg7lu().playState = WMPLib.WMPPlayState.wmppsPaused Then
+            If Player.playState = WMPLib.WMPPlayState.wmppsPaused Then
                 GestioneLbl("USER_CLICK")
 
             End If
@@ -401,7 +401,7 @@ Partial Public Class frmDomande
             fbBRoVxNd2 = enTipoVelocita.MoltoLento
 
             ' Playback is stopped before the folder holding the audio is deleted.
-            rn2KfLg7lu().controls.stop()
+            Player.controls.stop()
             GestioneLbl("USER_CLICK_STOP")
 
             ' The whole folder is removed, so every file is regenerated at the new speed.
@@ -440,7 +440,7 @@ Partial Public Class frmDomande
             MoltoVeloceToolStripMenuItem.Checked = False
 
             fbBRoVxNd2 = enTipoVelocita.Lento
-            rn2KfLg7lu().controls.stop()
+            Player.controls.stop()
             GestioneLbl("USER_CLICK_STOP")
 
             My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
@@ -472,7 +472,7 @@ Partial Public Class frmDomande
             MoltoVeloceToolStripMenuItem.Checked = False
 
             fbBRoVxNd2 = enTipoVelocita.Normale
-            rn2KfLg7lu().controls.stop()
+            Player.controls.stop()
             GestioneLbl("USER_CLICK_STOP")
 
             My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
@@ -503,7 +503,7 @@ Partial Public Class frmDomande
             MoltoVeloceToolStripMenuItem.Checked = False
 
             fbBRoVxNd2 = enTipoVelocita.Veloce
-            rn2KfLg7lu().controls.stop()
+            Player.controls.stop()
             GestioneLbl("USER_CLICK_STOP")
 
             My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
@@ -533,7 +533,7 @@ Partial Public Class frmDomande
             MoltoVeloceToolStripMenuItem.Checked = True
 
             fbBRoVxNd2 = enTipoVelocita.MoltoVeloce
-            rn2KfLg7lu().controls.stop()
+            Player.controls.stop()
             GestioneLbl("USER_CLICK_STOP")
 
             My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)

@@ -44,6 +44,10 @@ Partial Public Class frmDomande
     Private uf8RV5Sp9i As Boolean
     Private JeYRriSPkb As IntPtr
 
+    <DllImport("user32.dll")>
+    Private Shared Function CallNextHookEx(hhk As IntPtr, nCode As Integer, wParam As IntPtr, lParam As IntPtr) As IntPtr
+    End Function
+
     Public ReadOnly Property IsReady As Boolean
         Get
             Return Me.uf8RV5Sp9i
@@ -51,7 +55,7 @@ Partial Public Class frmDomande
     End Property
 
     ''' <summary>
-    ''' Keyboard hook callback. Whatever the key, it always ends by returning DKvITnlVnt called with
+    ''' Keyboard hook callback. Whatever the key, it always ends by returning CallNextHookEx called with
     ''' the stored handle and the unchanged arguments.
     ''' </summary>
     Private Function KeyboardHookProc(ByVal nCode As Integer, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As IntPtr
@@ -60,13 +64,13 @@ Partial Public Class frmDomande
         If nCode >= 0 Then
             ' PtrToStructure copies the native struct at lParam into a managed value; the copy is
             ' only valid for this call.
-            Dim str As RGJnWsVh8n6JX32myr = CType(Marshal.PtrToStructure(lParam, GetType(RGJnWsVh8n6JX32myr)), RGJnWsVh8n6JX32myr)
-            If str.lMZPcMrvo7 <> Keys.RWin AndAlso str.lMZPcMrvo7 <> Keys.LWin AndAlso str.lMZPcMrvo7 <> Keys.Tab AndAlso str.lMZPcMrvo7 <> Keys.Cancel AndAlso str.lMZPcMrvo7 <> Keys.ControlKey Then
+            Dim str As KBDLLHOOKSTRUCT = CType(Marshal.PtrToStructure(lParam, GetType(KBDLLHOOKSTRUCT)), KBDLLHOOKSTRUCT)
+            If str.vkCode <> Keys.RWin AndAlso str.vkCode <> Keys.LWin AndAlso str.vkCode <> Keys.Tab AndAlso str.vkCode <> Keys.Cancel AndAlso str.vkCode <> Keys.ControlKey Then
 
             End If
         End If
         ' JeYRriSPkb must hold the handle in use when this runs. Every path reaches this line,
         ' including negative nCode.
-        Return DKvITnlVnt(Me.JeYRriSPkb, nCode, wParam, lParam)
+        Return CallNextHookEx(Me.JeYRriSPkb, nCode, wParam, lParam)
     End Function
 End Class

@@ -38,7 +38,7 @@ Partial Class frmEsito
         'pboxLogo
         '
         Me.pboxLogo.BackColor = System.Drawing.Color.Transparent
-        Me.pboxLogo.Image = Global.EsameOnline.My.Resources.Resource._Logo
+        Me.pboxLogo.Image = Global.EsameOnline.My.Resources.Logo
         Me.pboxLogo.Location = New System.Drawing.Point(12, 13)
         Me.pboxLogo.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.pboxLogo.Name = "pboxLogo"

@@ -27,10 +27,10 @@ Public Class frmEsito
             Dim ws As New ServiceReference.ProveValutativeWSSoapClient(
                 "ProveValutativeWSSoap", CommonFunction.GetWsAddress(0))
             Dim NumeroDomandeCorrette As Integer
-            Dim Online As Boolean
+            Dim EsameSuperato As Boolean
             Dim RetCode As Integer
             Try
-                RetCode = ws.GetPunteggioCandidato(CommonFunction.GetWsToken(), TokenEsame, NumeroDomandeCorrette, Online)
+                RetCode = SenzaContestoUI(Function() ws.GetPunteggioCandidato(CommonFunction.GetWsToken(), TokenEsame, NumeroDomandeCorrette, EsameSuperato))
             Catch ex As Exception
                 ' Any failure of the call becomes -1, which is then passed to Esito like a service
                 ' code, so the service is asked to describe -1.
@@ -45,6 +45,7 @@ Public Class frmEsito
                 lblstatus.Text += "su quelle che hanno un punteggio maggiore di 0." + vbNewLine
                 lblstatus.Text += "Non è prevista la valanga di risposte pensate o indovinate e non sarà necessario sostenere una " +
                                  "prova d'esame del codice della strada."
+                TextBox1.Text = If(EsameSuperato, "Prova superata", "Prova non superata")
                 ' Clears the selection so none of TextBox1's text shows highlighted.
                 TextBox1.SelectionStart = 0
                 TextBox1.SelectionLength = 0
