@@ -55,7 +55,7 @@ Partial Public Class frmDomande
     ''' service returns 0. Every other outcome sets False and logs the reason, and no exception
     ''' leaves this method.
     ''' </summary>
-    Private Sub BackgroundWorkerSaveWebcamFile_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub BackgroundWorkerSaveWebcamFile_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles bgwSendAudio.DoWork
         Try
 
             Dim wsEP As New ServiceReference.ProveValutativeWSSoapClient("ProveValutativeWSSoap", CommonFunction.GetWsAddress(0))
@@ -165,7 +165,7 @@ Partial Public Class frmDomande
     ''' A Nothing result leaves the exam running. A False result shows the dialog and then always
     ''' ends the process, whichever button was pressed.
     ''' </summary>
-    Private Sub BackgroundWorkerSaveWebcamFile_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub BackgroundWorkerSaveWebcamFile_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwSendAudio.RunWorkerCompleted
         Try
 
 
@@ -454,13 +454,13 @@ Partial Public Class frmDomande
 
         InizializzaPulsantiNavigazione()
 
+        InizializzaVoceECalcolatrice()
+
         ImpostaDomandaCorrente(1)
 
         countdownSeconds()
 
         btnRispCerta.Select()
-
-        InizializzaVoceECalcolatrice()
 
     End Sub
 
@@ -506,8 +506,8 @@ Partial Public Class frmDomande
             voce = VoiceId.Bianca
 
             Dim pitchxStr As String = ""
-            ' The speed setting is applied as the prosody pitch. A value outside these five cases
-            ' leaves pitch as an empty string.
+            ' The speed setting is applied as the prosody rate. A value outside these five cases
+            ' leaves rate as an empty string.
             Select Case TmpEnumVelocita
                 Case enTipoVelocita.MoltoLento
                     pitchxStr = "-20%"
@@ -521,7 +521,7 @@ Partial Public Class frmDomande
                     pitchxStr = "+20%"
             End Select
 
-            Dim pref As String = "<speak> <prosody pitch=""" & pitchxStr & """>"
+            Dim pref As String = "<speak> <prosody rate=""" & pitchxStr & """>"
             Dim suff As String = "</prosody></speak>"
             ' The text is sent as SSML, so characters such as & and < must already be escaped in
             ' textMessage.

@@ -38,21 +38,13 @@ Partial Public Class frmDomande
 
 #Region "Var Private"
 
-    Private tPMRwbUWj2 As Integer
     Private vBfRfw4GiY As frmWait
 
 #End Region
 
 #Region "Var Public"
 
-    Private Dg9RFSgFd6 As String
-    Private cZaRPN1Twk As String
-    Private xwWRHQgBmR As String
-    Private nx3RJfSV4O As String
-    Private ENbRXO4Zg5 As String
-
     Public ultimoFileRiprodotto As String
-    Private fbBRoVxNd2 As enTipoVelocita
 
     Private bQ8RAgN2ZJ As Color
 
@@ -145,9 +137,9 @@ Partial Public Class frmDomande
 
         Try
 
-            ' Builds pFilename_tPMRwbUWj2_path.mp3, for example "C:\q" with 7 and "R2" giving
+            ' Builds pFilename_progDomanda_Corrente_path.mp3, for example "C:\q" with 7 and "R2" giving
             ' "C:\q_7_R2.mp3"; a Nothing path gives "C:\q_7_.mp3".
-            Dim pathTEMP As String = pFilename & "_" & tPMRwbUWj2 & "_" & path & ".mp3"
+            Dim pathTEMP As String = pFilename & "_" & progDomanda_Corrente & "_" & path & ".mp3"
             ' And evaluates both sides; with a Nothing path and a loaded URL, the current file is
             ' replayed instead.
             If ((path Is Nothing) And (Not Player.URL Is Nothing)) Then
@@ -225,7 +217,7 @@ Partial Public Class frmDomande
 
     End Sub
 
-    Private Sub wmpCV_PlayStateChange(ByVal NewState As Integer)
+    Private Sub wmpCV_PlayStateChange(ByVal NewState As Integer) Handles Player.PlayStateChange
         Try
 
             ' A Static local is initialised once, on the first call, so later changes to
@@ -359,18 +351,18 @@ Partial Public Class frmDomande
     End Sub
 
     ''' <summary>
-    ''' Regenerates the question (D) and the four answers with the same tPMRwbUWj2; an error ends
+    ''' Regenerates the question (D) and the four answers of the current question; an error ends
     ''' the run silently, and later files are not produced.
     ''' </summary>
     Public Sub RileggiTesti()
 
         Try
 
-            GenerateVoiceWavFromText(Dg9RFSgFd6, CStr(tPMRwbUWj2), enTipoDomRisp.D.ToString)
-            GenerateVoiceWavFromText(cZaRPN1Twk, CStr(tPMRwbUWj2), enTipoDomRisp.R1.ToString)
-            GenerateVoiceWavFromText(xwWRHQgBmR, CStr(tPMRwbUWj2), enTipoDomRisp.R2.ToString)
-            GenerateVoiceWavFromText(nx3RJfSV4O, CStr(tPMRwbUWj2), enTipoDomRisp.R3.ToString)
-            GenerateVoiceWavFromText(ENbRXO4Zg5, CStr(tPMRwbUWj2), enTipoDomRisp.R4.ToString)
+            GenerateVoiceWavFromText(RisPronunciataDomanda, CStr(progDomanda_Corrente), enTipoDomRisp.D.ToString)
+            GenerateVoiceWavFromText(RisPronunciataR1, CStr(progDomanda_Corrente), enTipoDomRisp.R1.ToString)
+            GenerateVoiceWavFromText(RisPronunciataR2, CStr(progDomanda_Corrente), enTipoDomRisp.R2.ToString)
+            GenerateVoiceWavFromText(RisPronunciataR3, CStr(progDomanda_Corrente), enTipoDomRisp.R3.ToString)
+            GenerateVoiceWavFromText(RisPronunciataR4, CStr(progDomanda_Corrente), enTipoDomRisp.R4.ToString)
 
         Catch ex As Exception
 
@@ -398,7 +390,7 @@ Partial Public Class frmDomande
             MoltoVeloceToolStripMenuItem.Checked = False
 
             ' The speed is stored before RileggiTesti runs.
-            fbBRoVxNd2 = enTipoVelocita.MoltoLento
+            TmpEnumVelocita = enTipoVelocita.MoltoLento
 
             ' Playback is stopped before the folder holding the audio is deleted.
             Player.controls.stop()
@@ -439,7 +431,7 @@ Partial Public Class frmDomande
             VeloceToolStripMenuItem.Checked = False
             MoltoVeloceToolStripMenuItem.Checked = False
 
-            fbBRoVxNd2 = enTipoVelocita.Lento
+            TmpEnumVelocita = enTipoVelocita.Lento
             Player.controls.stop()
             GestioneLbl("USER_CLICK_STOP")
 
@@ -471,7 +463,7 @@ Partial Public Class frmDomande
             VeloceToolStripMenuItem.Checked = False
             MoltoVeloceToolStripMenuItem.Checked = False
 
-            fbBRoVxNd2 = enTipoVelocita.Normale
+            TmpEnumVelocita = enTipoVelocita.Normale
             Player.controls.stop()
             GestioneLbl("USER_CLICK_STOP")
 
@@ -502,7 +494,7 @@ Partial Public Class frmDomande
             VeloceToolStripMenuItem.Checked = True
             MoltoVeloceToolStripMenuItem.Checked = False
 
-            fbBRoVxNd2 = enTipoVelocita.Veloce
+            TmpEnumVelocita = enTipoVelocita.Veloce
             Player.controls.stop()
             GestioneLbl("USER_CLICK_STOP")
 
@@ -532,7 +524,7 @@ Partial Public Class frmDomande
             VeloceToolStripMenuItem.Checked = False
             MoltoVeloceToolStripMenuItem.Checked = True
 
-            fbBRoVxNd2 = enTipoVelocita.MoltoVeloce
+            TmpEnumVelocita = enTipoVelocita.MoltoVeloce
             Player.controls.stop()
             GestioneLbl("USER_CLICK_STOP")
 

@@ -71,10 +71,6 @@ Partial Public Class frmDomande
         End If
     End Sub
 
-    Private Sub InizializzaVoceECalcolatrice()
-        calculatorForm = New frmCalcolatrice()
-    End Sub
-
     ''' <summary>La domanda lasciata: il suo pulsante prende il colore della risposta salvata.</summary>
     Private Sub GestioneNumeroDomanda(numDomanda As Integer)
         If numDomanda > 0 Then AggiornaStatoDomanda(numDomanda)

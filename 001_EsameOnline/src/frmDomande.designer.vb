@@ -109,6 +109,8 @@ Partial Class frmDomande
         Me.btnTerminaProva = New System.Windows.Forms.Button()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.bgwGetDomanda = New System.ComponentModel.BackgroundWorker()
+        Me.bgwSendAudio = New System.ComponentModel.BackgroundWorker()
+        Me.tmrSendAudio = New System.Windows.Forms.Timer(Me.components)
         Me.Panel1.SuspendLayout()
         Me.grpNumDomande.SuspendLayout()
         Me.tsAudio.SuspendLayout()
@@ -353,6 +355,11 @@ Partial Class frmDomande
         Me.btnTerminaProva.Name = "btnTerminaProva"
         Me.btnTerminaProva.Size = New System.Drawing.Size(150, 40)
         Me.btnTerminaProva.Text = "Termina prova"
+        '
+        'tmrSendAudio
+        '
+        Me.tmrSendAudio.Enabled = True
+        Me.tmrSendAudio.Interval = 60000
         '
         'frmDomande
         '

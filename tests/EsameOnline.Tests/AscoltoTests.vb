@@ -1,0 +1,71 @@
+Imports System.Reflection
+Imports System.Threading
+Imports System.Windows.Forms
+
+''' <summary>L'ascolto dei testi della prova (sintesi vocale e lettore) e l'invio dell'audio del candidato.</summary>
+<Collection("Servizio")>
+Public Class AscoltoTests
+    Implements IDisposable
+
+    Private ReadOnly servizio As ServizioFixture
+    Private ReadOnly contesto As SynchronizationContext = SynchronizationContext.Current
+
+    Public Sub New(fixture As ServizioFixture)
+        servizio = fixture
+        ModMain.TokenEsame = "ESAME-0002"
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        SynchronizationContext.SetSynchronizationContext(contesto)
+    End Sub
+
+    Private Shared Sub AttendiFinche(condizione As Func(Of Boolean))
+        Dim limite As Date = Now.AddSeconds(30)
+        Do Until condizione() OrElse Now > limite
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+    End Sub
+
+    <Fact>
+    Public Sub IlPulsanteDellaDomandaNeFaIlFileEAvviaIlLettore()
+        Using f = EsameTests.ApriProva()
+            f.btnAudioDomanda.PerformClick()
+            Assert.Equal(f.pFilename & "_1_D.mp3", f.ultimoFileRiprodotto)
+            Assert.True(New FileInfo(f.ultimoFileRiprodotto).Length > 0)
+            Assert.True(f.tlsbStop.Enabled AndAlso Not f.tlsbAcolta.Enabled)
+            ' A fine lettura la barra torna ad Ascolta.
+            AttendiFinche(Function() f.tlsbAcolta.Enabled)
+            Assert.False(f.tlsbStop.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UnaVelocitaNuovaRifaIFileAQuellaVelocita()
+        Using f = EsameTests.ApriProva()
+            Dim domanda As String = f.pFilename & "_1_D.mp3"
+            Dim normale As Long = New FileInfo(domanda).Length
+            f.btnAudioDomanda.PerformClick()
+            f.MoltoVeloceToolStripMenuItem.PerformClick()
+            Assert.InRange(New FileInfo(domanda).Length, 1, normale * 9 \ 10)
+            Assert.True(File.Exists(f.pFilename & "_1_R4.mp3"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LaRegistrazioneDelCandidatoArrivaAlServizio()
+        Dim ricevuti As String = Path.Combine(servizio.Cartella, "ricevuti")
+        Dim prima As String() = {}
+        Using f = EsameTests.ApriProva()
+            AttendiFinche(Function() Not f.bgwSendAudio.IsBusy)
+            If Directory.Exists(ricevuti) Then prima = Directory.GetFiles(ricevuti)
+            Thread.Sleep(300)
+            GetType(frmDomande).GetMethod("tmrSendAudio_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, EventArgs.Empty})
+            AttendiFinche(Function() Not f.bgwSendAudio.IsBusy)
+        End Using
+        Dim audio As Byte() = File.ReadAllBytes(Directory.GetFiles(ricevuti, "audio_ESAME-0002_*.mp3").Except(prima).Single())
+        Assert.True(audio(0) = &HFF OrElse Text.Encoding.ASCII.GetString(audio, 0, 3) = "ID3")
+        Assert.False(File.Exists(AudioFile))
+    End Sub
+
+End Class
