@@ -9,7 +9,7 @@ Partial Public Class frmDomande
     Private Sub InizializzaVoceECalcolatrice()
         calculatorForm = New frmCalcolatrice()
         TmpEnumVelocita = enTipoVelocita.Normale
-        _AudioTestiPath = Path.Combine(Application.StartupPath, "AudioTesti")
+        If _AudioTestiPath Is Nothing Then _AudioTestiPath = Path.Combine(Application.StartupPath, "AudioTesti")
         If Directory.Exists(_AudioTestiPath) Then Directory.Delete(_AudioTestiPath, True)
         pFilename = Path.Combine(_AudioTestiPath, "Domanda")
         awsAccessKey = getConfigAttrib("PollyAccessKey", "")

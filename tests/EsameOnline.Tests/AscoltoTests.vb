@@ -13,6 +13,8 @@ Public Class AscoltoTests
     Public Sub New(fixture As ServizioFixture)
         servizio = fixture
         ModMain.TokenEsame = "ESAME-0002"
+        _AudioPath = Path.Combine(servizio.Cartella, "AudioApp")
+        _AudioTestiPath = Path.Combine(servizio.Cartella, "AudioTesti")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

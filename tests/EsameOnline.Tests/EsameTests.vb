@@ -16,6 +16,8 @@ Public Class EsameTests
         File.Delete(Path.Combine(servizio.Cartella, "risposte.txt"))
         ProveValutativeWS.ProveValutativeWS.Terminati.Clear()
         ModMain.TokenEsame = "ESAME-0002"
+        _AudioPath = Path.Combine(servizio.Cartella, "AudioApp")
+        _AudioTestiPath = Path.Combine(servizio.Cartella, "AudioTesti")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
