@@ -21,8 +21,6 @@ Partial Public Class frmDomande
 
     Dim progDomandaFromDB As Integer   ' progressivo domanda da DB
     Dim progDomanda_Corrente As Integer  'progressivo della domanda corrente corrispondente alla relativa pagina
-    Dim numdom As Integer
-    Dim frmWaitDomande As frmWait
     Dim FormEsitoShowed As Boolean
     Dim vspChatOrigHeight As Integer
     Dim SpuntaEliminato As Boolean
@@ -57,7 +55,7 @@ Partial Public Class frmDomande
     ''' service returns 0. Every other outcome sets False and logs the reason, and no exception
     ''' leaves this method.
     ''' </summary>
-    Private Sub BackgroundWorkerSaveWebcamFile_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub BackgroundWorkerSaveWebcamFile_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles bgwSendAudio.DoWork
         Try
 
             Dim wsEP As New ServiceReference.ProveValutativeWSSoapClient("ProveValutativeWSSoap", CommonFunction.GetWsAddress(0))
@@ -167,7 +165,7 @@ Partial Public Class frmDomande
     ''' A Nothing result leaves the exam running. A False result shows the dialog and then always
     ''' ends the process, whichever button was pressed.
     ''' </summary>
-    Private Sub BackgroundWorkerSaveWebcamFile_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub BackgroundWorkerSaveWebcamFile_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwSendAudio.RunWorkerCompleted
         Try
 
 
@@ -207,7 +205,7 @@ Partial Public Class frmDomande
     ''' e.Argument is the question number to open. The result list is read by index in
     ''' RunWorkerCompleted.
     ''' </summary>
-    Private Sub BackgroundWorkerDomande_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub BackgroundWorkerDomande_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles bgwGetDomanda.DoWork
         Try
             Dim da As DateTime = Now
 
@@ -304,7 +302,7 @@ Partial Public Class frmDomande
     ''' If DoWork failed before setting e.Result, the reads below throw. Finally still re-enables
     ''' the panels and closes the wait form.
     ''' </summary>
-    Private Sub BackgroundWorkerDomande_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub BackgroundWorkerDomande_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwGetDomanda.RunWorkerCompleted
         Try
 
 
@@ -383,8 +381,8 @@ Partial Public Class frmDomande
                 If progDomanda_Corrente = OpenForm Then
                     btnDomPrec.Enabled = True
                     btnDomSucc.Enabled = True
-                    ' Next is disabled on the last question (numdom) and Previous on question 1.
-                    If progDomanda_Corrente = numdom Then
+                    ' Next is disabled on the last question and Previous on question 1.
+                    If progDomanda_Corrente = numDomandeTotali Then
                         btnDomSucc.Enabled = False
                     ElseIf progDomanda_Corrente = 1 Then
                         btnDomPrec.Enabled = False
@@ -402,7 +400,7 @@ Partial Public Class frmDomande
             grpDomanda.Enabled = True
             grpButtons.Enabled = True
 
-            frmWaitDomande.Close()
+            frmWaitView.Close()
 
             SpuntaEliminato = False
         End Try
@@ -446,7 +444,7 @@ Partial Public Class frmDomande
         calculatorForm.ShowDialog() '--------------------Calcolatrice: Apro la finestra di dialogo
     End Sub
 
-    Private Sub frmDomande_Load(sender As Object, e As EventArgs)
+    Private Sub frmDomande_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
 
         Panel1.Size = Me.Size
@@ -456,13 +454,13 @@ Partial Public Class frmDomande
 
         InizializzaPulsantiNavigazione()
 
+        InizializzaVoceECalcolatrice()
+
         ImpostaDomandaCorrente(1)
 
         countdownSeconds()
 
         btnRispCerta.Select()
-
-        InizializzaVoceECalcolatrice()
 
     End Sub
 
@@ -508,8 +506,8 @@ Partial Public Class frmDomande
             voce = VoiceId.Bianca
 
             Dim pitchxStr As String = ""
-            ' The speed setting is applied as the prosody pitch. A value outside these five cases
-            ' leaves pitch as an empty string.
+            ' The speed setting is applied as the prosody rate. A value outside these five cases
+            ' leaves rate as an empty string.
             Select Case TmpEnumVelocita
                 Case enTipoVelocita.MoltoLento
                     pitchxStr = "-20%"
@@ -523,7 +521,7 @@ Partial Public Class frmDomande
                     pitchxStr = "+20%"
             End Select
 
-            Dim pref As String = "<speak> <prosody pitch=""" & pitchxStr & """>"
+            Dim pref As String = "<speak> <prosody rate=""" & pitchxStr & """>"
             Dim suff As String = "</prosody></speak>"
             ' The text is sent as SSML, so characters such as & and < must already be escaped in
             ' textMessage.

@@ -38,21 +38,13 @@ Partial Public Class frmDomande
 
 #Region "Var Private"
 
-    Private tPMRwbUWj2 As Integer
     Private vBfRfw4GiY As frmWait
 
 #End Region
 
 #Region "Var Public"
 
-    Private Dg9RFSgFd6 As String
-    Private cZaRPN1Twk As String
-    Private xwWRHQgBmR As String
-    Private nx3RJfSV4O As String
-    Private ENbRXO4Zg5 As String
-
     Public ultimoFileRiprodotto As String
-    Private fbBRoVxNd2 As enTipoVelocita
 
     Private bQ8RAgN2ZJ As Color
 
@@ -74,7 +66,7 @@ Partial Public Class frmDomande
 
                 Case "USER_CLICK"
 
-                    rn2KfLg7lu().controls.play()
+                    Player.controls.play()
 
                     'imposto
                     tlsbStop.Enabled = True
@@ -93,7 +85,7 @@ Partial Public Class frmDomande
                     tlsbAcolta.Enabled = False
                     tlsbPausa.BackColor = bQ8RAgN2ZJ
 
-                    rn2KfLg7lu().controls.pause()
+                    Player.controls.pause()
 
                 ' Only the buttons change here; each caller stops the player itself before calling
                 ' this.
@@ -115,7 +107,7 @@ Partial Public Class frmDomande
                     tlsbAvanza.Enabled = False
                     tlsbArretra.Enabled = False
 
-                    rn2KfLg7lu().URL = Nothing
+                    Player.URL = Nothing
 
             End Select
         Catch ex As Exception
@@ -127,7 +119,7 @@ Partial Public Class frmDomande
         Try
 
             Dim _Media As IWMPMedia
-            _Media = rn2KfLg7lu().currentMedia
+            _Media = Player.currentMedia
 
             If _Media IsNot Nothing Then
                 Dim __Secondi As Integer = WxbRuIrwod
@@ -145,13 +137,13 @@ Partial Public Class frmDomande
 
         Try
 
-            ' Builds pFilename_tPMRwbUWj2_path.mp3, for example "C:\q" with 7 and "R2" giving
+            ' Builds pFilename_progDomanda_Corrente_path.mp3, for example "C:\q" with 7 and "R2" giving
             ' "C:\q_7_R2.mp3"; a Nothing path gives "C:\q_7_.mp3".
-            Dim pathTEMP As String = pFilename & "_" & tPMRwbUWj2 & "_" & path & ".mp3"
+            Dim pathTEMP As String = pFilename & "_" & progDomanda_Corrente & "_" & path & ".mp3"
             ' And evaluates both sides; with a Nothing path and a loaded URL, the current file is
             ' replayed instead.
-            If ((path Is Nothing) And (Not rn2KfLg7lu().URL Is Nothing)) Then
-                pathTEMP = rn2KfLg7lu().URL
+            If ((path Is Nothing) And (Not Player.URL Is Nothing)) Then
+                pathTEMP = Player.URL
             End If
             ' A missing file skips every later step, so the buttons and ultimoFileRiprodotto keep
             ' their previous state.
@@ -164,10 +156,10 @@ Partial Public Class frmDomande
 
             ' Records the resolved path, including the replay case.
             ultimoFileRiprodotto = pathTEMP
-            rn2KfLg7lu().URL = pathTEMP
+            Player.URL = pathTEMP
 
             displayMedia()
-            rn2KfLg7lu().controls.play()
+            Player.controls.play()
 
 
             Return True
@@ -187,7 +179,7 @@ Partial Public Class frmDomande
 
         Try
 
-            rn2KfLg7lu().controls.stop()
+            Player.controls.stop()
             GestioneLbl("USER_CLICK_STOP")
 
             ' Blocks the UI thread for half a second, so no clicks are handled meanwhile.
@@ -203,7 +195,7 @@ Partial Public Class frmDomande
 
         Try
             ' Only the paused state resumes; any other state, including stopped, goes to pause.
-            If rn2KfLg7lu().playState = WMPLib.WMPPlayState.wmppsPaused Then
+            If Player.playState = WMPLib.WMPPlayState.wmppsPaused Then
                 GestioneLbl("USER_CLICK")
             Else
                 GestioneLbl("USER_CLICK_PAUSE")
@@ -225,7 +217,7 @@ Partial Public Class frmDomande
 
     End Sub
 
-    Private Sub wmpCV_PlayStateChange(ByVal NewState As Integer)
+    Private Sub wmpCV_PlayStateChange(ByVal NewState As Integer) Handles Player.PlayStateChange
         Try
 
             ' A Static local is initialised once, on the first call, so later changes to
@@ -235,14 +227,14 @@ Partial Public Class frmDomande
             Select Case CType(NewState, WMPLib.WMPPlayState)
                 ' Stopping at the end re-enables Ascolta so the same file can be played again.
                 Case WMPLib.WMPPlayState.wmppsMediaEnded
-                    rn2KfLg7lu().controls.stop()
+                    Player.controls.stop()
                     GestioneLbl("USER_CLICK_STOP")
                 Case WMPLib.WMPPlayState.wmppsReady
                     If K6kROXVESv Then
                         ' A failed automatic play is ignored so the state change does not open a
                         ' message box.
                         Try
-                            rn2KfLg7lu().controls.play()
+                            Player.controls.play()
 
                         Catch ex As Exception
                         End Try
@@ -261,12 +253,12 @@ Partial Public Class frmDomande
             tlsbAcolta.Enabled = False
             ' With autoStart off, assigning a URL does not start playback; CaricaProssimoFile
             ' calls play explicitly.
-            rn2KfLg7lu().settings.autoStart = False
-            rn2KfLg7lu().enableContextMenu = False
+            Player.settings.autoStart = False
+            Player.enableContextMenu = False
 
-            rn2KfLg7lu().controls.stop()
+            Player.controls.stop()
 
-            Dim mytimer As Timer = fVsK4gleDv()
+            Dim mytimer As Timer = Timer1
             ' The timer ticks every 500 ms.
             mytimer.Interval = 500
             mytimer.Start()
@@ -306,13 +298,13 @@ Partial Public Class frmDomande
     Private Sub tlsbArretra_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tlsbArretra.Click
 
         Try
-            With rn2KfLg7lu().controls
+            With Player.controls
                 ' Positions are in seconds, so this steps back 5 seconds.
                 .currentPosition -= 5
             End With
 
             ' Skipping while paused also resumes playback.
-            If rn2KfLg7lu().playState = WMPLib.WMPPlayState.wmppsPaused Then
+            If Player.playState = WMPLib.WMPPlayState.wmppsPaused Then
                 GestioneLbl("USER_CLICK")
 
             End If
@@ -326,12 +318,12 @@ Partial Public Class frmDomande
     Private Sub tlsbAvanza_Click(sender As System.Object, e As System.EventArgs) Handles tlsbAvanza.Click
 
         Try
-            With rn2KfLg7lu().controls
+            With Player.controls
                 ' Steps forward 5 seconds; as with Arretra, a paused player resumes.
                 .currentPosition += 5
             End With
 
-            If rn2KfLg7lu().playState = WMPLib.WMPPlayState.wmppsPaused Then
+            If Player.playState = WMPLib.WMPPlayState.wmppsPaused Then
                 GestioneLbl("USER_CLICK")
 
             End If
@@ -359,18 +351,18 @@ Partial Public Class frmDomande
     End Sub
 
     ''' <summary>
-    ''' Regenerates the question (D) and the four answers with the same tPMRwbUWj2; an error ends
+    ''' Regenerates the question (D) and the four answers of the current question; an error ends
     ''' the run silently, and later files are not produced.
     ''' </summary>
     Public Sub RileggiTesti()
 
         Try
 
-            GenerateVoiceWavFromText(Dg9RFSgFd6, CStr(tPMRwbUWj2), enTipoDomRisp.D.ToString)
-            GenerateVoiceWavFromText(cZaRPN1Twk, CStr(tPMRwbUWj2), enTipoDomRisp.R1.ToString)
-            GenerateVoiceWavFromText(xwWRHQgBmR, CStr(tPMRwbUWj2), enTipoDomRisp.R2.ToString)
-            GenerateVoiceWavFromText(nx3RJfSV4O, CStr(tPMRwbUWj2), enTipoDomRisp.R3.ToString)
-            GenerateVoiceWavFromText(ENbRXO4Zg5, CStr(tPMRwbUWj2), enTipoDomRisp.R4.ToString)
+            GenerateVoiceWavFromText(RisPronunciataDomanda, CStr(progDomanda_Corrente), enTipoDomRisp.D.ToString)
+            GenerateVoiceWavFromText(RisPronunciataR1, CStr(progDomanda_Corrente), enTipoDomRisp.R1.ToString)
+            GenerateVoiceWavFromText(RisPronunciataR2, CStr(progDomanda_Corrente), enTipoDomRisp.R2.ToString)
+            GenerateVoiceWavFromText(RisPronunciataR3, CStr(progDomanda_Corrente), enTipoDomRisp.R3.ToString)
+            GenerateVoiceWavFromText(RisPronunciataR4, CStr(progDomanda_Corrente), enTipoDomRisp.R4.ToString)
 
         Catch ex As Exception
 
@@ -398,10 +390,10 @@ Partial Public Class frmDomande
             MoltoVeloceToolStripMenuItem.Checked = False
 
             ' The speed is stored before RileggiTesti runs.
-            fbBRoVxNd2 = enTipoVelocita.MoltoLento
+            TmpEnumVelocita = enTipoVelocita.MoltoLento
 
             ' Playback is stopped before the folder holding the audio is deleted.
-            rn2KfLg7lu().controls.stop()
+            Player.controls.stop()
             GestioneLbl("USER_CLICK_STOP")
 
             ' The whole folder is removed, so every file is regenerated at the new speed.
@@ -439,8 +431,8 @@ Partial Public Class frmDomande
             VeloceToolStripMenuItem.Checked = False
             MoltoVeloceToolStripMenuItem.Checked = False
 
-            fbBRoVxNd2 = enTipoVelocita.Lento
-            rn2KfLg7lu().controls.stop()
+            TmpEnumVelocita = enTipoVelocita.Lento
+            Player.controls.stop()
             GestioneLbl("USER_CLICK_STOP")
 
             My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
@@ -471,8 +463,8 @@ Partial Public Class frmDomande
             VeloceToolStripMenuItem.Checked = False
             MoltoVeloceToolStripMenuItem.Checked = False
 
-            fbBRoVxNd2 = enTipoVelocita.Normale
-            rn2KfLg7lu().controls.stop()
+            TmpEnumVelocita = enTipoVelocita.Normale
+            Player.controls.stop()
             GestioneLbl("USER_CLICK_STOP")
 
             My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
@@ -502,8 +494,8 @@ Partial Public Class frmDomande
             VeloceToolStripMenuItem.Checked = True
             MoltoVeloceToolStripMenuItem.Checked = False
 
-            fbBRoVxNd2 = enTipoVelocita.Veloce
-            rn2KfLg7lu().controls.stop()
+            TmpEnumVelocita = enTipoVelocita.Veloce
+            Player.controls.stop()
             GestioneLbl("USER_CLICK_STOP")
 
             My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
@@ -532,8 +524,8 @@ Partial Public Class frmDomande
             VeloceToolStripMenuItem.Checked = False
             MoltoVeloceToolStripMenuItem.Checked = True
 
-            fbBRoVxNd2 = enTipoVelocita.MoltoVeloce
-            rn2KfLg7lu().controls.stop()
+            TmpEnumVelocita = enTipoVelocita.MoltoVeloce
+            Player.controls.stop()
             GestioneLbl("USER_CLICK_STOP")
 
             My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
