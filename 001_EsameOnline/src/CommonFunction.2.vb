@@ -61,7 +61,7 @@ Partial Public Class CommonFunction
 
     ''' <summary>
     ''' Returns a label for a recognised virtual machine vendor, or "" when none matches or WMI
-    ''' raises a ManagementException. Other exceptions reach the caller.
+    ''' fails.
     ''' </summary>
     <Runtime.CompilerServices.MethodImpl(Runtime.CompilerServices.MethodImplOptions.NoInlining)> Public Shared Function isRunOnVirtualMachine() As String
         Dim ret As String = ""
@@ -83,7 +83,7 @@ Partial Public Class CommonFunction
                 End Using
             End Using
             Return ret
-        Catch ex As ManagementException
+        Catch ex As Exception
             Return ""
         End Try
     End Function

@@ -26,6 +26,7 @@ Partial Public Class CommonFunction
         msg = ""
         Try
 
+            If dtSWNonConsentiti Is Nothing Then dtSWNonConsentiti = GetSoftwareNonConsentiti()
             If dtSWNonConsentiti Is Nothing Then
                 LogToFile("dtSWNonConsentiti is Nothing")
             End If
@@ -70,7 +71,7 @@ Partial Public Class CommonFunction
                     mprocess = Nothing
                     'prima cerca per classname
                     If row("NomeClasse").ToString <> "" Then
-                        mprocess = myprocesses.FirstOrDefault(Function(p) p.MainWindowTitle.ToString.ToLower = row("NomeClasse").ToString.ToLower)
+                        mprocess = myprocesses.FirstOrDefault(Function(p) p.ProcessName.ToLower = row("NomeClasse").ToString.ToLower)
                     End If
                     'se non trovato, cerca per windowtitle
                     If mprocess Is Nothing Then

@@ -112,4 +112,13 @@ Partial Public Class CommonFunction
 
 #End Region
 
+#Region "ATTESA AVVIO PROVA"
+
+    ''' <summary>Manda al servizio il log del client (SendLogClient), a nome del token d'esame.</summary>
+    Public Shared Sub SendLogFileToServer(token As String)
+        SendLogClient(token)
+    End Sub
+
+#End Region
+
 End Class

@@ -192,7 +192,7 @@ Partial Class frmAttesaAvvioProva
         Me.pboxLogo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.pboxLogo.BackColor = System.Drawing.Color.Transparent
-        Me.pboxLogo.Image = Global.EsameOnline.My.Resources.Resources.Logo_ALREREN
+        Me.pboxLogo.Image = Global.EsameOnline.My.Resources.Resources.Logo
         Me.pboxLogo.Location = New System.Drawing.Point(9, 1)
         Me.pboxLogo.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.pboxLogo.Name = "pboxLogo"

@@ -78,7 +78,7 @@ Public Class frmAttesaAvvioProva
 
             Dim Messaggio As String = ""
 
-            Dim IdMessage As Integer = 0
+            Dim IdMessage As String = ""
 
             Dim Res As Integer
             Dim t As DateTime
@@ -226,7 +226,7 @@ Public Class frmAttesaAvvioProva
                         ' form.
                         If dlg.ShowDialog = Windows.Forms.DialogResult.OK Then
                             Me.Close()
-                            Exit While
+                            Exit Sub
                         End If
 
                         PrimoGiro = False

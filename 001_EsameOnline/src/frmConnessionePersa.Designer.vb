@@ -130,7 +130,7 @@ Partial Class frmConnessionePersa
         '
         'pboxLogo
         '
-        Me.pboxLogo.Image = Global.EsameOnline.My.Resources.Resources.LogoImage
+        Me.pboxLogo.Image = Global.EsameOnline.My.Resources.Resources.Logo
         Me.pboxLogo.Location = New System.Drawing.Point(12, 4)
         Me.pboxLogo.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.pboxLogo.Name = "pboxLogo"

@@ -42,7 +42,7 @@ Public Class frmConnessionePersa
             Dim _Result As Integer = -1
             Dim _ErrMsg As String = Nothing
             Dim _msg As String = ""
-            Dim intHeartBeat As Integer = 0
+            Dim intHeartBeat As String = ""
             Dim _UrlOggetto As Object = Nothing
             Dim _InAttesa As Boolean
 

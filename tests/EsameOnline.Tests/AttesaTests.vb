@@ -1,0 +1,123 @@
+Imports System.Windows.Forms
+
+<Collection("Servizio")>
+Public Class AttesaTests
+    Implements IDisposable
+
+    Private ReadOnly fixture As ServizioFixture
+    Private ReadOnly dati As String
+
+    Public Sub New(servizio As ServizioFixture)
+        fixture = servizio
+        dati = servizio.Cartella
+        ModMain.TokenEsame = "ESAME-0001"
+        ' Sotto Mono una chiamata sincrona al servizio da un thread con il contesto di Windows Forms si blocca
+        ' ogni tanto fino al timeout (la risposta viene accodata a quel thread, che sta aspettando).
+        WindowsFormsSynchronizationContext.AutoInstall = False
+        Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        WindowsFormsSynchronizationContext.AutoInstall = True
+    End Sub
+
+    ''' <summary>L'ora di inizio della sessione nei dati del servizio.</summary>
+    Private Sub Inizio(ora As Date)
+        Dim f As String = Path.Combine(dati, "impostazioni.txt")
+        File.WriteAllLines(f, File.ReadAllLines(f).Where(Function(r) Not r.StartsWith("OraInizioMissione|")).Concat({"OraInizioMissione|" & Format(ora, "yyyy-MM-dd HH:mm:ss")}))
+    End Sub
+
+    ''' <summary>Fa girare i messaggi delle finestre (e i loro timer) finché la condizione vale, al più 20 s.</summary>
+    Private Shared Function Attendi(condizione As Func(Of Boolean)) As Boolean
+        Dim fine As Date = Now.AddSeconds(20)
+        While Not condizione() AndAlso Now < fine
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Return condizione()
+    End Function
+
+    ''' <summary>Ferma il servizio del fixture (False) o lo riavvia sulla stessa porta e sugli stessi dati (True).</summary>
+    Private Sub Servizio(acceso As Boolean)
+        Dim host = GetType(ServizioFixture).GetField("host", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        If acceso Then
+            host.SetValue(fixture, ProveValutativeWS.Programma.Avvia(New Uri(GetWsAddress(0)).Port, dati))
+        Else
+            CType(host.GetValue(fixture), ServiceModel.ServiceHost).Close()
+        End If
+    End Sub
+
+    <Fact>
+    Public Sub AttesaMostraIlTempoMancanteEAllOraDiInizioApreLaProva()
+        Dim ora As Date = Now.AddMinutes(10)
+        Inizio(ora)
+        Dim f As New frmAttesaAvvioProva("Mario Rossi")
+        f.Show()
+        Assert.Equal(Format(ora, "yyyy-MM-dd HH:mm:ss"), f.txtOraInizioProva.Text)
+        Assert.True(File.Exists(Path.Combine(dati, "ricevuti", "log_ESAME-0001.log")))
+        Assert.True(Attendi(Function() f.txtTempoMancante.Text.StartsWith("9min")))
+
+        Inizio(Now.AddSeconds(-1))
+        Assert.True(Attendi(Function() f.IsDisposed))
+        Dim prova As Form = Application.OpenForms.OfType(Of frmDomande).Single()
+        prova.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ProgrammaInElencoInEsecuzioneTrovatoQuelliFuoriElencoNo()
+        Dim elenco As String = Path.Combine(dati, "software_non_consentiti.txt")
+        Dim originale As String = File.ReadAllText(elenco)
+        Dim p As Process = Process.Start("/bin/sleep", "30")
+        Dim msg As String = ""
+        Try
+            ModMain.dtSWNonConsentiti = Nothing
+            Assert.False(VerificaElementiDisturbo(msg))
+
+            File.AppendAllText(elenco, "sleep|Sleep" & vbLf)
+            ModMain.dtSWNonConsentiti = Nothing
+            Assert.True(VerificaElementiDisturbo(msg))
+            Assert.Equal("Sleep", msg)
+        Finally
+            p.Kill()
+            File.WriteAllText(elenco, originale)
+            ModMain.dtSWNonConsentiti = Nothing
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SenzaServizioConnessionePersaRiconnettiTornaAllAttesa()
+        Inizio(Now.AddMinutes(10))
+        Dim f As New frmAttesaAvvioProva("Mario Rossi")
+        Dim persa As frmConnessionePersa = Nothing
+        Dim primoTentativoFallito, riconnesso As Boolean
+        ' Dentro la finestra modale: riconnette senza servizio, poi con il servizio tornato.
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.OfType(Of frmConnessionePersa).FirstOrDefault()
+                               If d Is Nothing OrElse Not d.Visible Then Return
+                               t.Stop()
+                               persa = d
+                               d.btnRiConnetti.PerformClick()
+                               primoTentativoFallito = d.txtRiconnessioneKO.Visible
+                               Servizio(True)
+                               d.btnRiConnetti.PerformClick()
+                               riconnesso = d.DialogResult = DialogResult.OK
+                               If Not riconnesso Then d.DialogResult = DialogResult.Abort
+                           End Sub
+        Try
+            Servizio(False)
+            t.Start()
+            f.Show()
+            Assert.True(Attendi(Function() persa IsNot Nothing AndAlso Not persa.Visible))
+            Assert.True(primoTentativoFallito)
+            Assert.True(riconnesso)
+            f.txtTempoMancante.Clear()
+            Assert.True(Attendi(Function() f.txtTempoMancante.Text.StartsWith("9min")))
+        Finally
+            If persa Is Nothing Then Servizio(True)
+            t.Dispose()
+            f.Close()
+        End Try
+    End Sub
+
+End Class
