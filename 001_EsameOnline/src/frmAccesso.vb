@@ -50,6 +50,37 @@ Public Class frmAccesso
         txtPassword.Enabled = False
         txtToken.Enabled = False
         btnAccedi.Enabled = False
+        ' 3. accettazione: la foto col telefono (QR) o con la webcam del PC, poi la sala d'attesa
+        Dim nominativo As String = ""
+        If ExternalWebcamEnabled Then
+            Dim attesa As New frmAttesaAccettazione(encUsername, encPassword, TokenEsame)
+            If attesa.ShowDialog() <> DialogResult.OK Then Return
+            nominativo = attesa.NominativoCandidato
+        Else
+            Dim esito As Integer
+            Do
+                If New frmFoto().ShowDialog() <> DialogResult.OK Then Return
+                esito = LoginAccettazioneFoto(nominativo)
+                If esito <> 0 Then MsgBox(GetDescrizioneErrore(esito), MsgBoxStyle.Exclamation, Me.Text)
+            Loop Until esito = 0
+        End If
+        Dim sala As New frmAttesaAvvioProva(nominativo)
+        sala.Show()
+        Me.Close()
     End Sub
+
+    ''' <summary>
+    ''' Manda al servizio la foto scattata in frmFoto (AccFotoCandidato) con le credenziali dell'accesso: 0 se il
+    ''' candidato è accettato (e nominativo è il suo nome), altrimenti il codice d'errore.
+    ''' </summary>
+    Friend Shared Function LoginAccettazioneFoto(ByRef nominativo As String) As Integer
+        Try
+            Dim ws As New ServiceReference.ProveValutativeWSSoapClient("ProveValutativeWSSoap", GetWsAddress(0))
+            Return ws.LoginAccettazione(GetWsToken(), encUsername, encPassword, AccFotoCandidato, TokenEsame, nominativo)
+        Catch ex As Exception
+            LogToFile(ex.Message & vbCrLf & ex.StackTrace)
+            Return -1
+        End Try
+    End Function
 
 End Class

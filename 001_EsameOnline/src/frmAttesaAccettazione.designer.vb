@@ -217,7 +217,8 @@ Partial Class frmAttesaAccettazione
         'frmAttesaAccettazione
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 16.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        ' Il nome del carattere è un testo nascosto (t): senza scala la finestra resta come disegnata.
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(1008, 674)
         Me.ControlBox = False

@@ -35,6 +35,11 @@ Public Class frmAttesaAccettazione
         End Get
     End Property
 
+    ''' <summary>
+    ''' Il nominativo che il servizio restituisce all'accettazione riuscita (per la sala d'attesa).
+    ''' </summary>
+    Public ReadOnly Property NominativoCandidato As String
+
     Public Sub New(ByVal username As String, ByVal password As String, ByVal token As String)
         InitializeComponent()
         _idTest = Nothing
@@ -244,8 +249,12 @@ Public Class frmAttesaAccettazione
                     Dim valore As String = ""
                     Dim chiamataWS = ws.LoginAccettazioneExternal(GetWsToken, _username, _password, Me.fotoExt_IMG, _token, valore)
                     If chiamataWS = ServiceReference.ResponseCode.ok Then
+                        _NominativoCandidato = valore
                         Me.DialogResult = Windows.Forms.DialogResult.OK
                         Me.Close()
+                    Else
+                        ' Rifiutato: si torna ad attendere la foto, così il candidato può riprovare.
+                        tmrAttesaAccettazioneExternal.Start()
                     End If
                 Else
                     Dim ws As New ServiceReference.ProveValutativeWSSoapClient("ProveValutativeWSSoap", GetWsAddress(0))

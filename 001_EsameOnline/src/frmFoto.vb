@@ -21,7 +21,7 @@ Public Class frmFoto
 
             tNow = Now
 
-            Dim CameraName As String = getConfigAttrib("Webcam_Prima_Scelta", "")
+            Dim CameraName As String = getConfigAttrib("WindowsVideoDeviceName", "")
             Dim myTmpCmb As New ComboBox
             LoadCboWebcam_AF(myTmpCmb)
 
@@ -36,7 +36,7 @@ Public Class frmFoto
                         CameraSelect_AF(myTmpCmb)
                         ' The name is stored again using the listed item's own text, keeping the
                         ' configured value in the device's spelling.
-                        setConfigAttrib("Webcam_Prima_Scelta", myTmpCmb.SelectedItem.ToString)
+                        setConfigAttrib("WindowsVideoDeviceName", myTmpCmb.SelectedItem.ToString)
                         CamBoxWasFound = True
                         Exit For
                     End If
@@ -52,7 +52,7 @@ Public Class frmFoto
                 ' Without a configured camera, the window continues only with exactly one webcam;
                 ' none or several both end in the error path.
                 If myTmpCmb.Items.Count = 1 Then
-                    CameraSelect_AF(myTmpCmb.Items(0))
+                    CameraSelect_AF(myTmpCmb)
                     StartWebCam_AF(VideoSourcePlayer1)
 
                 Else
