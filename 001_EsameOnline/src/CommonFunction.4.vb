@@ -387,7 +387,7 @@ Partial Public Class CommonFunction
     ''' </summary>
     Public Shared Function getMacAddress() As String
         Dim macAddress As String = ""
-
+        Try
         Dim mc As ManagementClass = New ManagementClass("Win32_NetworkAdapterConfiguration")
         Dim moc As ManagementObjectCollection = mc.GetInstances()
 
@@ -400,7 +400,10 @@ Partial Public Class CommonFunction
             End If
             mo.Dispose()
         Next
-
+        Catch ex As Exception
+            ' Senza WMI (Mono): l'indirizzo della prima scheda di rete attiva che non sia di loopback.
+            macAddress = Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces().Where(Function(n) n.OperationalStatus = Net.NetworkInformation.OperationalStatus.Up AndAlso n.NetworkInterfaceType <> Net.NetworkInformation.NetworkInterfaceType.Loopback).Select(Function(n) n.GetPhysicalAddress().ToString()).FirstOrDefault()
+        End Try
         Return macAddress
     End Function
 

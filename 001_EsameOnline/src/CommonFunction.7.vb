@@ -112,4 +112,51 @@ Partial Public Class CommonFunction
 
 #End Region
 
+#Region "TEST DI CONNESSIONE"
+
+    ''' <summary>I testi dei messaggi del test di connessione.</summary>
+    Public Class Messaggio
+        Public Const Tag2 As String = "Microfono non rilevato: collegarlo e selezionarlo nella configurazione dei dispositivi, poi ripetere il test."
+        Public Const Tag5 As String = "Test di connessione"
+        Public Const Tag6 As String = " - "
+        Public Const Tag10 As String = "Codice fiscale"
+        Public Const Tag34 As String = "Attenzione"
+        Public Const Tag109 As String = "Inserire il nome utente (codice fiscale)."
+        Public Const Tag110 As String = "Test in esecuzione, vuoi annullare ?"
+        Public Const Tag111 As String = "Test di connessione non superato o annullato"
+        Public Const Tag112 As String = "Avvia il test"
+        Public Const Tag113 As String = "Annulla"
+        Public Const Tag131 As String = "Il codice fiscale inserito non è valido."
+    End Class
+
+    Public Const EsitoTestOk As String = "OTTIMO"
+    Public Const EsitoTestMid As String = "SUFFICIENTE"
+    Public Const EsitoTestFail As String = "INSUFFICIENTE"
+    Public Const TestSuccess As String = "Test superato"
+    Public Const TestNotUsed As String = "Non eseguito"
+    Public Const LabelVelRes As String = "{0} KB/s"
+    Public Const NumberFormatVel As String = "0.00"
+
+    ''' <summary>L'hash (MD5, esadecimale) di un contenuto, come quello del client pubblicato dal servizio.</summary>
+    Public Shared Function Hash(dati As Byte()) As String
+        Return Crypto.ComputeHash(dati, Crypto.HashMethod.MD5)
+    End Function
+
+    ''' <summary>L'indirizzo della guida in linea ai test (impostazione "IndirizzoIstruzioni").</summary>
+    Public Shared Function getIstruzioniAddess() As String
+        Return getConfigAttrib("IndirizzoIstruzioni", "")
+    End Function
+
+    ''' <summary>Vero se il servizio riconosce il token d'esame (ne dà il numero di questionario).</summary>
+    Public Shared Function VerificaTokenEsame(token As String) As Boolean
+        Try
+            Return New ServiceReference.ProveValutativeWSSoapClient("ProveValutativeWSSoap", GetWsAddress(0)).GetNumeroQuestionario(GetWsToken(), token, 0) >= 0
+        Catch ex As Exception
+            LogToFile(ex)
+            Return False
+        End Try
+    End Function
+
+#End Region
+
 End Class

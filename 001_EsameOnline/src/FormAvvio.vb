@@ -22,7 +22,9 @@ Public Class FormAvvio
 
     Private Sub FormAvvio_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
-            Dim f As New frmAccesso
+            ' "heartbeat <token>" apre la diagnostica del battito (TestHeartBeat) invece dell'accesso.
+            Dim args() As String = Environment.GetCommandLineArgs()
+            Dim f As Form = If(args.Length > 2 AndAlso args(1) = "heartbeat", CType(New TestHeartBeat(args(2)), Form), New frmAccesso)
             f.Show()
             Me.Close()
         Catch ex As Exception

@@ -12,7 +12,7 @@ Partial Public Class TestConnection
 
 #Region "Thread Background Operativo"
 
-    Private Sub DoInfoImagesAsync(ByVal sender As Object, ByVal e As DoWorkEventArgs)
+    Private Sub DoInfoImagesAsync(ByVal sender As Object, ByVal e As DoWorkEventArgs) Handles bgwTest.DoWork
 
         Dim wsResult As Integer
         Dim wsResultString As String = ""
@@ -72,28 +72,27 @@ Partial Public Class TestConnection
         ' *****************************************************
         ' ****** Verifica modalita di installazione
         ' *****************************************************
-        Dim objService As ServiceReference.ProveValutativeWSSoapClient = New ServiceReference.ProveValutativeWSSoapClient("ProveValutativeWSSoap", ServiceUrl)
+        Try
+        Dim objService As ServiceReference.ProveValutativeWSSoapClient = New ServiceReference.ProveValutativeWSSoapClient("ProveValutativeWSSoap", _wsAddress)
         objService.InnerChannel.OperationTimeout = New TimeSpan(0, 0, 30)         ' 30sec
         ' This call runs under a fixed 30 s timeout because the heartbeat setting is not known
         ' yet.
         wsResult = objService.GetValoreImpostazione(Nothing, CommonFunction.GetWsToken(), "TIMEOUT_HEARTBEAT", wsResultString)
         ' A non-numeric setting keeps the current TimeoutHeartbeat.
         If IsNumeric(wsResultString) Then TimeoutHeartbeat = CType(wsResultString, Integer)
+        ' Il test col telefono (webcam esterna) si fa se il servizio lo chiede.
+        If objService.GetValoreImpostazione(Nothing, CommonFunction.GetWsToken(), "WEBCAM_ESTERNA", wsResultString) = 0 Then ExternalWebcamEnabled = (wsResultString = "1")
         ' The timeout is twice the heartbeat in seconds, e.g. 30 gives 60 s.
         objService.InnerChannel.OperationTimeout = New TimeSpan(0, 0, TimeoutHeartbeat * 2)    '60 sec
         Try
             serverTime = objService.GetServerTime(Nothing)
         Catch ex As Exception
-            LogToFile("Impossibile raggiungere il server: " + ServiceUrl)
+            LogToFile("Impossibile raggiungere il server: " + _wsAddress)
             LogToFile(ex.Message & " - " & ex.StackTrace)
             MsgBox("Impossibile raggiungere il server. Verificare la connessione internet e riprovare più tardi.", vbInformation, "Attenzione")
-            ' This exit is outside the main Try, so the Finally does not run. e.Result stays at
-            ' its default True instead of the result list.
             Exit Sub
         End Try
 
-
-        Try
 
             ' *****************************************************
             ' confronto versione
@@ -165,10 +164,9 @@ Partial Public Class TestConnection
                 File.WriteAllBytes(Path.Combine(Application.StartupPath, My.Resources.lbl_sdl_mb), bytesDownload)
                 'dato il tempo di riposta che ne deriva si accettata tempo "minimum", int. a 1 sec
                 DownloadTime = myStopWatch.ElapsedMilliseconds
-                ' Elapsed.Seconds is the whole-seconds component, raised to 1 when below a second.
-                ' For example, 512000 bytes in 2.5 s gives 512000 / 2 = 256000 B/s, which is 250
-                ' KB/s after the division below, rating 2.
-                BytesPerSec = bytesDownload.Length / IIf(myStopWatch.Elapsed.Seconds < 1, 1, myStopWatch.Elapsed.Seconds)
+                ' The elapsed time is raised to 1 s when below a second. For example, 512000 bytes
+                ' in 2.5 s gives 204800 B/s, which is 200 KB/s after the division below, rating 2.
+                BytesPerSec = bytesDownload.Length / IIf(myStopWatch.Elapsed.TotalSeconds < 1, 1, myStopWatch.Elapsed.TotalSeconds)
                 'in Kbytes
                 BytesPerSec = BytesPerSec / 1024
             Catch ex As Exception
@@ -214,7 +212,7 @@ Partial Public Class TestConnection
                 wsResult = objService.TestUpload(login_id, hash_sessione, macAddress, bytesUpload)
                 myStopWatch.Stop()
                 UploadTime = myStopWatch.ElapsedMilliseconds
-                BytesPerSec = bytesUpload.Length / IIf(myStopWatch.Elapsed.Seconds < 1, 1, myStopWatch.Elapsed.Seconds)
+                BytesPerSec = bytesUpload.Length / IIf(myStopWatch.Elapsed.TotalSeconds < 1, 1, myStopWatch.Elapsed.TotalSeconds)
                 'in Kbytes
                 BytesPerSec = BytesPerSec / 1024
             Catch ex As Exception
@@ -254,7 +252,7 @@ Partial Public Class TestConnection
             Try
 
                 test_time = Now
-                WebCamSel = getConfigAttrib("WebCamSelected", "")
+                WebCamSel = getConfigAttrib("WindowsVideoDeviceName", "")
                 ' Used only as an item list for LoadCboWebcam_AF and CameraSelect_AF; it is never
                 ' added to the form.
                 Dim cboS As New ComboBox
@@ -267,7 +265,7 @@ Partial Public Class TestConnection
                         If cboS.Items(j).ToString() = WebCamSel Then
                             cboS.SelectedItem = cboS.Items(j)
                             CameraSelect_AF(cboS)
-                            setConfigAttrib("WebCamSelected", cboS.SelectedItem.ToString())
+                            setConfigAttrib("WindowsVideoDeviceName", cboS.SelectedItem.ToString())
                             bIsWebCamSelected = True
                             Exit For
                         End If
@@ -348,7 +346,7 @@ Partial Public Class TestConnection
                 delays(i) = myStopWatch.ElapsedMilliseconds
                 ' !!! Update the UI to report progress. 
                 Dim progressInfo As List(Of Object) = New List(Of Object)
-                progressInfo.Add("Ping connessione Server")
+                progressInfo.Add("BARRACALLWS")
 
                 ' !!! Aggiornamento barra percentuale
                 GetWorker().ReportProgress(
@@ -421,7 +419,7 @@ Partial Public Class TestConnection
                 e.Cancel = True
                 Exit Sub
             End If
-            Dim AudioSelected As String = getConfigAttrib("AudioDeviceSelected", "")
+            Dim AudioSelected As String = getConfigAttrib("WindowsAudioDeviceId", "")
             LogToFile("Dispositivo audio selezionato: " & AudioSelected)
 
             Try
@@ -512,7 +510,7 @@ Partial Public Class TestConnection
                     End If
 
                     Dim progressInfo As List(Of Object) = New List(Of Object)
-                    progressInfo.Add("Invio fotografie al Server")
+                    progressInfo.Add("BARRAFOTO")
                     progressInfo.Add(ImgFullVideoFrame)
                     '
                     GetWorker().ReportProgress(
@@ -585,7 +583,7 @@ Partial Public Class TestConnection
             ' A fixed 10 s countdown, reporting 10 down to 1 once per second.
             For ns = 10 To 1 Step -1
                 Dim progressInfo As List(Of Object) = New List(Of Object)
-                progressInfo.Add("Simulazione attesa caricamento immagini")
+                progressInfo.Add("COUNTDOWN")
                 ' !!! Aggiornamento barra percentuale in immagini info
                 GetWorker().ReportProgress(
                                 ns,

@@ -14,7 +14,7 @@ Partial Public Class TestConnection
     ''' the webcam, and UserState then carries the result level. Other values are progress, tagged
     ''' by the first item of a UserState list.
     ''' </summary>
-    Private Sub Worker_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs)
+    Private Sub Worker_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bgwTest.ProgressChanged
         ' Any exception in here is swallowed, so a malformed report is simply dropped.
         Try
             Dim ProgresVal As Integer
@@ -27,6 +27,7 @@ Partial Public Class TestConnection
                 Case -999
 
                 Case 0 'inizializzo barre
+                    pnlExtWebcam.Visible = ModMain.ExternalWebcamEnabled
                     pbarUpload.Style = ProgressBarStyle.Continuous
                     pbarDownload.Style = ProgressBarStyle.Marquee
                 Case -1 'download finito
@@ -177,9 +178,9 @@ Partial Public Class TestConnection
                                 pBarFoto.Value = e.ProgressPercentage 'setto progress bar di progresso
                                 lblTimeFoto.Text = pBarFoto.Value & " di " & pBarFoto.Maximum
                                 ' For photo reports the progress value is the photo index, so a
-                                ' value of 3 targets pBoxFoto3. A missing box leaves mControl
-                                ' Nothing and the report is lost in the Catch.
-                                Dim mControl As PictureBox = CType(TableLayoutPanel1.Controls("pBoxFoto" & pBarFoto.Value), PictureBox)
+                                ' value of 3 targets pbox3. A missing box (the tenth photo) leaves
+                                ' mControl Nothing and the report is lost in the Catch.
+                                Dim mControl As PictureBox = CType(TableLayoutPanel1.Controls("pbox" & pBarFoto.Value), PictureBox)
                                 Application.DoEvents()
 
                                 ' The second list item holds the encoded image bytes. Nothing
@@ -252,10 +253,10 @@ Partial Public Class TestConnection
 
             Dim mControl As PictureBox
 
-            ' Clears pBoxFoto1 to pBoxFoto9, the range the photo reports fill. Missing boxes are
+            ' Clears pbox1 to pbox9, the range the photo reports fill. Missing boxes are
             ' skipped.
             For iCounter As Integer = 1 To 9
-                mControl = TableLayoutPanel1.Controls("pBoxFoto" & iCounter)
+                mControl = TableLayoutPanel1.Controls("pbox" & iCounter)
                 If mControl IsNot Nothing Then
                     mControl.Image = Nothing
                 End If

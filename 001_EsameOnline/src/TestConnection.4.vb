@@ -14,7 +14,7 @@ Partial Public Class TestConnection
     Dim strWebPassword As String
     Dim strTokenIstanza As String
     Dim risultato As Boolean
-    Private Sub TestConnection_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub TestConnection_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles bgwTest.RunWorkerCompleted
         ' Cleared first so that a cancellation or an exception leaves the verdict negative.
         risultato = False
         Dim ExameId As Integer
@@ -30,16 +30,16 @@ Partial Public Class TestConnection
                 Exit Sub
             End If
             Dim testSpeed_Result As List(Of Object)
-            ' The result list order is: exam id, upload, download, minimum ping, maximum ping,
-            ' video quality.
+            ' The result list order is: test id, download, upload, stability, video quality,
+            ' audio.
             testSpeed_Result = e.Result
             ExameId = testSpeed_Result(0)
 
-            Dim testBandaUp As Integer = testSpeed_Result(1)
-            Dim testBandaDown As Integer = testSpeed_Result(2)
-            Dim testPingMin As Integer = testSpeed_Result(3)
-            Dim testPingMax As Integer = testSpeed_Result(4)
-            Dim testQualityVideo As Integer = testSpeed_Result(5)
+            Dim testBandaDown As Integer = testSpeed_Result(1)
+            Dim testBandaUp As Integer = testSpeed_Result(2)
+            Dim testStabilita As Integer = testSpeed_Result(3)
+            Dim testQualityVideo As Integer = testSpeed_Result(4)
+            Dim testAudio As Integer = testSpeed_Result(5)
             Dim testQualitàVideoFotoExterna As Integer = 0
 
             Dim returnCode As Integer
@@ -142,7 +142,7 @@ Partial Public Class TestConnection
             pnlTestGenerale.BringToFront()
             ' Every metric must be at least 2 to pass. The score of 4 used when the external
             ' webcam is disabled always passes this check.
-            If testBandaUp <= 1 Or testBandaDown <= 1 Or testPingMin <= 1 Or testPingMax <= 1 Or testQualityVideo <= 1 Or testQualitàVideoFotoExterna <= 1 Then
+            If testBandaUp <= 1 Or testBandaDown <= 1 Or testStabilita <= 1 Or testQualityVideo <= 1 Or testAudio <= 1 Or testQualitàVideoFotoExterna <= 1 Then
                 CommonFunction.LogToFile("Verifica dei parametri di Test Speed non validi")
                 risultato = False
             Else
@@ -211,6 +211,7 @@ Partial Public Class TestConnection
                     buttons.Width = Me.Width
                     Me.lblEsito.Text = CommonFunction.DescrEsito(risultato)
                     Me.lblEsito.ForeColor = Color.Green
+                    _isTestConnectionFinished = True
                     If inAccettazione Then
                         ' When opened during acceptance, the form closes on success, but the
                         ' verdict dialog below is still shown.
@@ -254,7 +255,11 @@ Partial Public Class TestConnection
             End If
 
             ' The log file is always attached to the exam, whatever the outcome.
-            Dim retCode1 As Integer = wsTestSpeedX.InvioAllegatoTestConnessione(ExameId, 0, 3, CommonFunction.GetLogFile(False))
+            Try
+                Dim retCode1 As Integer = wsTestSpeedX.InvioAllegatoTestConnessione(ExameId, 0, 3, CommonFunction.GetLogFile(False))
+            Catch ex As Exception
+                CommonFunction.LogToFile(ex.Message)
+            End Try
         End Try
     End Sub
 

@@ -15,6 +15,12 @@ Partial Public Class TestConnection
     Private _token As String
     Private _wsAddress As String
     Dim _wsListaFormati As List(Of Integer) = Nothing
+    ' Stato condiviso con il worker: credenziali (cifrate) per il servizio, esito del collegamento,
+    ' ultima foto e livelli del microfono raccolti durante la registrazione.
+    Private login_id, hash_sessione As String
+    Private ConnStatus, SetImpostazioneAudio As Boolean
+    Private ImgFullVideoFrame As Byte()
+    Private myAudioLevels As List(Of Integer)
 
 #Region "Audio"
     WithEvents Mic As Mic
@@ -33,6 +39,11 @@ Partial Public Class TestConnection
         _userName = UserName.Trim
         _password = Password.Trim
         _token = Token.Trim
+        strWebUsername = _userName
+        strWebPassword = _password
+        strTokenIstanza = _token
+        login_id = Encrypt(_userName)
+        hash_sessione = Encrypt(_password)
         lblTestAudio.Text = MessaggioTestAudio()
         lblTestAudioBottom.Text = MessaggioTestAudioBottom()
         If ModMain.ExternalWebcamEnabled Then
@@ -44,11 +55,11 @@ Partial Public Class TestConnection
     End Sub
 
     Private Sub TestConnection_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        If BackgroundWorker1.IsBusy Then
+        If bgwTest.IsBusy Then
             ' A running test can only be stopped after confirmation; answering No cancels the
             ' close and the test keeps running.
             If MsgBox(Messaggio.Tag110, MsgBoxStyle.Information + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then 'Test in esecuzione, vuoi annullare ?
-                BackgroundWorker1.CancelAsync()
+                bgwTest.CancelAsync()
                 ' Clearing the flag makes a cancelled run report Cancel below even if it had been
                 ' set earlier.
                 _isTestConnectionFinished = False
@@ -120,13 +131,13 @@ Partial Public Class TestConnection
 #Region "DeviceCheck"
         Try
             Mic = New Mic()
-            Dim micID = getConfigAttrib("IdMIC", "")
+            Dim micID = getConfigAttrib("WindowsAudioDeviceId", "")
             Dim micOk As String = ""
             ' If the configured ID is not among the listed devices, micOk stays empty.
-            For i As Integer = 0 To Mic.AudioAPI.listMIC.Count - 1
-                If Mic.AudioAPI.listMIC(i).ID = micID Then
+            For i As Integer = 0 To Mic.AudioAPI.myDeviceCollection.Count - 1
+                If Mic.AudioAPI.myDeviceCollection(i).ID = micID Then
                     'trovato mic, quindi aggiorno il configfile
-                    micOk = Mic.AudioAPI.listMIC(i).ID
+                    micOk = Mic.AudioAPI.myDeviceCollection(i).ID
                 End If
             Next
 
@@ -148,10 +159,20 @@ Partial Public Class TestConnection
 
 #End Region
 
-        BackgroundWorker1.RunWorkerAsync()
+        bgwTest.RunWorkerAsync()
 
     End Sub
 
+
+    ''' <summary>Mostra il livello del microfono (0-100) e, durante la registrazione del test, lo raccoglie.</summary>
+    Private Sub AggiornaLivelloMicrofono(livello As Integer)
+        vpbMicVolume.Value = livello
+        If SetImpostazioneAudio AndAlso myAudioLevels IsNot Nothing Then myAudioLevels.Add(livello)
+    End Sub
+
+    Private Function GetWorker() As BackgroundWorker
+        Return bgwTest
+    End Function
 
     Private Sub Mic_InMasterPeakValueChanged(value As Single)
         Try

@@ -50,6 +50,10 @@ Public Class frmAccesso
         txtPassword.Enabled = False
         txtToken.Enabled = False
         btnAccedi.Enabled = False
+        ' 2. Test di connessione: si prosegue solo se è idoneo.
+        Using test As New TestConnection(txtUsername.Text.Trim, txtPassword.Text, txtToken.Text.Trim) With {.inAccettazione = True}
+            If test.ShowDialog() <> DialogResult.OK Then Exit Sub
+        End Using
     End Sub
 
 End Class

@@ -52,6 +52,8 @@ Public Class frmAttesaAccettazione
         _password = password
         _token = token
         _idTest = idTest
+        ' Il codice QR (200 x 200) intero nel riquadro, che è più basso.
+        picQRCodeCredenziali.SizeMode = PictureBoxSizeMode.Zoom
     End Sub
 
 #End Region

@@ -104,15 +104,15 @@ Public Class frmMsgDialog
 #End Region
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.mRc = True
+        Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Me.Close()
     End Sub
 
     Private Sub btnAnnulla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnulla.Click
-        Me.DialogResult = Windows.Forms.DialogResult.Cancel
         Me.mRc = True
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
 
         Me.Close()
     End Sub
@@ -153,8 +153,8 @@ Public Class frmMsgDialog
         Try
             ' Disabled first so the timer fires only once.
             tmrClose.Enabled = False
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.mRc = True
+            Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         Catch ex As Exception
         End Try

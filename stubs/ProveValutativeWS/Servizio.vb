@@ -45,6 +45,8 @@ Partial Public Class ProveValutativeWS
     Public Function GetValoreImpostazioneWS(wsToken As String, NomeChiave As String, ByRef ValoreChiave As String) As Integer Implements IProveValutativeWS.GetValoreImpostazioneWS
         If Not TokenValido(wsToken) Then Return TokenServizioErrato
         ValoreChiave = Dati.Impostazione(NomeChiave)
+        ' La versione pubblicata del client è l'hash del file che l'impostazione indica.
+        If NomeChiave = "HASHDOWNLOADCLIENT" AndAlso ValoreChiave IsNot Nothing Then ValoreChiave = CommonFunction.Hash(File.ReadAllBytes(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, ValoreChiave)))
         Return If(ValoreChiave Is Nothing, ErroreGenerico, 0)
     End Function
 
