@@ -637,7 +637,8 @@ Partial Public Class TestConnection
                 Dim ImgFileWave As Byte() = Nothing
                 Dim AudioWave As List(Of Single) = Nothing
                 If System.IO.File.Exists(Replace(audioFileName, ".wav", ".mp3")) Then
-                    CommonFunction.CompressToMp3(Replace(audioFileName, ".wav", ".mp3"), Replace(audioFileName, ".wav", ".aac"))
+                    ' LAME riconosce il formato d'ingresso dal nome: la registrazione gli va data come .wav.
+                    CommonFunction.CompressToMp3(audioFileName, Replace(audioFileName, ".wav", ".aac"))
                     If System.IO.File.Exists(Replace(audioFileName, ".wav", ".aac")) Then
                         ImgFile = File.ReadAllBytes(Replace(audioFileName, ".wav", ".aac"))
                         Dim flenVoce As Long = FileLen(Replace(audioFileName, ".wav", ".aac"))

@@ -152,7 +152,7 @@ Partial Public Class TestConnection
                 Dim wsResponse As String = ""
                 Dim retCode As Integer = 0
                 Try
-                    retCode = wsTestSpeedX.VerificaCredenziali(CommonFunction.GetWsToken(), encUsername, encPassword, ModMain.TokenEsame, wsResponse)
+                    retCode = wsTestSpeedX.VerificaCredenziali(CommonFunction.GetWsToken(), strEncUser, strEncPwd, ModMain.TokenEsame, wsResponse)
                     ' All of these codes count as valid credentials. Only 0 marks acceptance as
                     ' started.
                     If retCode = 0 Then
