@@ -54,6 +54,10 @@ Public Class frmAccesso
         Using config As New frmConfig
             config.ShowDialog(Me)
         End Using
+        ' 2. Test di connessione: si prosegue solo se è idoneo.
+        Using test As New TestConnection(txtUsername.Text.Trim, txtPassword.Text, txtToken.Text.Trim) With {.inAccettazione = True}
+            If test.ShowDialog() <> DialogResult.OK Then Exit Sub
+        End Using
         ' 3. accettazione: la foto col telefono (QR) o con la webcam del PC, poi la sala d'attesa
         Dim nominativo As String = ""
         If ExternalWebcamEnabled Then
