@@ -32,6 +32,14 @@ Partial Public Class CommonFunction
             End If
 
             Dim myprocesses As Process() = Process.GetProcesses()
+            ' Un processo che termina durante il controllo non ha più un nome da leggere: resta fuori dall'elenco.
+            myprocesses = myprocesses.Where(Function(p)
+                                                Try
+                                                    Return p.ProcessName IsNot Nothing
+                                                Catch
+                                                    Return False
+                                                End Try
+                                            End Function).ToArray()
 
             ' The sorted list is not assigned back, so myprocesses keeps the order returned by
             ' Process.GetProcesses.
