@@ -166,7 +166,7 @@ Partial Public Class CommonFunction
 
     ''' <summary>La cartella delle registrazioni audio (impostazione "CartellaAudio", relativa alla cartella del programma), creata se manca.</summary>
     Private Shared Function CartellaAudio() As String
-        Return Directory.CreateDirectory(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, getConfigAttrib("CartellaAudio", "Audio"))).FullName
+        Return Directory.CreateDirectory(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, getConfigAttrib("CartellaAudio", "AudioApp"))).FullName
     End Function
 
 #End Region

@@ -22,8 +22,6 @@ Partial Public Class frmDomande
         _flagAudioAvailable = TestoPronunciatoCheck
         ImpostaVisibilitaAudio()
         InizializzaPlayer()
-        If _AudioPath Is Nothing Then _AudioPath = Path.Combine(Application.StartupPath, "AudioApp")
-        If _LameEncoderFileName Is Nothing Then _LameEncoderFileName = getConfigAttrib("LamePath", "lame")
         Directory.CreateDirectory(_AudioPath)
         tmrSendAudio_Tick(Nothing, EventArgs.Empty)
     End Sub

@@ -27,11 +27,7 @@ Public Class Dati
 
     Public Shared Function Decifra(testo As String) As String
         Try
-            SyncLock GetType(Crypto)
-                Crypto.Content = testo
-                Crypto.DecryptString()
-                Return Crypto.Content
-            End SyncLock
+            Return CommonFunction.Decrypt(testo)
         Catch ex As Exception
             Return ""
         End Try
