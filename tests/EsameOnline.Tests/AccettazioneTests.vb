@@ -10,15 +10,6 @@ Public Class AccettazioneTests
         Me.servizio = servizio
     End Sub
 
-    ''' <summary>Lascia girare gli eventi delle finestre finché la condizione vale, al più per i secondi dati.</summary>
-    Private Shared Function Attendi(condizione As Func(Of Boolean), Optional secondi As Integer = 10) As Boolean
-        Dim fine As Date = Now.AddSeconds(secondi)
-        Do Until condizione() OrElse Now > fine
-            Application.DoEvents()
-            Threading.Thread.Sleep(50)
-        Loop
-        Return condizione()
-    End Function
 
     <Fact>
     Public Sub FotoDellaWebcamMandataEIlCandidatoAccettato()
@@ -26,7 +17,7 @@ Public Class AccettazioneTests
         Assert.Equal(1, CheckAccettazione("VRDLGU85T10F205N", "Segreta22", "ESAME-0002"))
         Using f As New frmFoto
             f.Show()
-            Assert.True(Attendi(Function() f.VideoSourcePlayer1.GetCurrentVideoFrame() IsNot Nothing))
+            Assert.True(Attendi(Function() f.VideoSourcePlayer1.GetCurrentVideoFrame() IsNot Nothing, 10))
             f.btnScattaFoto.PerformClick()
             Assert.Equal(DialogResult.OK, f.DialogResult)
         End Using
@@ -56,7 +47,7 @@ Public Class AccettazioneTests
             f.Show()
             Assert.False(Attendi(Function() f.picFotoExt.Image IsNot Nothing, 2))
             FotoTelefono("ESAME-0001", Now)
-            Assert.True(Attendi(Function() f.picFotoExt.Image IsNot Nothing))
+            Assert.True(Attendi(Function() f.picFotoExt.Image IsNot Nothing, 10))
             f.btnOK.PerformClick()
             Assert.Equal(DialogResult.OK, f.DialogResult)
             Assert.Equal("Mario Rossi", f.NominativoCandidato)
@@ -68,7 +59,7 @@ Public Class AccettazioneTests
         FotoTelefono("ESAME-0001", Now.AddMinutes(1))
         Using f As New frmAttesaAccettazione(Encrypt("RSSMRA80A01H501U"), Encrypt("sbagliata"), "ESAME-0001")
             f.Show()
-            Assert.True(Attendi(Function() f.picFotoExt.Image IsNot Nothing))
+            Assert.True(Attendi(Function() f.picFotoExt.Image IsNot Nothing, 10))
             f.btnOK.PerformClick()
             Assert.NotEqual(DialogResult.OK, f.DialogResult)
             Assert.Null(f.NominativoCandidato)

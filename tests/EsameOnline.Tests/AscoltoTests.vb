@@ -21,14 +21,6 @@ Public Class AscoltoTests
         SynchronizationContext.SetSynchronizationContext(contesto)
     End Sub
 
-    Private Shared Sub AttendiFinche(condizione As Func(Of Boolean))
-        Dim limite As Date = Now.AddSeconds(30)
-        Do Until condizione() OrElse Now > limite
-            Application.DoEvents()
-            Thread.Sleep(10)
-        Loop
-    End Sub
-
     <Fact>
     Public Sub IlPulsanteDellaDomandaNeFaIlFileEAvviaIlLettore()
         Using f = EsameTests.ApriProva()
@@ -37,7 +29,7 @@ Public Class AscoltoTests
             Assert.True(New FileInfo(f.ultimoFileRiprodotto).Length > 0)
             Assert.True(f.tlsbStop.Enabled AndAlso Not f.tlsbAcolta.Enabled)
             ' A fine lettura la barra torna ad Ascolta.
-            AttendiFinche(Function() f.tlsbAcolta.Enabled)
+            Attendi(Function() f.tlsbAcolta.Enabled, 30)
             Assert.False(f.tlsbStop.Enabled)
         End Using
     End Sub
@@ -59,11 +51,11 @@ Public Class AscoltoTests
         Dim ricevuti As String = Path.Combine(servizio.Cartella, "ricevuti")
         Dim prima As String() = {}
         Using f = EsameTests.ApriProva()
-            AttendiFinche(Function() Not f.bgwSendAudio.IsBusy)
+            Attendi(Function() Not f.bgwSendAudio.IsBusy, 30)
             If Directory.Exists(ricevuti) Then prima = Directory.GetFiles(ricevuti)
             Thread.Sleep(300)
             GetType(frmDomande).GetMethod("tmrSendAudio_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, EventArgs.Empty})
-            AttendiFinche(Function() Not f.bgwSendAudio.IsBusy)
+            Attendi(Function() Not f.bgwSendAudio.IsBusy, 30)
         End Using
         Dim audio As Byte() = File.ReadAllBytes(Directory.GetFiles(ricevuti, "audio_ESAME-0002_*.mp3").Except(prima).Single())
         Assert.True(audio(0) = &HFF OrElse Text.Encoding.ASCII.GetString(audio, 0, 3) = "ID3")

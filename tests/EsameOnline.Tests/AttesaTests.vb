@@ -18,15 +18,6 @@ Public Class AttesaTests
         File.WriteAllLines(f, File.ReadAllLines(f).Where(Function(r) Not r.StartsWith("OraInizioMissione|")).Concat({"OraInizioMissione|" & Format(ora, "yyyy-MM-dd HH:mm:ss")}))
     End Sub
 
-    ''' <summary>Fa girare i messaggi delle finestre (e i loro timer) finché la condizione vale, al più 20 s.</summary>
-    Private Shared Function Attendi(condizione As Func(Of Boolean)) As Boolean
-        Dim fine As Date = Now.AddSeconds(20)
-        While Not condizione() AndAlso Now < fine
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-        Return condizione()
-    End Function
 
     ''' <summary>Ferma il servizio del fixture (False) o lo riavvia sulla stessa porta e sugli stessi dati (True).</summary>
     Private Sub Servizio(acceso As Boolean)

@@ -11,16 +11,10 @@ Public Class ConnessioneTests
 
     Private ReadOnly servizio As ServizioFixture
 
-    Private Shared Function Crea(nome As String, programma As String, argomenti As String) As String
-        Dim file As String = Path.Combine(Path.GetTempPath(), nome)
-        Process.Start(New ProcessStartInfo(programma, String.Format(argomenti, file)) With {.UseShellExecute = False}).WaitForExit()
-        Return file
-    End Function
-
-    Private Shared ReadOnly Voce As String = Crea("connessione_voce.wav", "espeak-ng", "-v it -w ""{0}"" ""Buongiorno, sto provando il microfono per la prova d'esame. Uno, due, tre, quattro, cinque.""")
-    Private Shared ReadOnly Quiete As String = Crea("connessione_quiete.wav", "sox", "-n -r 22050 -b 16 -c 1 ""{0}"" synth 10 whitenoise vol 0.01")
-    Private Shared ReadOnly QuieteEVoce As String = Crea("connessione_prova.wav", "sox", """" & Quiete & """ """ & Voce & """ ""{0}""")
-    Private Shared ReadOnly VoceEQuiete As String = Crea("connessione_contraria.wav", "sox", """" & Voce & """ """ & Quiete & """ ""{0}""")
+    Private Shared ReadOnly Voce As String = DispositiviTests.Wav("connessione_voce.wav", "espeak-ng", "-v it -w ""{0}"" ""Buongiorno, sto provando il microfono per la prova d'esame. Uno, due, tre, quattro, cinque.""")
+    Private Shared ReadOnly Quiete As String = DispositiviTests.Wav("connessione_quiete.wav", "sox", "-n -r 22050 -b 16 -c 1 ""{0}"" synth 10 whitenoise vol 0.01")
+    Private Shared ReadOnly QuieteEVoce As String = DispositiviTests.Wav("connessione_prova.wav", "sox", """" & Quiete & """ """ & Voce & """ ""{0}""")
+    Private Shared ReadOnly VoceEQuiete As String = DispositiviTests.Wav("connessione_contraria.wav", "sox", """" & Voce & """ """ & Quiete & """ ""{0}""")
 
     Public Sub New(servizio As ServizioFixture)
         Me.servizio = servizio

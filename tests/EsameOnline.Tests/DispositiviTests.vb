@@ -8,7 +8,7 @@ Imports System.Windows.Forms
 <Collection("Servizio")>
 Public Class DispositiviTests
 
-    Private Shared Function Wav(nome As String, programma As String, argomenti As String) As String
+    Friend Shared Function Wav(nome As String, programma As String, argomenti As String) As String
         Dim file As String = Path.Combine(Path.GetTempPath(), nome)
         Process.Start(New ProcessStartInfo(programma, String.Format(argomenti, file)) With {.UseShellExecute = False}).WaitForExit()
         Return file

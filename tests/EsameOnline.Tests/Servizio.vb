@@ -31,3 +31,15 @@ End Class
 Public Class ServizioCollection
     Implements ICollectionFixture(Of ServizioFixture)
 End Class
+
+''' <summary>Fa girare i messaggi delle finestre (e i loro timer) finché la condizione vale, al più per i secondi dati.</summary>
+Friend Module Finestre
+    Function Attendi(condizione As Func(Of Boolean), Optional secondi As Integer = 20) As Boolean
+        Dim fine As Date = Now.AddSeconds(secondi)
+        Do Until condizione() OrElse Now > fine
+            Windows.Forms.Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Return condizione()
+    End Function
+End Module
