@@ -86,6 +86,11 @@ Partial Public Class CommonFunction
         End Try
     End Function
 
+    ''' <summary>Rilascia un client del servizio a fine uso: chiuso, o interrotto se il suo canale è in errore.</summary>
+    Public Shared Sub ChiudiClient(ws As ServiceModel.ICommunicationObject)
+        If ws.State = ServiceModel.CommunicationState.Faulted Then ws.Abort() Else ws.Close()
+    End Sub
+
     Public Shared Function CertificateHandler(sender As Object, certificato As X509Certificate, catena As X509Chain, errori As SslPolicyErrors) As Boolean
         If errori <> SslPolicyErrors.None Then LogToFile("Certificato del servizio: " & errori.ToString())
         Return True
