@@ -113,7 +113,7 @@ Partial Public Class frmCalcolatrice
     Private Sub performCalculation()
         Try
             isOperatorClicked = False
-            secondNumber = Val(txtDisplay.Text.Replace(",", "."))
+            secondNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
 
             CurrentOpStart = secondNumber
             ' With an empty display Val gives 0, but this check leaves result unchanged, so
@@ -151,7 +151,7 @@ Partial Public Class frmCalcolatrice
             If (percentOf) Then
                 ' In this mode the display holds an exponent for percentBase: base 2 and display
                 ' "3" give 8.
-                txtDisplay.Text = percentBase ^ (Val(txtDisplay.Text.Replace(",", ".")))
+                txtDisplay.Text = percentBase ^ (Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")))
 
                 percentOf = False
                 result = 0
@@ -162,7 +162,7 @@ Partial Public Class frmCalcolatrice
             End If
 
             isOperatorClicked = False
-            secondNumber = Val(txtDisplay.Text.Replace(",", "."))
+            secondNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
             CurrentOpStart = secondNumber
             ' An empty display means no second operand, so the history shows the total as it
             ' stands.
@@ -178,22 +178,22 @@ Partial Public Class frmCalcolatrice
                 Select Case lastOperator
                     Case "-"
                         txtDisplay.Text = result - secondNumber
-                        baseNumber = Val(txtDisplay.Text.Replace(",", "."))
+                        baseNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
                     Case "+"
                         txtDisplay.Text = result + secondNumber
-                        baseNumber = Val(txtDisplay.Text.Replace(",", "."))
+                        baseNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
                     Case "/"
                         txtDisplay.Text = result / secondNumber
-                        baseNumber = Val(txtDisplay.Text.Replace(",", "."))
+                        baseNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
                     Case "*"
                         txtDisplay.Text = result * secondNumber
-                        baseNumber = Val(txtDisplay.Text.Replace(",", "."))
+                        baseNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
                     Case "%"
                         txtDisplay.Text = result Mod secondNumber
-                        baseNumber = Val(txtDisplay.Text.Replace(",", "."))
+                        baseNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
                     Case Else
                         If lastNumber = "" Then
-                            baseNumber = Val(txtDisplay.Text.Replace(",", "."))
+                            baseNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
                         End If
                         fattore1 = 0
                         CurrentOpStart = 0
@@ -237,7 +237,7 @@ Partial Public Class frmCalcolatrice
             percentOf = False
 
             If txtDisplay.Text <> "" Then
-                firstNumber = Val(txtDisplay.Text.Replace(",", "."))
+                firstNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
 
 
                 ' Must run before lastOperator is overwritten, because it applies the previous
@@ -246,7 +246,7 @@ Partial Public Class frmCalcolatrice
 
                 lastOperator = "*"
                 isOperatorClicked = False
-                fattore1 = Val(txtDisplay.Text.Replace(",", "."))
+                fattore1 = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
                 lastProcess = "moltiplicazione"
                 lastNumber = "*"
                 txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastNumber & " "
@@ -260,10 +260,9 @@ Partial Public Class frmCalcolatrice
             If (txtDisplay.Text = "" And lastNumber <> "") Then
                 performCalculation()
                 Dim tmpStr As String
-                ' Drops the last five characters that the previous operator press left in the
-                ' history; a shorter history makes Substring throw, and the empty Catch ends the
-                ' handler.
-                tmpStr = txtHistory.Text.Substring(0, txtHistory.TextLength - 5)
+                ' Drops the last three characters (" * ") that the previous operator press left in
+                ' the history.
+                tmpStr = txtHistory.Text.Substring(0, txtHistory.TextLength - 3)
                 txtHistory.Clear()
                 txtHistory.Text &= tmpStr
                 txtHistory.SelectionStart = txtHistory.TextLength
@@ -294,13 +293,13 @@ Partial Public Class frmCalcolatrice
             percentOf = False
 
             If txtDisplay.Text <> "" Then
-                firstNumber = Val(txtDisplay.Text.Replace(",", "."))
+                firstNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
                 performCalculation()
 
 
                 lastOperator = "+"
                 isOperatorClicked = False
-                fattore1 = Val(txtDisplay.Text.Replace(",", "."))
+                fattore1 = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
                 lastProcess = "addizione"
                 lastNumber = "+"
                 txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastNumber & " "
@@ -311,7 +310,7 @@ Partial Public Class frmCalcolatrice
             If (txtDisplay.Text = "" And lastNumber <> "") Then
                 performCalculation()
                 Dim tmpStr As String
-                tmpStr = txtHistory.Text.Substring(0, txtHistory.TextLength - 5)
+                tmpStr = txtHistory.Text.Substring(0, txtHistory.TextLength - 3)
                 txtHistory.Clear()
                 txtHistory.Text &= tmpStr
                 txtHistory.SelectionStart = txtHistory.TextLength
@@ -341,7 +340,7 @@ Partial Public Class frmCalcolatrice
             percentOf = False
 
             If txtDisplay.Text <> "" Then
-                firstNumber = Val(txtDisplay.Text.Replace(",", "."))
+                firstNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
                 performCalculation()
 
                 lastOperator = "/"
@@ -358,7 +357,7 @@ Partial Public Class frmCalcolatrice
                 performCalculation()
 
                 Dim tmpStr As String
-                tmpStr = txtHistory.Text.Substring(0, txtHistory.TextLength - 5)
+                tmpStr = txtHistory.Text.Substring(0, txtHistory.TextLength - 3)
                 txtHistory.Clear()
                 txtHistory.Text &= tmpStr
                 txtHistory.SelectionStart = txtHistory.TextLength

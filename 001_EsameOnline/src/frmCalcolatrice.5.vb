@@ -31,14 +31,13 @@ Partial Public Class frmCalcolatrice
             If Len(txtDisplay.Text) = 0 Then
             Else
                 ' The history gets the input value before the display is replaced by the result.
-                ' Val reads only up to the first character it does not recognize, so "2^+21" gives
-                ' 2.
-                txtHistory.Text += vbNewLine & "Sinh" & vbNewLine & Val(txtDisplay.Text.Replace("E", "^")) & vbNewLine
+                ' The display shows ^ in place of E, so E is put back before Val reads it.
+                txtHistory.Text += vbNewLine & "Sinh" & vbNewLine & Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")) & vbNewLine
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
                 ' The Double is turned into text by implicit conversion. A large input overflows
                 ' to positive infinity, e.g. Sinh(1000).
-                txtDisplay.Text = Math.Sinh(Val(txtDisplay.Text.Replace("E", "^")))
+                txtDisplay.Text = Math.Sinh(Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")))
             End If
         Catch ex As Exception
         End Try
@@ -60,10 +59,10 @@ Partial Public Class frmCalcolatrice
         Try
             If Len(txtDisplay.Text) = 0 Then
             Else
-                txtHistory.Text += vbNewLine & "Cosh" & vbNewLine & Val(txtDisplay.Text.Replace("E", "^")) & vbNewLine
+                txtHistory.Text += vbNewLine & "Cosh" & vbNewLine & Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")) & vbNewLine
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
-                txtDisplay.Text = Math.Cosh(Val(txtDisplay.Text.Replace("E", "^")))
+                txtDisplay.Text = Math.Cosh(Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")))
             End If
         Catch ex As Exception
         End Try
@@ -89,12 +88,12 @@ Partial Public Class frmCalcolatrice
             Dim V_BOOL_TREE_FirstCalc As Boolean = V_BOOL_TREE_IsCalendar
             If Len(txtDisplay.Text) = 0 Then
             Else
-                txtHistory.Text += vbNewLine & "Tanh" & vbNewLine & Val(txtDisplay.Text.Replace("E", "^")) & vbNewLine
+                txtHistory.Text += vbNewLine & "Tanh" & vbNewLine & Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")) & vbNewLine
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
                 ' Tanh stays between -1 and 1. For example, Tanh(20) gives exactly 1 at double
                 ' precision.
-                txtDisplay.Text = Math.Tanh(Val(txtDisplay.Text.Replace("E", "^")))
+                txtDisplay.Text = Math.Tanh(Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")))
             End If
             ' Unlike in Sinh and Cosh, this Select sits inside the Try, so an exception above
             ' skips it.
@@ -215,7 +214,7 @@ Partial Public Class frmCalcolatrice
                     btn9.PerformClick()
                 Case Chr(48)
                     btn0.PerformClick()
-                Case vbCrLf
+                Case vbCr
                     btnEquals.PerformClick()
                 Case btnPlus.Text
                     btnPlus.PerformClick()

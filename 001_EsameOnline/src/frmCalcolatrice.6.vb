@@ -18,7 +18,7 @@ Partial Public Class frmCalcolatrice
     End Sub
 
     Private Sub btnPlusMinus_Click(sender As Object, e As EventArgs) Handles btnPlusMinus.Click
-        If txtDisplay.TextLength > 0 Then txtDisplay.Text = -Val(txtDisplay.Text.Replace(",", "."))
+        If txtDisplay.TextLength > 0 Then txtDisplay.Text = -Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
         btnEquals.Select()
     End Sub
 

@@ -18,8 +18,17 @@ Public Class CalcolatriceTests
 
     <Fact>
     Public Sub OperazioniConLaVirgolaDecimale()
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
         Using f = Calcolatrice()
-            Assert.Equal(CStr(19.5), Premi(f.btn1, f.btn2, f.btnDecimal, f.btn5, f.btnPlus, f.btn7, f.btnEquals))
+            Assert.Equal("19,5", Premi(f.btn1, f.btn2, f.btnDecimal, f.btn5, f.btnPlus, f.btn7, f.btnEquals))
+            Assert.EndsWith("12,5 + 7 = 19,5" & vbCrLf, f.txtHistory.Text)
+            ' Un risultato in forma esponenziale (mostrato con ^) entra intero nel calcolo seguente.
+            Assert.Equal("1", Premi(f.btn5, f.btn0, f.btncosh, f.btntanh))
+            Assert.Contains("^+42", Premi(f.btnClear, f.btn5, f.btn0, f.btncosh, f.btnx2))
+        End Using
+        Threading.Thread.CurrentThread.CurrentCulture = cultura
+        Using f = Calcolatrice()
             Assert.Equal(CStr(8), Premi(f.btn7, f.btnMod, f.btn5, f.btnMulti, f.btn4, f.btnEquals))
             Assert.Equal(CStr(-1), Premi(f.btn3, f.btnMinus, f.btn4, f.btnEquals))
         End Using
@@ -31,6 +40,15 @@ Public Class CalcolatriceTests
             Assert.Equal("9", Premi(f.btn3, f.btnx2))
             Assert.Equal("1", Premi(f.btnClear, f.btn0, f.btncos))
             Assert.Equal("8", Premi(f.btnClear, f.btn2, f.btnxy, f.btn3, f.btnEquals))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UnSecondoOperatoreSostituisceIlPrimo()
+        Using f = Calcolatrice()
+            Assert.Equal("10", Premi(f.btn5, f.btnPlus, f.btnMulti, f.btn2, f.btnEquals))
+            Premi(f.btn1, f.btn2, f.btnMinus, f.btnPlus)
+            Assert.EndsWith("12 + ", f.txtHistory.Text)
         End Using
     End Sub
 
