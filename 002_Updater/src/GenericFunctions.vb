@@ -12,7 +12,6 @@ Public Module GenericFunctions
 
         Try
             Dim strPathLogFile As String
-            Dim objfile As StreamWriter
 
             strPathLogFile = Path.Combine(Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location), "UpdaterLog")
 
@@ -22,10 +21,9 @@ Public Module GenericFunctions
 
             ' One file per day, named by yyyyMMdd; True appends, so repeated calls add lines to
             ' the same day's file.
-            objfile = New StreamWriter(Path.Combine(strPathLogFile, cDateToDB(Now.ToString) & ".log"), True)
-
-            objfile.Write(Now + " - " + strData.ToString() + vbCrLf)
-            objfile.Close()
+            Using objfile As StreamWriter = New StreamWriter(Path.Combine(strPathLogFile, cDateToDB(Now.ToString) & ".log"), True)
+                objfile.Write(Now + " - " + strData.ToString() + vbCrLf)
+            End Using
             bReturn = True
         Catch ex As Exception
             ' Any failure, such as an unwritable folder, yields False instead of throwing, so

@@ -166,7 +166,7 @@ Public Class Updater
             LogWrite("Verifica disponibilità aggiornamento")
             RunUpdater()
         Catch ex As Exception
-
+            LogWrite(ex.Message & " - " & ex.StackTrace)
         End Try
     End Sub
     Private Sub BackgroundWorker1_ProgressChanged(sender As Object, e As ProgressChangedEventArgs) Handles BackgroundWorker1.ProgressChanged
@@ -271,14 +271,15 @@ Public Class Updater
                             End If
                         End If
                     ElseIf riga = UCase("[" & Applicazione & "]") Then
+                        Dim serverSezione As String = pathfileFTP
                         Do
                             Try
-                                Dim percorso As String = pathfileFTP
+                                Dim percorso As String = serverSezione
                                 Dim percorsoLocale As String = PathCurrentUpdater
                                 If pathfileold.StartsWith("server") Then
                                     Dim slittateserver() As String = pathfileold.Split("=")
                                     If slittateserver.Length > 1 Then
-                                        percorso = slittateserver(1)
+                                        serverSezione = slittateserver(1)
                                     End If
                                 ElseIf Not pathfileold.StartsWith("[") And pathfileold <> "" Then
                                     Dim App As String = pathfileold.ToString
@@ -321,6 +322,7 @@ Public Class Updater
                                                 ftpRequest.Method = WebRequestMethods.Ftp.GetDateTimestamp
                                                 Dim response As FtpWebResponse = DirectCast(ftpRequest.GetResponse(), FtpWebResponse)
                                                 Dim lastModifiedDate As DateTime = response.LastModified
+                                                response.Close()
                                                 If lastModifiedDate > fileDateFTP Then
                                                     bUpdate = True
                                                 End If
@@ -369,6 +371,7 @@ Public Class Updater
                 ftpRequest.Method = WebRequestMethods.Ftp.GetDateTimestamp
                 Dim response As FtpWebResponse = DirectCast(ftpRequest.GetResponse(), FtpWebResponse)
                 Dim lastModifiedDate As DateTime = response.LastModified
+                response.Close()
                 If lastModifiedDate > fileDateFTP Then
                     CopyFile(pathfilenew, Path.Combine(PathCurrentUpdater, "updaterNext.exe"))
                 End If
@@ -376,7 +379,7 @@ Public Class Updater
                 oFileVersionNEW = FileVersionInfo.GetVersionInfo(pathfilenew)
                 Dim objfileinfo As New System.IO.FileInfo(pathfilenew)
                 dateNew = objfileinfo.LastWriteTime
-                If oFileVersionNEW.FileVersion > oFileVersionOLD.FileVersion OrElse dateNew > fileDateFTP Then
+                If New System.Version(oFileVersionNEW.FileVersion) > New System.Version(oFileVersionOLD.FileVersion) OrElse dateNew > fileDateFTP Then
                     CopyFile(pathfilenew, Path.Combine(PathCurrentUpdater, "updaterNext.exe"))
                 End If
             End If
@@ -399,7 +402,8 @@ Public Class Updater
                     ftpRequest.Timeout = 10000
                     Dim ftpResponse As FtpWebResponse = CType(ftpRequest.GetResponse(), FtpWebResponse)
                     Dim responseStream As Stream = ftpResponse.GetResponseStream()
-                    Dim newFile As FileStream = New FileStream(oldfile, FileMode.Create)
+                    ' Si scarica accanto al file, che viene sostituito solo a scaricamento completo.
+                    Dim newFile As FileStream = New FileStream(oldfile & ".tmp", FileMode.Create)
                     Dim ByteArray(4095) As Byte  '1024 * 4
                     Dim bytesRead As Integer
                     Try
@@ -417,6 +421,7 @@ Public Class Updater
                         newFile.Close()
                         ftpResponse.Close()
                     End Try
+                    If File.Exists(oldfile) Then File.Replace(oldfile & ".tmp", oldfile, Nothing) Else File.Move(oldfile & ".tmp", oldfile)
                 Catch ex As Exception
                     LogWrite(ex.Message & vbCrLf & ex.StackTrace.ToString())
                     CopyFile = False
@@ -424,6 +429,7 @@ Public Class Updater
                 Finally
                     ftpRequest.Abort()
                     ftpRequest = Nothing
+                    If File.Exists(oldfile & ".tmp") Then File.Delete(oldfile & ".tmp")
                 End Try
             Else
                 System.IO.File.Copy(filenew, oldfile, True)

@@ -28,9 +28,12 @@ Public Class AggiornamentoTests
 
     <Fact>
     Public Sub DaCartellaCopiaIlFileCambiatoENonQuelloInvariato()
-        Dim src As String = Sorgente("[Updater]" & vbLf & "server=@" & vbLf & "[Cliente.exe]" & vbLf & "cambiato.txt" & vbLf & "invariato.txt" & vbLf,
+        ' Una riga "server=" nella sezione vale per i file che la seguono.
+        Dim altro As String = Sorgente("", "altro.txt", "dal secondo server")
+        Dim src As String = Sorgente("[Updater]" & vbLf & "server=@" & vbLf & "[Cliente.exe]" & vbLf & "cambiato.txt" & vbLf & "invariato.txt" & vbLf & "server=" & altro & vbLf & "altro.txt" & vbLf,
                                      "cambiato.txt", "nuovo", "invariato.txt", "sorgente", "updater.last", "cambiato.txt|x" & vbLf & "invariato.txt|x")
         File.WriteAllText(Path.Combine(Locale, "cambiato.txt"), "vecchio")
+        File.Delete(Path.Combine(Locale, "altro.txt"))
         File.WriteAllText(Path.Combine(Locale, "invariato.txt"), "locale")
         ' Stessa ora di modifica (e nessuna versione): per la regola della cartella il file non è cambiato.
         File.SetLastWriteTime(Path.Combine(src, "invariato.txt"), #1/2/2024 10:00:00 AM#)
@@ -41,6 +44,7 @@ Public Class AggiornamentoTests
 
         Assert.Equal("nuovo", File.ReadAllText(Path.Combine(Locale, "cambiato.txt")))
         Assert.Equal("locale", File.ReadAllText(Path.Combine(Locale, "invariato.txt")))
+        Assert.Equal("dal secondo server", File.ReadAllText(Path.Combine(Locale, "altro.txt")))
         Assert.Equal(File.ReadAllText(Path.Combine(src, "updater.ini")), File.ReadAllText(Path.Combine(Locale, "updater.ini")))
     End Sub
 
@@ -96,6 +100,65 @@ Public Class AggiornamentoTests
 
         Assert.Equal("nuovo", File.ReadAllText(Path.Combine(Locale, "ftpcambiato.txt")))
         Assert.Equal(invariatoOra, File.GetLastWriteTime(Path.Combine(Locale, "ftpinvariato.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub DaFtpUnoScaricamentoInterrottoLasciaIlFileLocaleIntatto()
+        ' Un server FTP minimo: updater.ini e updater.last arrivano interi, lo scaricamento di interrotto.txt
+        ' si interrompe a metà (la connessione dati si chiude con un reset).
+        Dim server As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        server.Start()
+        Dim porta As Integer = CType(server.LocalEndpoint, Net.IPEndPoint).Port
+        Crypto.EncryptString("esame")
+        Dim ini As String = "[Updater]" & vbLf & "server=ftp://" & Net.IPAddress.Loopback.ToString() & ":" & porta & vbLf & "username=" & Crypto.Content & vbLf & "password=" & Crypto.Content & vbLf
+        Dim testi As New Collections.Generic.Dictionary(Of String, String) From {{"updater.ini", ini & "[Cliente.exe]" & vbLf & "interrotto.txt" & vbLf}, {"updater.last", "interrotto.txt|x"}, {"interrotto.txt", "versione nu"}}
+        Dim servi As New Threading.Thread(
+            Sub()
+                Try
+                    Do
+                        Try
+                            Using c As Net.Sockets.TcpClient = server.AcceptTcpClient(), r As New StreamReader(c.GetStream()), w As New StreamWriter(c.GetStream()) With {.AutoFlush = True, .NewLine = vbCrLf}
+                                Dim dati As Net.Sockets.TcpListener = Nothing
+                                w.WriteLine("220 pronto")
+                                Dim riga As String = r.ReadLine()
+                                Do Until riga Is Nothing OrElse riga.StartsWith("QUIT")
+                                    Select Case riga.Split(" "c)(0)
+                                        Case "USER" : w.WriteLine("331 password")
+                                        Case "PASS" : w.WriteLine("230 entrato")
+                                        Case "PWD" : w.WriteLine("257 ""/""")
+                                        Case "PASV"
+                                            dati = New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0) : dati.Start()
+                                            Dim p As Integer = CType(dati.LocalEndpoint, Net.IPEndPoint).Port
+                                            w.WriteLine("227 passivo (" & Net.IPAddress.Loopback.ToString().Replace(".", ",") & "," & (p \ 256) & "," & (p Mod 256) & ")")
+                                        Case "RETR"
+                                            Dim nome As String = Path.GetFileName(riga.Substring(5))
+                                            w.WriteLine("150 invio")
+                                            Using d As Net.Sockets.Socket = dati.AcceptSocket()
+                                                d.Send(Text.Encoding.UTF8.GetBytes(testi(nome)))
+                                                If nome = "interrotto.txt" Then d.LingerState = New Net.Sockets.LingerOption(True, 0)
+                                            End Using
+                                            dati.Stop()
+                                            w.WriteLine(If(nome = "interrotto.txt", "426 interrotto", "226 completato"))
+                                        Case "MDTM", "SIZE" : w.WriteLine("550 assente")
+                                        Case Else : w.WriteLine("200 ok")
+                                    End Select
+                                    riga = r.ReadLine()
+                                Loop
+                            End Using
+                        Catch ex As IOException
+                        End Try
+                    Loop
+                Catch ex As Exception
+                End Try
+            End Sub) With {.IsBackground = True}
+        servi.Start()
+        File.WriteAllText(Path.Combine(Locale, "interrotto.txt"), "versione completa")
+        File.WriteAllText(Path.Combine(Locale, "updater.ini"), ini)
+
+        Aggiorna("Cliente.exe")
+        server.Stop()
+
+        Assert.Equal("versione completa", File.ReadAllText(Path.Combine(Locale, "interrotto.txt")))
     End Sub
 
 End Class
