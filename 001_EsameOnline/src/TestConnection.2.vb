@@ -205,6 +205,7 @@ Partial Public Class TestConnection
             ' ***********************
             LogToFile("Esecuzione test di Upload")
 
+            BytesPerSec = 0
             Try
                 Dim bytesUpload As Byte()
                 bytesUpload = File.ReadAllBytes(Path.Combine(Application.StartupPath, My.Resources.lbl_sdl_mb))
@@ -364,10 +365,10 @@ Partial Public Class TestConnection
             ' Stored as a semicolon-separated list of the 30 ms values, e.g. "120;95;...".
             Dim ConnStatusxml As String = String.Join(";", Array.ConvertAll(delays, Function(value) value.ToString()))
 
-            ' Average above 900 ms rates 1, from 700 up to below 900 rates 2, below 700 rates 3.
+            ' Average above 900 ms rates 1, from 700 up to 900 rates 2, below 700 rates 3.
             If delays.Average() > 900 Then
                 ConnStability = 1
-            ElseIf delays.Average() >= 700 And delays.Average() < 900 Then
+            ElseIf delays.Average() >= 700 And delays.Average() <= 900 Then
                 ConnStability = 2
             ElseIf delays.Average() < 700 Then
                 ConnStability = 3
@@ -403,7 +404,7 @@ Partial Public Class TestConnection
                                     )
                 Catch ex2 As Exception
                     LogToFile("Errore invio avvenuto--Errore ripetuto")
-                    LogToFile(ex.Message & " - " & ex.StackTrace)
+                    LogToFile(ex2.Message & " - " & ex2.StackTrace)
                     MsgBox("Impossibile contattare il Server per rilevare dati di test dela connessione. Verificare la connessione internet e riprovare più tardi.", vbInformation, "Attenzione")
                     e.Result = False
                     Exit Sub

@@ -123,10 +123,10 @@ Partial Public Class TestConnection
                         lblEsitoFotoExt.BackColor = Color.Red
                         lblEsitoFotoExt.ForeColor = Color.White
                         lblFotoExtRes.Text = "Test non superato, procedere al test di compatibilità online"
+                        CommonFunction.LogToFile("Risposta foto sbagliata: " & ExaminerCommentB)
                         ExaminerCommentB = Nothing
                         ExamIQC = Nothing
                         returnCode = wsTestSpeedX.InvioRisultatiTestConnessioneExternal(ExameId, ExamIQC, ExaminerCommentB, testQualitàVideoFotoExterna)
-                        CommonFunction.LogToFile("Risposta foto sbagliata: " & ExaminerCommentB)
                     End If
                     CommonFunction.LogToFile("Foto: " & foto_Ms)
                     CommonFunction.LogToFile("Qualità della risposta: " & testQualitàVideoFotoExterna & " -> Numero del totale foto: " & TotFoto)
@@ -260,6 +260,7 @@ Partial Public Class TestConnection
             Catch ex As Exception
                 CommonFunction.LogToFile(ex.Message)
             End Try
+            CommonFunction.ChiudiClient(wsTestSpeedX)
         End Try
     End Sub
 

@@ -73,6 +73,7 @@ Partial Public Class TestConnection
                 If CommonFunction.IsRecordingAudio Then CommonFunction.StopAudioRecord()
             Else
                 e.Cancel = True
+                Exit Sub
             End If
 
         End If
@@ -178,9 +179,9 @@ Partial Public Class TestConnection
         Try
 
             If _listenMic Then
-                ' Peaks are stored scaled by ten and rounded, e.g. 0.37 gives 4; nothing is stored
-                ' while the list is Nothing.
-                If _wsListaFormati IsNot Nothing Then _wsListaFormati.Add(CInt(value * 10))
+                ' Peaks are stored in the test's level list scaled by ten and rounded, e.g. 0.37
+                ' gives 4; nothing is stored while the list is Nothing.
+                If myAudioLevels IsNot Nothing Then myAudioLevels.Add(CInt(value * 10))
                 ' A failed read or out-of-range value is swallowed by the handler, leaving the bar
                 ' unchanged.
                 vpbMicVolume.Value = Mic.AudioAPI.GetPeakValue(SimplifiedAudioAPI.AudioChannels.GET_IN_MasterPeak)

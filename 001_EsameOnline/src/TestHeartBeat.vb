@@ -36,6 +36,7 @@ Public Class TestHeartBeat
                 End Try
 
                 dtReceived = DateTime.Now
+                CommonFunction.ChiudiClient(svc)
             End If
             Dim timeExpire As TimeSpan = dtReceived.Subtract(dtProval)
 

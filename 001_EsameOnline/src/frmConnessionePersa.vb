@@ -80,6 +80,7 @@ Public Class frmConnessionePersa
         Catch ex As Exception
             MsgBox(ex.Message & ControlChars.CrLf & ex.StackTrace)
         Finally
+            If wsProve IsNot Nothing Then CommonFunction.ChiudiClient(wsProve)
             Me.Cursor = Cursors.Default
             Windows.Forms.Application.DoEvents()
         End Try

@@ -105,6 +105,20 @@ Public Class ConnessioneTests
     End Sub
 
     <Fact>
+    Public Sub UnUploadFallitoDopoIlDownloadEValutatoMancato()
+        ' Un altro programma tiene aperto il file scaricato lasciandolo solo scrivere: il download va, la lettura
+        ' per l'upload fallisce con un errore comune.
+        Using aperto As New FileStream(Path.Combine(Application.StartupPath, "TestDownload.bin"), FileMode.OpenOrCreate, FileAccess.Read, FileShare.Write)
+            Using f As TestConnection = Esegui()
+                Assert.Equal(DescrEsito(False), f.lblEsito.Text)
+            End Using
+        End Using
+        Dim id As Integer
+        Dim righe = UltimoTest(id)
+        Assert.Equal({"3", "-1"}, {righe(0)(5), righe(0)(7)})
+    End Sub
+
+    <Fact>
     Public Sub ConIlServizioFermoIlVerdettoEInsufficiente()
         Dim indirizzo As String = GetWsAddress(0)
         setConfigAttrib("IndirizzoServizio0", "http://127.0.0.1:9/ProveValutativeWS.asmx")
