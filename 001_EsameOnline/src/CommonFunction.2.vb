@@ -60,7 +60,7 @@ Partial Public Class CommonFunction
     End Function
 
     ''' <summary>
-    ''' Returns a label for a recognised virtual machine vendor, or "" when none matches or WMI
+    ''' Returns the name of a recognised virtual machine vendor, or "" when none matches or WMI
     ''' fails.
     ''' </summary>
     <Runtime.CompilerServices.MethodImpl(Runtime.CompilerServices.MethodImplOptions.NoInlining)> Public Shared Function isRunOnVirtualMachine() As String
@@ -73,11 +73,11 @@ Partial Public Class CommonFunction
                         ' Microsoft must match exactly on Manufacturer and the model must contain
                         ' "virtual". This keeps ordinary Microsoft-made hardware from matching.
                         If item("Manufacturer").ToString().ToLower() = "microsoft corporation" AndAlso item("Model").ToString().ToLower().Contains("virtual") Then
-                            ret = "Rilevata Macchina Virtuale Microsoft"
+                            ret = "Microsoft"
                         ElseIf item("Manufacturer").ToString().ToLower().Contains("vmware") Then
-                            ret = "Rilevata Macchina Virtuale VMWare"
+                            ret = "VMWare"
                         ElseIf item("Model").ToString().ToLower() = "innotek gmbh" Then
-                            ret = "Rilevata Macchina Virtuale VirtualBox"
+                            ret = "VirtualBox"
                         End If
                     Next
                 End Using
@@ -90,8 +90,8 @@ Partial Public Class CommonFunction
 
     ''' <summary>
     ''' Returns True when any disallowed condition or program is found. msg is cleared first and
-    ''' ends as a comma-separated list. On any exception it returns False, and msg keeps whatever
-    ''' was built so far.
+    ''' ends as a comma-separated list. On any exception it returns what was found so far, and msg
+    ''' keeps whatever was built so far.
     ''' </summary>
     <Runtime.CompilerServices.MethodImpl(Runtime.CompilerServices.MethodImplOptions.NoInlining)> Public Shared Function VerificaElementiDisturboOLD(ByRef msg As String, Optional KillProcess As Boolean = False) As Boolean
         Dim ret As Boolean = False
@@ -99,8 +99,7 @@ Partial Public Class CommonFunction
         Try
             Dim result As String = isRunOnVirtualMachine()
             If result.Length > 0 Then
-                ' result is already a full label, so it is embedded as-is between the prefix and
-                ' the suffix.
+                ' result is the vendor name, embedded between the prefix and the suffix.
                 msg = msg & "Rilevata Macchina Virtuale " & result & ", Processo non autorizzato, "
                 ret = True
             End If
@@ -343,8 +342,8 @@ Partial Public Class CommonFunction
             Return ret
         Catch ex As Exception
             LogToFile(ex)
-            ' A failure is reported as "nothing found"; the exception appears only in the log.
-            Return False
+            ' A failure reports what was found before it; the exception appears in the log.
+            Return ret
         End Try
     End Function
 

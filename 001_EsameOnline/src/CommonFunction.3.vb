@@ -85,7 +85,8 @@ Partial Public Class CommonFunction
                     If mprocess Is Nothing Then
                         If row("NomeClasse").ToString <> "" Then
                             mprocess = myprocesses.FirstOrDefault(Function(p) p.MainWindowTitle.ToString.ToLower = row("NomeClasse").ToString.ToLower)
-                        Else
+                        End If
+                        If mprocess Is Nothing Then
                             If row("WindowTitle").ToString <> "" Then
                                 Dim _WindowTitle As String = row("WindowTitle").ToString().ToLower.Replace("*", "")
                                 mprocess = myprocesses.FirstOrDefault(Function(p) p.MainWindowTitle.ToString.ToLower.Contains(_WindowTitle))
@@ -136,8 +137,8 @@ Partial Public Class CommonFunction
 
         Catch ex As Exception
             LogToFile(ex)
-            ' On an error the check reports nothing found, even though msg may already hold text.
-            Return False
+            ' On an error the check reports what it found up to that point, as listed in msg.
+            Return _result
         End Try
     End Function
     ''' <summary>
@@ -190,13 +191,14 @@ Partial Public Class CommonFunction
             Try
 
                 Dim d1 As Date = Now
-                ' Errors from the web service are swallowed. ret stays 0 and wbuff stays Nothing,
-                ' so the caller gets an empty table rather than Nothing.
+                ' An error from the web service returns Nothing, so the caller asks again at its
+                ' next check.
                 ret = pr.GetDtSWNonConsentiti(GetWsToken(), True, wbuff)
                 Dim d2 As Date = Now
                 LogToFile_Timing("WS2 GetDtSWNonConsentiti", d1, d2)
             Catch ex As Exception
-
+                LogToFile(ex)
+                Return Nothing
             End Try
 
             LogToFile("WS2 Uscita GetDtSWNonConsentiti")
@@ -222,7 +224,7 @@ Partial Public Class CommonFunction
         Catch ex As Exception
             LogToFile(ex)
 
-            ' Nothing is returned only when creating the client or reading the XML throws.
+            ' Nothing is returned when creating the client, the call or reading the XML throws.
             Return Nothing
         End Try
     End Function
@@ -247,7 +249,7 @@ Partial Public Class CommonFunction
 #Region "Servizi"
 
     Public Shared Function CheckService(ServiceName As String) As Boolean
-        Dim query As String = String.Format("SELECT * FROM Win32_Service Where Name ='{0}'", ServiceName)
+        Dim query As String = String.Format("Win32_Service.Name='{0}'", ServiceName)
         Dim mngService As New ManagementObject(query)
 
         If Not IsNothing(mngService) Then
@@ -262,14 +264,13 @@ Partial Public Class CommonFunction
 
     End Function
     Public Shared Sub StopService(ServiceName As String)
-        Dim query As String = String.Format("SELECT * FROM Win32_Service Where Name ='{0}'", ServiceName)
+        Dim query As String = String.Format("Win32_Service.Name='{0}'", ServiceName)
         Dim mngService As New ManagementObject(query)
 
-        If mngService("Started").ToString <> "True" Then
+        If mngService("Started").ToString = "True" Then
             Dim inParams As ManagementBaseObject
             inParams = mngService.GetMethodParameters("StopService")
 
-            inParams("Started") = "True"
             Dim stopReqState As Integer
             stopReqState = CInt(mngService.InvokeMethod("StopService", inParams, Nothing)("ReturnValue"))
 
@@ -515,6 +516,7 @@ Partial Public Class CommonFunction
             Loop
 
             myProcess.WaitForExit()
+            myProcess.Dispose()
 
             ' Success is judged only by the output file existing. The exit code is not checked,
             ' and an existing OutputFile from an earlier run also counts.

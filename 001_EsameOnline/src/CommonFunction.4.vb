@@ -360,6 +360,7 @@ Partial Public Class CommonFunction
             Loop
 
             oProcess.WaitForExit()
+            oProcess.Dispose()
 
             ' Success is judged by the output file, not the exit code: the file must exist and be
             ' larger than 1000 bytes.
@@ -401,6 +402,8 @@ Partial Public Class CommonFunction
             End If
             mo.Dispose()
         Next
+        moc.Dispose()
+        mc.Dispose()
         Catch ex As Exception
             ' Senza WMI (Mono): l'indirizzo della prima scheda di rete attiva che non sia di loopback.
             macAddress = Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces().Where(Function(n) n.OperationalStatus = Net.NetworkInformation.OperationalStatus.Up AndAlso n.NetworkInterfaceType <> Net.NetworkInformation.NetworkInterfaceType.Loopback).Select(Function(n) n.GetPhysicalAddress().ToString()).FirstOrDefault()

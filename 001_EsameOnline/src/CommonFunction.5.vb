@@ -146,6 +146,7 @@ Partial Public Class CommonFunction
                     End If
                 Next y
             Next x
+            gf.Dispose()
 
         Catch ex As Exception
             bmp = Nothing
@@ -218,6 +219,7 @@ Partial Public Class CommonFunction
 
                 clientWSPV.InnerChannel.OperationTimeout = New TimeSpan(0, 1, 30)
                 clientWSPV.SendLogClientCandidato(username, CommonFunction.GetLogFile(False))
+                ChiudiClient(clientWSPV)
             End If
 
         Catch en As Exception
@@ -316,6 +318,7 @@ Partial Public Class CommonFunction
             ModMain.encPassword = Encrypt(password)
 
             verificaAcc = clientWSPV.VerificaCredenziali(GetWsToken(), ModMain.encUsername, ModMain.encPassword, ModMain.TokenEsame, msg)
+            ChiudiClient(clientWSPV)
         Catch
             verificaAcc = -1
         End Try

@@ -214,6 +214,7 @@ Public Shared Function DecriptaHexString(ByVal Value As String) As String
             End If
             supportSnapshots = videoDevice.SnapshotCapabilities
             exact_minRes = False
+            snapshotResolution = Size.Empty
             For i As Integer = 0 To supportSnapshots.Count - 1
                 snapshots.Add(supportSnapshots(i).FrameSize)
                 If supportSnapshots(i).FrameSize.Width = minRes.Width And supportSnapshots(i).FrameSize.Height = minRes.Height Then exact_minRes = True
@@ -326,6 +327,7 @@ Public Shared Function DecriptaHexString(ByVal Value As String) As String
                 If _video IsNot Nothing AndAlso _video.VideoSource.IsRunning Then
                     ' Uses the frame currently shown by the player, not the hardware snapshot
                     ' stream.
+                    If VideoSnapShot IsNot Nothing Then VideoSnapShot.Dispose()
                     VideoSnapShot = _video.GetCurrentVideoFrame
                 Else
                     LogToFile("Impossibile fare foto[sto fermando camera]")
@@ -437,6 +439,7 @@ Public Shared Function DecriptaHexString(ByVal Value As String) As String
                         numeroTotale += 1
                     Next
                 Next
+                bmp.Dispose()
             End Using
 
             ' se il numero dei pixel uguali a firstPixel corrisponde al cinquanta percento del totale
@@ -481,7 +484,7 @@ Public Shared Function DecriptaHexString(ByVal Value As String) As String
             CommandString = "record " & AUDIO_ALIAS
             ErrString = ""
             ret = Audio.mciSendString(CommandString, ErrString, 0, 0)
-            _IsRecordingAudio = True
+            _IsRecordingAudio = (ret = 0)
         Catch ex As Exception
 
         End Try
@@ -499,10 +502,10 @@ Public Shared Function DecriptaHexString(ByVal Value As String) As String
                 Dim CommandString As String = "save " & AUDIO_ALIAS & " """ & _AudioFile & """"
                 Dim ErrString As String = ""
                 Dim ret As Integer = Audio.mciSendString(CommandString, ErrString, 0, 0)
-
+                If ret <> 0 Then _AudioFile = Nothing
 
             Catch ex As Exception
-
+                _AudioFile = Nothing
             End Try
 
             ' Close runs even when the save above throws, which releases the MCI alias for the

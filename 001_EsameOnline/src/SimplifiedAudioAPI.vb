@@ -165,7 +165,7 @@ Public NotInheritable Class SimplifiedAudioAPI
                 gg = CInt(myMMDevice_OUT.AudioMeterInformation.MasterPeakValue * 100)
             ' Reached only by integers cast to AudioChannels that match no named member.
             Case Else
-                Throw New ArgumentOutOfRangeException("Audio Channel " & AudioChannel.ToString & " is missing.")
+                Throw New ArgumentOutOfRangeException("AudioChannel", "Audio Channel " & AudioChannel.ToString & " is missing.")
         End Select
 
 
