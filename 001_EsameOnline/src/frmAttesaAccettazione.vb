@@ -114,15 +114,17 @@ Public Class frmAttesaAccettazione
             ws.InnerChannel.OperationTimeout = New TimeSpan(0, 0, 10)
 
             Dim DataOra_registrazione As Date? = Nothing
-            ' Cleared first so that a failed call leaves no bytes from an earlier tick for btnOK
-            ' to send.
-            Me.fotoExt_IMG = Nothing
-            Dim chiamataWS = ws.GetTimeFotoAccettazioneCandidatoExternal(Nothing, GetWsToken, _token, DataOra_registrazione, Me.fotoExt_IMG)
+            ' Read into a local and kept only with the photo shown, so btnOK always sends the
+            ' bytes of the photo on screen, also after a failed call.
+            Dim foto() As Byte = Nothing
+            Dim chiamataWS = ws.GetTimeFotoAccettazioneCandidatoExternal(Nothing, GetWsToken, _token, DataOra_registrazione, foto)
+            ChiudiClient(ws)
 
             If chiamataWS = ServiceReference.ResponseCode.ok Then
                 ' Only a photo registered at or after _OraRichiesta counts. When the service
                 ' returns no date, the comparison is Nothing and the branch is skipped.
                 If DataOra_registrazione >= _OraRichiesta Then
+                    Me.fotoExt_IMG = foto
                     Me.htxtIstruzioni.Height = 193
                     htxtIstruzioni.Text = t(49884)
                     Me.picRecording.Visible = True
@@ -138,9 +140,11 @@ Public Class frmAttesaAccettazione
                     lblbTitoloQR.Visible = False
 
                     If Me.fotoExt_IMG IsNot Nothing Then
+                        Dim precedente As Image = Me.picFotoExt.Image
                         Using ms As New MemoryStream(Me.fotoExt_IMG)
                             Me.picFotoExt.Image = Image.FromStream(ms)
                         End Using
+                        If precedente IsNot Nothing Then precedente.Dispose()
                         Me.picFotoExt.SizeMode = PictureBoxSizeMode.Zoom
                     Else
                         Me.picFotoExt.Image = Nothing
@@ -176,6 +180,7 @@ Public Class frmAttesaAccettazione
             _fotoExt_Esito = ""
             'leggo
             Dim chiamataWS = ws.GetStatoTestConnessioneExt(GetWsToken, _idTest.Value, valore, _fotoExt_Ms, _fotoExt_Esito, Me.fotoExt_IMG)
+            ChiudiClient(ws)
             If chiamataWS = ServiceReference.ResponseCode.ok Then
                 ' A value with no Ms yet means the phone is connected but the test is still
                 ' running, so polling continues.
@@ -199,9 +204,11 @@ Public Class frmAttesaAccettazione
                         lblbTitoloQR.Visible = False
 
 
+                        Dim precedente As Image = Me.picFotoExt.Image
                         Using ms As New MemoryStream(Me.fotoExt_IMG)
                             Me.picFotoExt.Image = Image.FromStream(ms)
                         End Using
+                        If precedente IsNot Nothing Then precedente.Dispose()
                     Else
                         Me.picFotoExt.Image = Nothing
                     End If
@@ -281,6 +288,7 @@ Public Class frmAttesaAccettazione
             End If
         Catch ex As Exception
             LogToFile(ex.Message & vbCrLf & ex.StackTrace)
+            If Not _idTest.HasValue Then tmrAttesaAccettazioneExternal.Start()
         End Try
     End Sub
 

@@ -169,6 +169,7 @@ Public Class frmAttesaAvvioProva
                     End If
 
                 End If
+                ChiudiClient(ws)
 
 
                 Dim DettaglioDisturbo As String = ""
@@ -225,12 +226,14 @@ Public Class frmAttesaAvvioProva
                         ' other result, including "Riprova", checks again, this time behind a wait
                         ' form.
                         If dlg.ShowDialog = Windows.Forms.DialogResult.OK Then
+                            dlg.Dispose()
                             Me.Close()
                             Exit Sub
                         End If
 
                         PrimoGiro = False
                     End While
+                    dlg.Dispose()
                 End If
 
                 ' Once pre-start is reported, the questions form takes over and the timer is left
@@ -246,6 +249,7 @@ Public Class frmAttesaAvvioProva
 
             Else
                 CommonFunction.LogToFile(ws.GetDescrizioneErrore(Res))
+                ChiudiClient(ws)
                 tmrAttesaAvvio.Start()
             End If
 

@@ -102,4 +102,37 @@ Public Class AttesaTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ProgrammaVietatoAbbandonaChiudeLaSalaSenzaAprireLaProva()
+        Inizio(Now.AddSeconds(-1))
+        Dim elenco As String = Path.Combine(dati, "software_non_consentiti.txt")
+        Dim originale As String = File.ReadAllText(elenco)
+        Dim p As Process = Process.Start("/bin/sleep", "60")
+        ' Dentro la finestra modale: sceglie Abbandona.
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.OfType(Of frmMsgDialog).FirstOrDefault(Function(x) x.Visible)
+                               If d IsNot Nothing Then d.btnOk.PerformClick()
+                           End Sub
+        Dim f As frmAttesaAvvioProva = Nothing
+        Try
+            File.AppendAllText(elenco, "sleep|Sleep" & vbLf)
+            ModMain.dtSWNonConsentiti = Nothing
+            f = New frmAttesaAvvioProva("Mario Rossi")
+            t.Start()
+            f.Show()
+            Assert.True(Attendi(Function() f.IsDisposed))
+            Assert.False(Attendi(Function() Application.OpenForms.OfType(Of frmDomande).Any(), 3))
+        Finally
+            t.Dispose()
+            p.Kill()
+            File.WriteAllText(elenco, originale)
+            ModMain.dtSWNonConsentiti = Nothing
+            For Each prova In Application.OpenForms.OfType(Of frmDomande).ToList()
+                prova.Close()
+            Next
+            If f IsNot Nothing AndAlso Not f.IsDisposed Then f.Close()
+        End Try
+    End Sub
+
 End Class
