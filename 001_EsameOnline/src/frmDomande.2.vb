@@ -18,17 +18,18 @@ Partial Public Class frmDomande
             Try
                 risultato = ws.GetNumeroDomande(CommonFunction.GetWsToken(), progDomandaFromDB, numDomandeTotali)
                 Dim valore As String = ""
-                risultato = ws.GetValoreImpostazione(Nothing, CommonFunction.GetWsToken(), "", valore)
+                If risultato = 0 Then risultato = ws.GetValoreImpostazione(Nothing, CommonFunction.GetWsToken(), "", valore)
                 If IsNumeric(valore) Then
                     ' A non-numeric setting leaves numRispostePerDomanda at its previous value.
                     numRispostePerDomanda = CInt(valore)
                 End If
             Catch ex As Exception
                 GestisciErroreWs(ex)
+                risultato = ErroreServizio
             End Try
-            ' Only the result of GetValoreImpostazione decides this branch, because it overwrites
-            ' the GetNumeroDomande result. If the first call throws, risultato is still 0, and the
-            ' layout uses the current numDomandeTotali.
+            ChiudiClient(ws)
+            ' The buttons are built only when both calls succeed; otherwise the first failure is
+            ' shown.
             If risultato = 0 Then
                 Dim maxColonne As Integer = 20
                 Dim numColonne, resto, numRighe As Integer
@@ -294,6 +295,7 @@ Partial Public Class frmDomande
             Catch ex As Exception
                 GestisciErroreWs(ex)
             End Try
+            ChiudiClient(ws)
             ' The decrypted reply is a flat list split by "|" in groups of three: question number,
             ' one unused field, then state.
             If risultato = 0 Then
@@ -357,6 +359,7 @@ Partial Public Class frmDomande
             Catch ex As Exception
                 GestisciErroreWs(ex)
             End Try
+            ChiudiClient(ws)
             If risultato = 0 Then
                 risposte = CommonFunction.Decrypt(risposte)
                 Dim valori() As String = risposte.Split("|"c)
@@ -404,6 +407,7 @@ Partial Public Class frmDomande
                 bgwGetDomanda.RunWorkerAsync(numDomanda)
             End If
         Catch ex As Exception
+            CommonFunction.LogToFile(ex)
             ' On failure the controls are re-enabled and any wait form is closed, so the screen
             ' does not stay locked.
             pnlNumDomande.Enabled = True
@@ -433,7 +437,9 @@ Partial Public Class frmDomande
                 CommonFunction.LogToFile_Timing("", inizioWs, fineWs)
             Catch ex As Exception
                 GestisciErroreWs(ex)
+                risultato = ErroreServizio
             End Try
+            ChiudiClient(ws)
             If risultato = 0 Then
                 Dim controlli() As Control = Nothing
                 Dim btn As Button = Nothing

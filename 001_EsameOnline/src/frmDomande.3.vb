@@ -162,8 +162,8 @@ Partial Public Class frmDomande
     End Sub
 
     ''' <summary>
-    ''' A Nothing result leaves the exam running. A False result shows the dialog and then always
-    ''' ends the process, whichever button was pressed.
+    ''' A Nothing result leaves the exam running. A False result shows the dialog: Riprova sends the
+    ''' same recording again, Termina ends the process.
     ''' </summary>
     Private Sub BackgroundWorkerSaveWebcamFile_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwSendAudio.RunWorkerCompleted
         Try
@@ -182,7 +182,13 @@ Partial Public Class frmDomande
                     d.btnAnnulla.Size = New System.Drawing.Size(180, 37)
 
                     d.btnAnnulla.Location = New System.Drawing.Point(510, d.btnOk.Location.Y)
-                    d.ShowDialog()
+                    ' The timer waits while the dialog is open, so AudioFile is still the recording that failed.
+                    tmrSendAudio.Stop()
+                    If d.ShowDialog() = DialogResult.OK Then
+                        tmrSendAudio.Start()
+                        bgwSendAudio.RunWorkerAsync(AudioFile)
+                        Exit Sub
+                    End If
 
 
                     CommonFunction.StopWebcam_AF(vspChat)
@@ -239,14 +245,14 @@ Partial Public Class frmDomande
 
                 LogToFile_Timing("GetDomanda", dadom, daris)
                 Dim dadomrisp As DateTime = Now
-                ' This overwrites numRis. From here the status checked later is that of
-                ' GetRisposta, or of GetDomandaSpeech when speech is on.
-                numRis = wsEP.GetRisposta(CommonFunction.GetWsToken, progDomandaFromDB, OpenForm, idRispostaSelezionata, flagRisposta)
+                ' Each later call runs only while the earlier ones succeeded, so numRis keeps the
+                ' first failure.
+                If numRis = 0 Then numRis = wsEP.GetRisposta(CommonFunction.GetWsToken, progDomandaFromDB, OpenForm, idRispostaSelezionata, flagRisposta)
                 Dim darisdomrisp As DateTime = Now
                 LogToFile_Timing("GetRisposta", dadomrisp, darisdomrisp)
 
 
-                If TestoPronunciatoCheck Then
+                If TestoPronunciatoCheck AndAlso numRis = 0 Then
 
                     Dim risorsepronunciate As String = String.Empty
                     dadom = Now
@@ -276,8 +282,10 @@ Partial Public Class frmDomande
                 End If
 
             Catch ex As Exception
-
+                LogToFile(ex)
+                numRis = ErroreServizio
             End Try
+            ChiudiClient(wsEP)
 
             ' The order must match the indexes 0 to 5 read in
             ' BackgroundWorkerDomande_RunWorkerCompleted.
@@ -390,6 +398,8 @@ Partial Public Class frmDomande
                 End If
                 Dim startTimeFrmFine As DateTime = Now
                 LogToFile_Timing("Chiusura frmWait", startTimeFrmCaricato, startTimeFrmFine)
+            Else
+                MsgBox(GetDescrizioneErrore(numRis), MsgBoxStyle.OkOnly)
             End If
 
 
@@ -545,9 +555,9 @@ Partial Public Class frmDomande
 
             Dim synthRespoce As SynthesizeSpeechResponse = pollyClient.SynthesizeSpeech(synRequest)
             ' FileMode.Create overwrites any partial file left by an earlier failed attempt.
-            Dim outFile As FileStream = File.Open(fileName, FileMode.Create)
-            synthRespoce.AudioStream.CopyTo(outFile)
-            outFile.Close()
+            Using outFile As FileStream = File.Open(fileName, FileMode.Create)
+                synthRespoce.AudioStream.CopyTo(outFile)
+            End Using
 
         Catch ex As Exception
             ' Failures only show a message box. No file is written, so the next call for the same

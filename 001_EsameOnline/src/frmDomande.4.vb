@@ -151,12 +151,12 @@ Partial Public Class frmDomande
                 Throw New Exception("File Audio Mancante")
             End If
 
-            ' The toolbar is switched to the playing state before the new URL is assigned.
-            GestioneLbl("USER_CLICK")
-
             ' Records the resolved path, including the replay case.
             ultimoFileRiprodotto = pathTEMP
             Player.URL = pathTEMP
+
+            ' The toolbar is switched to the playing state once the new URL is assigned.
+            GestioneLbl("USER_CLICK")
 
             displayMedia()
             Player.controls.play()
@@ -396,17 +396,18 @@ Partial Public Class frmDomande
             Player.controls.stop()
             GestioneLbl("USER_CLICK_STOP")
 
-            ' The whole folder is removed, so every file is regenerated at the new speed.
-            My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
+            ' The whole folder is removed, if there is one, so every file is regenerated at the new speed.
+            If IO.Directory.Exists(_AudioTestiPath) Then My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
             RileggiTesti()
             ' Nothing makes CaricaProssimoFile replay the URL that was loaded before the change.
             CaricaProssimoFile(Nothing)
 
         Catch ex As Exception
+            CommonFunction.LogToFile(ex)
         Finally
 
             ' Finally closes the wait form even when regeneration fails, because errors are
-            ' swallowed above.
+            ' only logged above.
             vBfRfw4GiY.Close()
 
         End Try
@@ -435,11 +436,12 @@ Partial Public Class frmDomande
             Player.controls.stop()
             GestioneLbl("USER_CLICK_STOP")
 
-            My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
+            If IO.Directory.Exists(_AudioTestiPath) Then My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
             RileggiTesti()
             CaricaProssimoFile(Nothing)
 
         Catch ex As Exception
+            CommonFunction.LogToFile(ex)
         Finally
 
             vBfRfw4GiY.Close()
@@ -467,11 +469,12 @@ Partial Public Class frmDomande
             Player.controls.stop()
             GestioneLbl("USER_CLICK_STOP")
 
-            My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
+            If IO.Directory.Exists(_AudioTestiPath) Then My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
             RileggiTesti()
             CaricaProssimoFile(Nothing)
 
         Catch ex As Exception
+            CommonFunction.LogToFile(ex)
         Finally
 
             vBfRfw4GiY.Close()
@@ -498,11 +501,12 @@ Partial Public Class frmDomande
             Player.controls.stop()
             GestioneLbl("USER_CLICK_STOP")
 
-            My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
+            If IO.Directory.Exists(_AudioTestiPath) Then My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
             RileggiTesti()
             CaricaProssimoFile(Nothing)
 
         Catch ex As Exception
+            CommonFunction.LogToFile(ex)
         Finally
 
             vBfRfw4GiY.Close()
@@ -528,11 +532,12 @@ Partial Public Class frmDomande
             Player.controls.stop()
             GestioneLbl("USER_CLICK_STOP")
 
-            My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
+            If IO.Directory.Exists(_AudioTestiPath) Then My.Computer.FileSystem.DeleteDirectory(_AudioTestiPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
             RileggiTesti()
             CaricaProssimoFile(Nothing)
 
         Catch ex As Exception
+            CommonFunction.LogToFile(ex)
         Finally
 
             vBfRfw4GiY.Close()

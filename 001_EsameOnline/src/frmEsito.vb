@@ -36,6 +36,7 @@ Public Class frmEsito
                 ' code, so the service is asked to describe -1.
                 RetCode = -1
             End Try
+            ChiudiClient(ws)
 
 
             If RetCode = 0 Then
@@ -63,10 +64,11 @@ Public Class frmEsito
             Dim ws As New ServiceReference.ProveValutativeWSSoapClient(
                 "ProveValutativeWSSoap", CommonFunction.GetWsAddress(0))
             Dim s = ws.GetDescrizioneErrore(codiceErrore)
+            ChiudiClient(ws)
             Return s
         Catch ex As Exception
-            ' An empty string here means the error box opens with no text.
-            Return ""
+            ' Without the service's description the error box still shows the code.
+            Return "Servizio non raggiungibile (errore " & codiceErrore & ")"
         End Try
 
 

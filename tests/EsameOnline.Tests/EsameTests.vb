@@ -78,6 +78,60 @@ Public Class EsameTests
         End Using
     End Sub
 
+    ''' <summary>Ferma o riavvia il servizio sostitutivo, sulla stessa porta e sugli stessi dati.</summary>
+    Private Sub ServizioAcceso(acceso As Boolean)
+        Dim host = GetType(ServizioFixture).GetField("host", BindingFlags.NonPublic Or BindingFlags.Instance)
+        If acceso Then
+            host.SetValue(servizio, ProveValutativeWS.Programma.Avvia(New Uri(GetWsAddress(0)).Port, servizio.Cartella))
+        Else
+            CType(host.GetValue(servizio), ServiceModel.ServiceHost).Close()
+        End If
+    End Sub
+
+    <Fact>
+    Public Sub UnaDomandaNonCaricataLasciaLaDomandaMostrataEDiceLErrore()
+        Dim impostazioni As String = Path.Combine(servizio.Cartella, "impostazioni.txt")
+        Dim domande As String = Path.Combine(servizio.Cartella, "domande.txt")
+        Dim originaliImpostazioni As String() = File.ReadAllLines(impostazioni)
+        Dim originaliDomande As String() = File.ReadAllLines(domande)
+        Dim messaggi As Integer = 0
+        Dim t As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim m = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "MessageBoxForm")
+                               If m Is Nothing Then Return
+                               messaggi += 1
+                               m.Close()
+                           End Sub
+        ' Senza la lettura dei testi, la domanda viene da GetDomanda e GetRisposta soltanto.
+        File.WriteAllLines(impostazioni, originaliImpostazioni.Select(Function(r) If(r.StartsWith("SPEECH_ATTIVO|"), "SPEECH_ATTIVO|False", r)))
+        Try
+            t.Start()
+            Using f = ApriProva()
+                ' La domanda 2 non c'è più: GetDomanda la rifiuta, GetRisposta no.
+                File.WriteAllLines(domande, originaliDomande.Where(Function(r) Not r.StartsWith("2|")))
+                f.btnDomSucc.PerformClick()
+                Attendi(f)
+                File.WriteAllLines(domande, originaliDomande)
+                ' Il servizio non risponde.
+                ServizioAcceso(False)
+                Try
+                    f.btnDomSucc.PerformClick()
+                    Attendi(f)
+                Finally
+                    ServizioAcceso(True)
+                End Try
+                ' La risposta va alla domanda 1, quella ancora mostrata.
+                Rispondi(f, f.btnRisp2, f.btnRispCerta)
+                Assert.Equal({Color.Green, Color.White}, {Numero(f, 1).BackColor, Numero(f, 2).BackColor})
+                Assert.Equal(2, messaggi)
+            End Using
+        Finally
+            t.Dispose()
+            File.WriteAllLines(impostazioni, originaliImpostazioni)
+            File.WriteAllLines(domande, originaliDomande)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub TerminaProvaMostraIlPunteggioDelleRisposteSalvate()
         Using f = ApriProva()
