@@ -78,11 +78,14 @@ Partial Public Class CommonFunction
 
     ''' <summary>La descrizione che il servizio dà di un codice d'errore.</summary>
     Public Shared Function GetDescrizioneErrore(codice As Integer) As String
+        Dim ws As New ServiceReference.ProveValutativeWSSoapClient("ProveValutativeWSSoap", GetWsAddress(0))
         Try
-            Return New ServiceReference.ProveValutativeWSSoapClient("ProveValutativeWSSoap", GetWsAddress(0)).GetDescrizioneErrore(codice)
+            Return ws.GetDescrizioneErrore(codice)
         Catch ex As Exception
             LogToFile(ex)
             Return "Servizio non raggiungibile (errore " & codice & ")"
+        Finally
+            ChiudiClient(ws)
         End Try
     End Function
 

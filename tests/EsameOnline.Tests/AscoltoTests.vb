@@ -86,7 +86,7 @@ Public Class AscoltoTests
                 Attendi(Function() Not f.bgwSendAudio.IsBusy, 30)
                 If Directory.Exists(ricevuti) Then prima = Directory.GetFiles(ricevuti)
                 ' Il servizio rifiuta l'invio: il suo token è cambiato.
-                File.WriteAllLines(impostazioni, originali.Select(Function(r) If(r.StartsWith("TOKEN_SERVIZIO|"), "TOKEN_SERVIZIO|scaduto", r)))
+                servizio.Imposta("TOKEN_SERVIZIO", "scaduto")
                 riprova.Start()
                 Thread.Sleep(300)
                 GetType(frmDomande).GetMethod("tmrSendAudio_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, EventArgs.Empty})

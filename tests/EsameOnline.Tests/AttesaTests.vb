@@ -14,19 +14,7 @@ Public Class AttesaTests
 
     ''' <summary>L'ora di inizio della sessione nei dati del servizio.</summary>
     Private Sub Inizio(ora As Date)
-        Dim f As String = Path.Combine(dati, "impostazioni.txt")
-        File.WriteAllLines(f, File.ReadAllLines(f).Where(Function(r) Not r.StartsWith("OraInizioMissione|")).Concat({"OraInizioMissione|" & Format(ora, "yyyy-MM-dd HH:mm:ss")}))
-    End Sub
-
-
-    ''' <summary>Ferma il servizio del fixture (False) o lo riavvia sulla stessa porta e sugli stessi dati (True).</summary>
-    Private Sub Servizio(acceso As Boolean)
-        Dim host = GetType(ServizioFixture).GetField("host", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        If acceso Then
-            host.SetValue(fixture, ProveValutativeWS.Programma.Avvia(New Uri(GetWsAddress(0)).Port, dati))
-        Else
-            CType(host.GetValue(fixture), ServiceModel.ServiceHost).Close()
-        End If
+        fixture.Imposta("OraInizioMissione", Format(ora, "yyyy-MM-dd HH:mm:ss"))
     End Sub
 
     <Fact>
@@ -81,13 +69,13 @@ Public Class AttesaTests
                                persa = d
                                d.btnRiConnetti.PerformClick()
                                primoTentativoFallito = d.txtRiconnessioneKO.Visible
-                               Servizio(True)
+                               fixture.Acceso(True)
                                d.btnRiConnetti.PerformClick()
                                riconnesso = d.DialogResult = DialogResult.OK
                                If Not riconnesso Then d.DialogResult = DialogResult.Abort
                            End Sub
         Try
-            Servizio(False)
+            fixture.Acceso(False)
             t.Start()
             f.Show()
             Assert.True(Attendi(Function() persa IsNot Nothing AndAlso Not persa.Visible))
@@ -96,7 +84,7 @@ Public Class AttesaTests
             f.txtTempoMancante.Clear()
             Assert.True(Attendi(Function() f.txtTempoMancante.Text.StartsWith("9min")))
         Finally
-            If persa Is Nothing Then Servizio(True)
+            If persa Is Nothing Then fixture.Acceso(True)
             t.Dispose()
             f.Close()
         End Try

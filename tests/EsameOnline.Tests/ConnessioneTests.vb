@@ -19,18 +19,12 @@ Public Class ConnessioneTests
     Public Sub New(servizio As ServizioFixture)
         Me.servizio = servizio
         ' La versione del client pubblicata dal servizio è quella del programma che esegue i test.
-        Imposta("HASHDOWNLOADCLIENT", Application.ExecutablePath)
-        Imposta("TEST_DOWNLOAD_KB", "512")
+        servizio.Imposta("HASHDOWNLOADCLIENT", Application.ExecutablePath)
+        servizio.Imposta("TEST_DOWNLOAD_KB", "512")
         setConfigAttrib("WindowsVideoDeviceName", "Webcam virtuale")
         setConfigAttrib("WindowsAudioDeviceId", New CoreAudioApi.MMDeviceEnumerator().EnumerateAudioEndPoints(CoreAudioApi.EDataFlow.eCapture, CoreAudioApi.EDeviceState.DEVICE_STATE_ACTIVE)(0).ID)
         setConfigAttrib("WebcamImmagine", "")
         setConfigAttrib("MicrofonoWav", QuieteEVoce)
-    End Sub
-
-    ''' <summary>Scrive chiave|valore in impostazioni.txt del servizio, al posto della riga che c'era.</summary>
-    Private Sub Imposta(chiave As String, valore As String)
-        Dim impostazioni As String = Path.Combine(servizio.Cartella, "impostazioni.txt")
-        File.WriteAllLines(impostazioni, File.ReadAllLines(impostazioni).Where(Function(r) Not r.StartsWith(chiave & "|")).Concat({chiave & "|" & valore}))
     End Sub
 
     ''' <summary>Esegue il test confermando i due messaggi (avvio e verdetto), poi chiude la form.</summary>
@@ -84,7 +78,7 @@ Public Class ConnessioneTests
     Public Sub VelocitaFotoEAudioSottoSogliaDannoInsufficiente()
         ' 40 KB: scaricati in meno di un secondo (contato come uno) sono 40 KB/s, sotto i 50 del download e sopra i 30
         ' dell'upload; webcam nera; parlato durante le foto e silenzio dopo.
-        Imposta("TEST_DOWNLOAD_KB", "40")
+        servizio.Imposta("TEST_DOWNLOAD_KB", "40")
         Dim nera As String = Path.Combine(Path.GetTempPath(), "connessione_nera.png")
         Using b As New Bitmap(320, 240)
             b.Save(nera, Imaging.ImageFormat.Png)

@@ -78,16 +78,6 @@ Public Class EsameTests
         End Using
     End Sub
 
-    ''' <summary>Ferma o riavvia il servizio sostitutivo, sulla stessa porta e sugli stessi dati.</summary>
-    Private Sub ServizioAcceso(acceso As Boolean)
-        Dim host = GetType(ServizioFixture).GetField("host", BindingFlags.NonPublic Or BindingFlags.Instance)
-        If acceso Then
-            host.SetValue(servizio, ProveValutativeWS.Programma.Avvia(New Uri(GetWsAddress(0)).Port, servizio.Cartella))
-        Else
-            CType(host.GetValue(servizio), ServiceModel.ServiceHost).Close()
-        End If
-    End Sub
-
     <Fact>
     Public Sub UnaDomandaNonCaricataLasciaLaDomandaMostrataEDiceLErrore()
         Dim impostazioni As String = Path.Combine(servizio.Cartella, "impostazioni.txt")
@@ -103,7 +93,7 @@ Public Class EsameTests
                                m.Close()
                            End Sub
         ' Senza la lettura dei testi, la domanda viene da GetDomanda e GetRisposta soltanto.
-        File.WriteAllLines(impostazioni, originaliImpostazioni.Select(Function(r) If(r.StartsWith("SPEECH_ATTIVO|"), "SPEECH_ATTIVO|False", r)))
+        servizio.Imposta("SPEECH_ATTIVO", "False")
         Try
             t.Start()
             Using f = ApriProva()
@@ -113,12 +103,12 @@ Public Class EsameTests
                 Attendi(f)
                 File.WriteAllLines(domande, originaliDomande)
                 ' Il servizio non risponde.
-                ServizioAcceso(False)
+                servizio.Acceso(False)
                 Try
                     f.btnDomSucc.PerformClick()
                     Attendi(f)
                 Finally
-                    ServizioAcceso(True)
+                    servizio.Acceso(True)
                 End Try
                 ' La risposta va alla domanda 1, quella ancora mostrata.
                 Rispondi(f, f.btnRisp2, f.btnRispCerta)

@@ -18,7 +18,18 @@ Public Class ServizioFixture
         ' PORTA_TEST sposta il servizio (e l'indirizzo del client) su un'altra porta, per più prove in parallelo.
         Dim porta As String = Environment.GetEnvironmentVariable("PORTA_TEST")
         If porta <> "" Then setConfigAttrib("IndirizzoServizio0", "http://127.0.0.1:" & porta & ProveValutativeWS.Programma.Percorso)
-        host = ProveValutativeWS.Programma.Avvia(New Uri(GetWsAddress(0)).Port, Cartella)
+        Acceso(True)
+    End Sub
+
+    ''' <summary>Ferma il servizio (False) o lo riavvia sulla stessa porta e sugli stessi dati (True).</summary>
+    Public Sub Acceso(valore As Boolean)
+        If valore Then host = ProveValutativeWS.Programma.Avvia(New Uri(GetWsAddress(0)).Port, Cartella) Else host.Close()
+    End Sub
+
+    ''' <summary>Scrive chiave|valore in impostazioni.txt del servizio, al posto della riga che c'era.</summary>
+    Public Sub Imposta(chiave As String, valore As String)
+        Dim impostazioni As String = Path.Combine(Cartella, "impostazioni.txt")
+        File.WriteAllLines(impostazioni, File.ReadAllLines(impostazioni).Where(Function(r) Not r.StartsWith(chiave & "|")).Concat({chiave & "|" & valore}))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
