@@ -160,11 +160,14 @@ Partial Public Class CommonFunction
 
     ''' <summary>Vero se il servizio riconosce il token d'esame (ne dà il numero di questionario).</summary>
     Public Shared Function VerificaTokenEsame(token As String) As Boolean
+        Dim ws As New ServiceReference.ProveValutativeWSSoapClient("ProveValutativeWSSoap", GetWsAddress(0))
         Try
-            Return New ServiceReference.ProveValutativeWSSoapClient("ProveValutativeWSSoap", GetWsAddress(0)).GetNumeroQuestionario(GetWsToken(), token, 0) >= 0
+            Return ws.GetNumeroQuestionario(GetWsToken(), token, 0) >= 0
         Catch ex As Exception
             LogToFile(ex)
             Return False
+        Finally
+            ChiudiClient(ws)
         End Try
     End Function
 

@@ -84,7 +84,9 @@ Public Class frmAccesso
     Friend Shared Function LoginAccettazioneFoto(ByRef nominativo As String) As Integer
         Try
             Dim ws As New ServiceReference.ProveValutativeWSSoapClient("ProveValutativeWSSoap", GetWsAddress(0))
-            Return ws.LoginAccettazione(GetWsToken(), encUsername, encPassword, AccFotoCandidato, TokenEsame, nominativo)
+            Dim esito As Integer = ws.LoginAccettazione(GetWsToken(), encUsername, encPassword, AccFotoCandidato, TokenEsame, nominativo)
+            ChiudiClient(ws)
+            Return esito
         Catch ex As Exception
             LogToFile(ex.Message & vbCrLf & ex.StackTrace)
             Return -1

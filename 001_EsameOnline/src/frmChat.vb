@@ -36,11 +36,13 @@ Public Class frmChat
         tmrChat.Stop()
         Try
             Dim Messaggi() As String = Nothing
-            If Servizio().GetChatMsgCommissioneNonLetti(CommonFunction.GetWsToken(), TokenEsame, Messaggi) = 0 AndAlso Messaggi IsNot Nothing Then
+            Dim ws = Servizio()
+            If ws.GetChatMsgCommissioneNonLetti(CommonFunction.GetWsToken(), TokenEsame, Messaggi) = 0 AndAlso Messaggi IsNot Nothing Then
                 For Each m As String In Messaggi
                     Scrivi("Commissione", m)
                 Next
             End If
+            CommonFunction.ChiudiClient(ws)
         Catch ex As Exception
             CommonFunction.LogToFile(ex)
         End Try
@@ -51,10 +53,12 @@ Public Class frmChat
         Dim Messaggio As String = txtMessage.Text.Trim
         If Messaggio.Length = 0 Then Exit Sub
         Try
-            If Servizio().SendChatMsgToCommissione(CommonFunction.GetWsToken(), TokenEsame, Messaggio) = 0 Then
+            Dim ws = Servizio()
+            If ws.SendChatMsgToCommissione(CommonFunction.GetWsToken(), TokenEsame, Messaggio) = 0 Then
                 Scrivi("Candidato", Messaggio)
                 txtMessage.Clear()
             End If
+            CommonFunction.ChiudiClient(ws)
         Catch ex As Exception
             CommonFunction.LogToFile(ex)
         End Try

@@ -19,7 +19,9 @@ Partial Public Class frmDomande
     Private Function MaxProgDomanda() As Integer
         Dim numero As Integer
         Try
-            Dim risultato As Integer = Servizio().GetNumeroQuestionario(GetWsToken(), TokenEsame, numero)
+            Dim ws = Servizio()
+            Dim risultato As Integer = ws.GetNumeroQuestionario(GetWsToken(), TokenEsame, numero)
+            ChiudiClient(ws)
             If risultato <> 0 Then LogToFile("GetNumeroQuestionario: " & GetDescrizioneErrore(risultato))
         Catch ex As Exception
             GestisciErroreWs(ex)
@@ -29,7 +31,9 @@ Partial Public Class frmDomande
 
     Private Sub numDomandeMessaggio()
         Try
-            Servizio().GetNumeroDomande(GetWsToken(), progDomandaFromDB, numDomandeTotali)
+            Dim ws = Servizio()
+            ws.GetNumeroDomande(GetWsToken(), progDomandaFromDB, numDomandeTotali)
+            ChiudiClient(ws)
         Catch ex As Exception
             GestisciErroreWs(ex)
         End Try
@@ -51,7 +55,9 @@ Partial Public Class frmDomande
     Private Sub countdownSeconds()
         Dim valore As String = ""
         Try
-            Servizio().GetValoreImpostazione(Nothing, GetWsToken(), "DURATA_ESAME", valore)
+            Dim ws = Servizio()
+            ws.GetValoreImpostazione(Nothing, GetWsToken(), "DURATA_ESAME", valore)
+            ChiudiClient(ws)
         Catch ex As Exception
             GestisciErroreWs(ex)
         End Try
@@ -111,7 +117,9 @@ Partial Public Class frmDomande
         Dim risultato As Integer = ErroreServizio
         Try
             Dim risposta As Integer = Array.FindIndex(PulsantiRisposta(), Function(b) CBool(b.Tag)) + 1
-            risultato = Servizio().SetRisposta(GetWsToken(), TokenEsame, progDomandaFromDB, progDomanda_Corrente, risposta, sender Is btnRispCerta)
+            Dim ws = Servizio()
+            risultato = ws.SetRisposta(GetWsToken(), TokenEsame, progDomandaFromDB, progDomanda_Corrente, risposta, sender Is btnRispCerta)
+            ChiudiClient(ws)
         Catch ex As Exception
             GestisciErroreWs(ex)
         End Try
@@ -134,7 +142,9 @@ Partial Public Class frmDomande
         tmrCountdown.Stop()
         Dim risultato As Integer = ErroreServizio
         Try
-            risultato = Servizio().SetTerminaEsameCandidato(GetWsToken(), TokenEsame)
+            Dim ws = Servizio()
+            risultato = ws.SetTerminaEsameCandidato(GetWsToken(), TokenEsame)
+            ChiudiClient(ws)
         Catch ex As Exception
             GestisciErroreWs(ex)
         End Try

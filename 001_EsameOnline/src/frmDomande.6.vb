@@ -15,7 +15,9 @@ Partial Public Class frmDomande
         awsAccessKey = getConfigAttrib("PollyAccessKey", "")
         awsAccessSecret = getConfigAttrib("PollySecretKey", "")
         Try
-            Servizio().GetAttivoSpeech(GetWsToken(), TokenEsame, TestoPronunciatoCheck)
+            Dim ws = Servizio()
+            ws.GetAttivoSpeech(GetWsToken(), TokenEsame, TestoPronunciatoCheck)
+            ChiudiClient(ws)
         Catch ex As Exception
             GestisciErroreWs(ex)
         End Try
