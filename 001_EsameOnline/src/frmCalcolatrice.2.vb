@@ -113,7 +113,7 @@ Partial Public Class frmCalcolatrice
     Private Sub performCalculation()
         Try
             isOperatorClicked = False
-            secondNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
+            secondNumber = ValoreDisplay()
 
             CurrentOpStart = secondNumber
             ' With an empty display Val gives 0, but this check leaves result unchanged, so
@@ -151,7 +151,7 @@ Partial Public Class frmCalcolatrice
             If (percentOf) Then
                 ' In this mode the display holds an exponent for percentBase: base 2 and display
                 ' "3" give 8.
-                txtDisplay.Text = percentBase ^ (Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")))
+                txtDisplay.Text = percentBase ^ (ValoreDisplay())
 
                 percentOf = False
                 result = 0
@@ -162,7 +162,7 @@ Partial Public Class frmCalcolatrice
             End If
 
             isOperatorClicked = False
-            secondNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
+            secondNumber = ValoreDisplay()
             CurrentOpStart = secondNumber
             ' An empty display means no second operand, so the history shows the total as it
             ' stands.
@@ -178,22 +178,22 @@ Partial Public Class frmCalcolatrice
                 Select Case lastOperator
                     Case "-"
                         txtDisplay.Text = result - secondNumber
-                        baseNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
+                        baseNumber = ValoreDisplay()
                     Case "+"
                         txtDisplay.Text = result + secondNumber
-                        baseNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
+                        baseNumber = ValoreDisplay()
                     Case "/"
                         txtDisplay.Text = result / secondNumber
-                        baseNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
+                        baseNumber = ValoreDisplay()
                     Case "*"
                         txtDisplay.Text = result * secondNumber
-                        baseNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
+                        baseNumber = ValoreDisplay()
                     Case "%"
                         txtDisplay.Text = result Mod secondNumber
-                        baseNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
+                        baseNumber = ValoreDisplay()
                     Case Else
                         If lastNumber = "" Then
-                            baseNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
+                            baseNumber = ValoreDisplay()
                         End If
                         fattore1 = 0
                         CurrentOpStart = 0
@@ -237,7 +237,7 @@ Partial Public Class frmCalcolatrice
             percentOf = False
 
             If txtDisplay.Text <> "" Then
-                firstNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
+                firstNumber = ValoreDisplay()
 
 
                 ' Must run before lastOperator is overwritten, because it applies the previous
@@ -246,7 +246,7 @@ Partial Public Class frmCalcolatrice
 
                 lastOperator = "*"
                 isOperatorClicked = False
-                fattore1 = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
+                fattore1 = ValoreDisplay()
                 lastProcess = "moltiplicazione"
                 lastNumber = "*"
                 txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastNumber & " "
@@ -293,13 +293,13 @@ Partial Public Class frmCalcolatrice
             percentOf = False
 
             If txtDisplay.Text <> "" Then
-                firstNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
+                firstNumber = ValoreDisplay()
                 performCalculation()
 
 
                 lastOperator = "+"
                 isOperatorClicked = False
-                fattore1 = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
+                fattore1 = ValoreDisplay()
                 lastProcess = "addizione"
                 lastNumber = "+"
                 txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastNumber & " "
@@ -340,7 +340,7 @@ Partial Public Class frmCalcolatrice
             percentOf = False
 
             If txtDisplay.Text <> "" Then
-                firstNumber = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
+                firstNumber = ValoreDisplay()
                 performCalculation()
 
                 lastOperator = "/"

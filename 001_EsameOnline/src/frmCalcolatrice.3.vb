@@ -156,7 +156,7 @@ Partial Public Class frmCalcolatrice
             If Len(txtDisplay.Text.Trim) <> 0 Then
                 ' The history is written before the display is overwritten, because both lines
                 ' read the operand from the display.
-                txtHistory.Text += "sin(" & Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")) & ")"
+                txtHistory.Text += "sin(" & ValoreDisplay() & ")"
                 ' Moving the caret to the end and scrolling keeps the newest entry visible in the
                 ' history box.
                 txtHistory.SelectionStart = txtHistory.TextLength
@@ -165,7 +165,7 @@ Partial Public Class frmCalcolatrice
                 ' character. A result shown with the current culture can hold a comma, so the
                 ' comma is replaced before every read. For example, "2,5" becomes "2.5" and reads
                 ' as 2.5 instead of 2.
-                txtDisplay.Text = (Math.Sin(Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))))
+                txtDisplay.Text = (Math.Sin(ValoreDisplay()))
             End If
         Catch ex As Exception
         End Try
@@ -212,10 +212,10 @@ Partial Public Class frmCalcolatrice
         Try
             ' Math.Exp does not throw. An input above about 709.78 shows Infinity in the display.
             If Len(txtDisplay.Text) <> 0 Then
-                txtHistory.Text += "exp(" & Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")) & ")"
+                txtHistory.Text += "exp(" & ValoreDisplay() & ")"
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
-                txtDisplay.Text = (Math.Exp(Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))))
+                txtDisplay.Text = (Math.Exp(ValoreDisplay()))
             End If
         Catch ex As Exception
         End Try
@@ -241,12 +241,12 @@ Partial Public Class frmCalcolatrice
 
         Try
             If txtDisplay.Text.Length <> 0 Then
-                txtHistory.Text += "ln(" & Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")) & ")"
+                txtHistory.Text += "ln(" & ValoreDisplay() & ")"
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
                 ' Math.Log with base Math.E gives the natural log. An input of 0 gives negative
                 ' infinity and a negative input gives NaN, with no exception.
-                txtDisplay.Text = (Math.Log(Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")), Math.E))
+                txtDisplay.Text = (Math.Log(ValoreDisplay(), Math.E))
             End If
         Catch ex As Exception
         End Try
@@ -295,12 +295,12 @@ Partial Public Class frmCalcolatrice
     Private Sub btn1x_Click(sender As Object, e As EventArgs) Handles btn1x.Click
 
         Try
-            txtHistory.Text += "1/" & Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")) & " = "
+            txtHistory.Text += "1/" & ValoreDisplay() & " = "
             txtHistory.SelectionStart = txtHistory.TextLength
             txtHistory.ScrollToCaret()
             ' Val returns a Double, so "/" is floating division. An empty or zero display gives
             ' Infinity instead of an exception, and the Catch does not run.
-            txtDisplay.Text = (1 / Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")))
+            txtDisplay.Text = (1 / ValoreDisplay())
         Catch ex As Exception
         End Try
         btnEquals.Select()
@@ -345,12 +345,12 @@ Partial Public Class frmCalcolatrice
 
         Try
             If txtDisplay.Text.Length <> 0 Then
-                txtHistory.Text += "log(" & Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")) & ")"
+                txtHistory.Text += "log(" & ValoreDisplay() & ")"
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
                 ' Math.Log10 follows the same rules as ln: 0 gives negative infinity and a
                 ' negative input gives NaN. For example, 1000 gives 3.
-                txtDisplay.Text = (Math.Log10(Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))))
+                txtDisplay.Text = (Math.Log10(ValoreDisplay()))
             End If
         Catch ex As Exception
         End Try

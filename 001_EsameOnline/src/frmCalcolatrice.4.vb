@@ -25,13 +25,13 @@ Partial Public Class frmCalcolatrice
         Try
             ' The operand is logged before the display is overwritten, so the history shows the
             ' input, e.g. "5!". The entry is written even if the calculation below fails.
-            txtHistory.Text = txtHistory.Text & Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")) & "!" & vbCrLf
+            txtHistory.Text = txtHistory.Text & ValoreDisplay() & "!" & vbCrLf
             txtHistory.SelectionStart = txtHistory.TextLength
             txtHistory.ScrollToCaret()
 
             ' Val returns 0 for text it cannot read rather than throwing, so such text gives 1
             ' here.
-            Dim tmpN As Double = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
+            Dim tmpN As Double = ValoreDisplay()
             Dim tmpResult As Double = 1
             ' This multiplies n, n-1, n-2 while the value stays above 1. For 5 that is 5*4*3*2 =
             ' 120. For 4.5 it is 4.5*3.5*2.5*1.5 = 59.0625. Zero, one and negatives leave the
@@ -151,13 +151,13 @@ Partial Public Class frmCalcolatrice
         If bAudioFeedBack = True Then
         End If
         Try
-            txtHistory.Text = txtHistory.Text & "Round(" & Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")) & ")" & vbCrLf
+            txtHistory.Text = txtHistory.Text & "Round(" & ValoreDisplay() & ")" & vbCrLf
             ' Moving the caret to the end and scrolling keeps the newest history line in view.
             txtHistory.SelectionStart = txtHistory.TextLength
             txtHistory.ScrollToCaret()
 
             ' Math.Round uses round-half-to-even by default: 2.5 becomes 2 and 3.5 becomes 4.
-            txtDisplay.Text = Math.Round(Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")))
+            txtDisplay.Text = Math.Round(ValoreDisplay())
         Catch ex As Exception
             ' This is the only handler here that shows the full exception text to the user. The
             ' others either swallow errors or write "Error".
@@ -186,12 +186,12 @@ Partial Public Class frmCalcolatrice
         If bAudioFeedBack = True Then
         End If
         Try
-            txtHistory.Text = txtHistory.Text & "Floor(" & Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")) & ")" & vbCrLf
+            txtHistory.Text = txtHistory.Text & "Floor(" & ValoreDisplay() & ")" & vbCrLf
             txtHistory.SelectionStart = txtHistory.TextLength
             txtHistory.ScrollToCaret()
 
             ' This rounds to two decimal places, e.g. 3.14159 becomes 3.14.
-            txtDisplay.Text = Math.Round(Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")), 2)
+            txtDisplay.Text = Math.Round(ValoreDisplay(), 2)
         Catch ex As Exception
         End Try
         btnEquals.Select()
@@ -219,7 +219,7 @@ Partial Public Class frmCalcolatrice
         Try
             ' Truncate cuts toward zero: 2.7 becomes 2 and -2.7 becomes -2. No history line is
             ' written for this operation.
-            txtDisplay.Text = Math.Truncate(Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")))
+            txtDisplay.Text = Math.Truncate(ValoreDisplay())
         Catch ex As Exception
         End Try
 
@@ -246,7 +246,7 @@ Partial Public Class frmCalcolatrice
         End If
         Try
             ' Ceiling goes toward positive infinity: 2.1 becomes 3 and -2.7 becomes -2.
-            txtDisplay.Text = Math.Ceiling(Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")))
+            txtDisplay.Text = Math.Ceiling(ValoreDisplay())
         Catch ex As Exception
         End Try
 
@@ -275,7 +275,7 @@ Partial Public Class frmCalcolatrice
             btnOperatorPressed = True
             ' The base is captured before the display is cleared, so the next number typed is the
             ' exponent.
-            secondValue = Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
+            secondValue = ValoreDisplay()
             percentOf = True
             percentBase = secondValue
             If Trim(myNextOperator) <> "" Then
@@ -314,11 +314,11 @@ Partial Public Class frmCalcolatrice
         Try
             ' The history line records the original operand, e.g. "3^2", before the display is
             ' replaced with 9.
-            txtHistory.Text = txtHistory.Text & Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")) & "^" & 2 & vbCrLf
+            txtHistory.Text = txtHistory.Text & ValoreDisplay() & "^" & 2 & vbCrLf
             txtHistory.SelectionStart = txtHistory.TextLength
             txtHistory.ScrollToCaret()
 
-            txtDisplay.Text = Math.Pow(Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")), 2)
+            txtDisplay.Text = Math.Pow(ValoreDisplay(), 2)
         Catch ex As Exception
         End Try
         btnEquals.Select()
@@ -346,7 +346,7 @@ Partial Public Class frmCalcolatrice
             End If
             ' Cubing and the fourth power update only the display; nothing is added to the
             ' history.
-            txtDisplay.Text = Math.Pow(Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")), 3)
+            txtDisplay.Text = Math.Pow(ValoreDisplay(), 3)
         Catch
 
         End Try
@@ -372,7 +372,7 @@ Partial Public Class frmCalcolatrice
         Try
             If bAudioFeedBack = True Then
             End If
-            txtDisplay.Text = Math.Pow(Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")), 4)
+            txtDisplay.Text = Math.Pow(ValoreDisplay(), 4)
         Catch
 
         End Try
@@ -418,11 +418,11 @@ Partial Public Class frmCalcolatrice
             ' An empty display is skipped entirely, so nothing is logged and the display stays
             ' empty. Any non-empty text that Val cannot read counts as 0, so Cos gives 1.
             If Len(txtDisplay.Text) <> 0 Then
-                txtHistory.Text = txtHistory.Text & "Cos(" & Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")) & ")" & vbCrLf
+                txtHistory.Text = txtHistory.Text & "Cos(" & ValoreDisplay() & ")" & vbCrLf
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
                 ' Math.Cos takes radians: an input of 3.14159 gives about -1.
-                txtDisplay.Text = Math.Cos(Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")))
+                txtDisplay.Text = Math.Cos(ValoreDisplay())
             End If
 
         Catch ex As Exception
@@ -445,12 +445,12 @@ Partial Public Class frmCalcolatrice
         Try
             ' The same empty-display guard applies as for cosine.
             If Len(txtDisplay.Text) <> 0 Then
-                txtHistory.Text = txtHistory.Text & "Tan(" & Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")) & ")" & vbCrLf
+                txtHistory.Text = txtHistory.Text & "Tan(" & ValoreDisplay() & ")" & vbCrLf
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
                 ' The input is in radians. Near pi/2 Tan returns a very large finite number rather
                 ' than raising an error.
-                txtDisplay.Text = Math.Tan(Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")))
+                txtDisplay.Text = Math.Tan(ValoreDisplay())
             End If
 
         Catch

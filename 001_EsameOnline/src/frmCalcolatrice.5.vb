@@ -31,13 +31,12 @@ Partial Public Class frmCalcolatrice
             If Len(txtDisplay.Text) = 0 Then
             Else
                 ' The history gets the input value before the display is replaced by the result.
-                ' The display shows ^ in place of E, so E is put back before Val reads it.
-                txtHistory.Text += vbNewLine & "Sinh" & vbNewLine & Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")) & vbNewLine
+                txtHistory.Text += vbNewLine & "Sinh" & vbNewLine & ValoreDisplay() & vbNewLine
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
                 ' The Double is turned into text by implicit conversion. A large input overflows
                 ' to positive infinity, e.g. Sinh(1000).
-                txtDisplay.Text = Math.Sinh(Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")))
+                txtDisplay.Text = Math.Sinh(ValoreDisplay())
             End If
         Catch ex As Exception
         End Try
@@ -59,10 +58,10 @@ Partial Public Class frmCalcolatrice
         Try
             If Len(txtDisplay.Text) = 0 Then
             Else
-                txtHistory.Text += vbNewLine & "Cosh" & vbNewLine & Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")) & vbNewLine
+                txtHistory.Text += vbNewLine & "Cosh" & vbNewLine & ValoreDisplay() & vbNewLine
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
-                txtDisplay.Text = Math.Cosh(Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")))
+                txtDisplay.Text = Math.Cosh(ValoreDisplay())
             End If
         Catch ex As Exception
         End Try
@@ -88,12 +87,12 @@ Partial Public Class frmCalcolatrice
             Dim V_BOOL_TREE_FirstCalc As Boolean = V_BOOL_TREE_IsCalendar
             If Len(txtDisplay.Text) = 0 Then
             Else
-                txtHistory.Text += vbNewLine & "Tanh" & vbNewLine & Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")) & vbNewLine
+                txtHistory.Text += vbNewLine & "Tanh" & vbNewLine & ValoreDisplay() & vbNewLine
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
                 ' Tanh stays between -1 and 1. For example, Tanh(20) gives exactly 1 at double
                 ' precision.
-                txtDisplay.Text = Math.Tanh(Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E")))
+                txtDisplay.Text = Math.Tanh(ValoreDisplay())
             End If
             ' Unlike in Sinh and Cosh, this Select sits inside the Try, so an exception above
             ' skips it.

@@ -17,8 +17,13 @@ Partial Public Class frmCalcolatrice
         btnEquals.Select()
     End Sub
 
+    ''' <summary>The number on the display, as Val reads it: the decimal comma as a point, and the exponent, shown as ^, as E.</summary>
+    Private Function ValoreDisplay() As Double
+        Return Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
+    End Function
+
     Private Sub btnPlusMinus_Click(sender As Object, e As EventArgs) Handles btnPlusMinus.Click
-        If txtDisplay.TextLength > 0 Then txtDisplay.Text = -Val(txtDisplay.Text.Replace(",", ".").Replace("^", "E"))
+        If txtDisplay.TextLength > 0 Then txtDisplay.Text = -ValoreDisplay()
         btnEquals.Select()
     End Sub
 
