@@ -1,4 +1,0 @@
-Partial Class TestConnection
-    Inherits System.Windows.Forms.Form
-
-End Class
