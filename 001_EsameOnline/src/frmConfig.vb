@@ -5,7 +5,7 @@ Imports CoreAudioApi
 Imports System.IO
 
 Public Class frmConfig
-    Private tmp_config As List(Of Integer) = Nothing
+    Private peakSamples As List(Of Integer) = Nothing
     Private WithEvents Mic As CommonFunction.Mic
     Private Sub frmConfig_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The caller gets OK only when both a camera and a microphone were selected in
@@ -164,10 +164,10 @@ Public Class frmConfig
     End Sub
     Private Sub Mic_InMasterPeakValueChanged(peakValue As Single) Handles Mic.InMasterPeakValueChanged
         Try
-            If tmp_config IsNot Nothing Then
-                ' Samples are collected only while tmp_config is a list, which is from TestMic
+            If peakSamples IsNot Nothing Then
+                ' Samples are collected only while peakSamples is a list, which is from TestMic
                 ' until FineTestMic clears it.
-                tmp_config.Add(CInt(peakValue * 10))
+                peakSamples.Add(CInt(peakValue * 10))
             End If
             ' The bar shows the API's current peak, not the scaled sample stored above.
             vpbMicVolume.Value = Me.Mic.AudioAPI.GetPeakValue(AudioChannels.GET_IN_MasterPeak)
@@ -197,7 +197,7 @@ Public Class frmConfig
             CommonFunction.StartAudioRecord()
             ' The list is created after recording starts, so a failing StartAudioRecord leaves it
             ' Nothing and FineTestMic reports no track.
-            tmp_config = New List(Of Integer)
+            peakSamples = New List(Of Integer)
         Catch ex As Exception
 
         End Try
@@ -224,7 +224,7 @@ Public Class frmConfig
             Dim file2 As String
             ' No peak events arrived during the recording, so there is nothing to judge and no
             ' compression is attempted.
-            If tmp_config Is Nothing OrElse tmp_config.Count = 0 Then
+            If peakSamples Is Nothing OrElse peakSamples.Count = 0 Then
                 MsgBox("Non è stata registrata nessuna traccia audio", MsgBoxStyle.Information, "Attenzione")
                 Exit Sub
             End If
@@ -244,10 +244,10 @@ Public Class frmConfig
                     MsgBox("Non è stata registrata nessuna traccia audio. Errore nella compressione del file.", MsgBoxStyle.Information, "Attenzione")
                     IO.File.Delete(file)
                 Else : Dim tempList As New List(Of Integer)
-                    tempList.AddRange(tmp_config)
+                    tempList.AddRange(peakSamples)
                     ' Copy the samples first, then clear the field so the peak handler stops
                     ' adding to the list being summed.
-                    tmp_config = Nothing
+                    peakSamples = Nothing
                     Dim sum_A_V As Integer = 0
                     Dim sum_Count As Integer = 0
                     For Each elem As Integer In tempList
