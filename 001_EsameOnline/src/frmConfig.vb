@@ -81,9 +81,8 @@ Public Class frmConfig
         Try
             CommonFunction.StopAudioRecord()
             Application.DoEvents()
-            Dim file As String = CommonFunction.AudioFile
             Try
-                IO.File.Delete(file)
+                IO.File.Delete(CommonFunction.AudioFile)
             Catch ex As Exception
             End Try
         Catch ex As Exception
