@@ -20,11 +20,11 @@ Public Class frmAttesaAvvioProva
         txtNominativo.Text = Candidato
 
         Dim wsp As New ProveValutativeWSSoapClient("ProveValutativeWSSoap", CommonFunction.GetWsAddress(0))
-        Dim strMissioneCountTimeout As String = ""
+        Dim strValoreImpostazione As String = ""
 
-        wsp.GetValoreImpostazione(Nothing, CommonFunction.GetWsToken(), "MissionCountTimeout", strMissioneCountTimeout)
-        If IsNumeric(strMissioneCountTimeout) Then
-            mCount = strMissioneCountTimeout
+        wsp.GetValoreImpostazione(Nothing, CommonFunction.GetWsToken(), "MissionCountTimeout", strValoreImpostazione)
+        If IsNumeric(strValoreImpostazione) Then
+            mCount = strValoreImpostazione
         End If
         ' The timeout is twice the configured count, in seconds: the default 12 gives 24 s, a
         ' setting of "10" gives 20 s. A missing or non-numeric setting keeps 12.
@@ -32,9 +32,9 @@ Public Class frmAttesaAvvioProva
 
         ' The same variable is reused for the start time. mCount has already been copied, so
         ' overwriting it here is harmless.
-        wsp.GetValoreImpostazione(Nothing, CommonFunction.GetWsToken(), "OraInizioMissione", strMissioneCountTimeout)
-        If IsDate(strMissioneCountTimeout) Then
-            txtOraInizioProva.Text = CDate(strMissioneCountTimeout).ToString("yyyy-MM-dd HH:mm:ss")
+        wsp.GetValoreImpostazione(Nothing, CommonFunction.GetWsToken(), "OraInizioMissione", strValoreImpostazione)
+        If IsDate(strValoreImpostazione) Then
+            txtOraInizioProva.Text = CDate(strValoreImpostazione).ToString("yyyy-MM-dd HH:mm:ss")
         End If
 
         wsp.GetValoreImpostazione(Nothing, CommonFunction.GetWsToken(), "MESSAGGIO_ATESA_AVVOPROVA", MessaggioAttesaAvvioProva)
