@@ -101,7 +101,7 @@ Public Class frmAttesaAvvioProva
                 Res = -1
             End Try
 
-            If Res = 0 Then
+            If Res = ResponseCode.ok Then
                 If Not TempoMancante Is Nothing Then
                     If TempoMancante = "Done" Then
                         txtTempoMancante.Text = "0min"

@@ -37,7 +37,7 @@ Public Class frmChat
         Try
             Dim Messaggi() As String = Nothing
             Dim ws = Servizio()
-            If ws.GetChatMsgCommissioneNonLetti(CommonFunction.GetWsToken(), TokenEsame, Messaggi) = 0 AndAlso Messaggi IsNot Nothing Then
+            If ws.GetChatMsgCommissioneNonLetti(CommonFunction.GetWsToken(), TokenEsame, Messaggi) = ResponseCode.ok AndAlso Messaggi IsNot Nothing Then
                 For Each m As String In Messaggi
                     Scrivi("Commissione", m)
                 Next
@@ -54,7 +54,7 @@ Public Class frmChat
         If Messaggio.Length = 0 Then Exit Sub
         Try
             Dim ws = Servizio()
-            If ws.SendChatMsgToCommissione(CommonFunction.GetWsToken(), TokenEsame, Messaggio) = 0 Then
+            If ws.SendChatMsgToCommissione(CommonFunction.GetWsToken(), TokenEsame, Messaggio) = ResponseCode.ok Then
                 Scrivi("Candidato", Messaggio)
                 txtMessage.Clear()
             End If

@@ -70,7 +70,7 @@ Public Class frmConnessionePersa
             End Try
 
             ' Only 0 counts as success; OK tells the caller the connection is back.
-            If _Result = 0 Then
+            If _Result = ServiceReference.ResponseCode.ok Then
                 Me.DialogResult = DialogResult.OK
                 Me.Close()
             Else
