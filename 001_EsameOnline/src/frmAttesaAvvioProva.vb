@@ -212,7 +212,7 @@ Public Class frmAttesaAvvioProva
                                 CommonFunction.SendLogFileToServer(TokenEsame)
                                 '***************************** 
                             Catch ex As Exception
-                                CommonFunction.LogToFile("Exception su CommonFunction.SendLogFileToServer():" + ex.Message + vbCrLf + ex.StackTrace.ToString)
+                                CommonFunction.LogToFile("Exception su CommonFunction.SendLogFileToServer():" + ex.Message + vbCrLf + ex.StackTrace)
                             End Try
                         End If
 
