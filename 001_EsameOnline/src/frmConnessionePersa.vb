@@ -40,25 +40,25 @@ Public Class frmConnessionePersa
             wsProve.InnerChannel.OperationTimeout = New TimeSpan(0, 0, ModMain.TimeoutHeartbeat)
 
             Dim _Result As Integer = -1
-            Dim _ErrMsg As String = Nothing
+            Dim _TempoMancante As String = Nothing
             Dim _msg As String = ""
-            Dim intHeartBeat As String = ""
+            Dim _IdMessage As String = ""
             Dim _UrlOggetto As Object = Nothing
-            Dim _InAttesa As Boolean
+            Dim _PreAvvio As Boolean
 
             Try
                 ' Always sent as the inverse of the inChat flag.
-                Dim secondo As Boolean = True
+                Dim aggTimer As Boolean = True
                 If Me.ChatChiusa Then
-                    secondo = False
+                    aggTimer = False
                 End If
 
 
                 Dim t1 As DateTime = Now
                 If Me.AttesaInizioProva Then
-                    _Result = wsProve.HeartBeat_AttesaInizioProva(CommonFunction.GetWsToken, TokenEsame, _ErrMsg, _InAttesa, intHeartBeat, _msg)
+                    _Result = wsProve.HeartBeat_AttesaInizioProva(CommonFunction.GetWsToken, TokenEsame, _TempoMancante, _PreAvvio, _IdMessage, _msg)
                 Else
-                    _Result = wsProve.HeartBeat(CommonFunction.GetWsToken, TokenEsame, secondo, _ErrMsg, intHeartBeat, _msg, _UrlOggetto)
+                    _Result = wsProve.HeartBeat(CommonFunction.GetWsToken, TokenEsame, aggTimer, _TempoMancante, _IdMessage, _msg, _UrlOggetto)
                 End If
                 Dim t2 As DateTime = Now
                 CommonFunction.LogToFile_Timing("frmConnessionePersa.btnRiConnetti ProveValutativeWSSoapClient.HeartBeat-HeartBeat_AttesaInizioProva", t1, t2)
