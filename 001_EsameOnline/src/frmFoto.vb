@@ -15,7 +15,7 @@ Public Class frmFoto
         Me.DialogResult = Windows.Forms.DialogResult.None
 
         Dim tNow As DateTime
-        Dim tBefore As DateTime
+        Dim tAfter As DateTime
 
         Try
 
@@ -61,13 +61,13 @@ Public Class frmFoto
 
             End If
 
-            tBefore = Now
-            LogToFile_Timing("AcceptConditions_ScaricaProveEsame", tNow, tBefore)
+            tAfter = Now
+            LogToFile_Timing("AcceptConditions_ScaricaProveEsame", tNow, tAfter)
 
         Catch ex As Exception
 
-            tBefore = Now
-            LogToFile_Timing("AcceptConditions_ScaricaProveEsame", tNow, tBefore)
+            tAfter = Now
+            LogToFile_Timing("AcceptConditions_ScaricaProveEsame", tNow, tAfter)
 
             MsgBox("Non è possibile accedere alla webcam. Verificare eventuali copn flitti con software esterni e riaprire l'esame", MsgBoxStyle.Information, "Errore su WebCam")
             ' Cancel tells the caller that no photo was taken.
@@ -90,7 +90,7 @@ Public Class frmFoto
     Private Sub btnScattaFoto_Click(sender As Object, e As EventArgs) Handles btnScattaFoto.Click
         Try
             Dim tNow As DateTime
-            Dim tBefore As DateTime
+            Dim tAfter As DateTime
 
             tNow = Now
 
@@ -100,8 +100,8 @@ Public Class frmFoto
 
             AccFotoCandidato = SaveCompressedImage(img)
 
-            tBefore = Now
-            LogToFile_Timing("ScattaFotoCandidato", tNow, tBefore)
+            tAfter = Now
+            LogToFile_Timing("ScattaFotoCandidato", tNow, tAfter)
 
             ' The window closes with OK only when a compressed image was produced.
             If Not AccFotoCandidato Is Nothing Then
