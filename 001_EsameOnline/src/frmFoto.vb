@@ -122,7 +122,7 @@ Public Class frmFoto
     ''' Copies the top-left square whose side is the image height, e.g. 640x480 gives 480x480 and
     ''' drops columns 480-639. The input must be at least as wide as it is tall.
     ''' </summary>
-    Private Function SaveImage(ByVal ImgPath As Image, ByRef bmpOutup As Bitmap) As Boolean
+    Private Function SaveImage(ByVal imgInput As Image, ByRef bmpOutput As Bitmap) As Boolean
 
         Dim intSquareSize As Integer
         Dim i As Integer = 0
@@ -130,13 +130,13 @@ Public Class frmFoto
         Dim pixelColor As Color
 
 
-        intSquareSize = ImgPath.Size.Height
-        Dim bmpInput As Bitmap = New Bitmap(ImgPath)
+        intSquareSize = imgInput.Size.Height
+        Dim bmpInput As Bitmap = New Bitmap(imgInput)
 
 
         '*** Final file size setting - a square as large as the image height
 
-        bmpOutup = New Bitmap(intSquareSize, intSquareSize, PixelFormat.Format24bppRgb)
+        bmpOutput = New Bitmap(intSquareSize, intSquareSize, PixelFormat.Format24bppRgb)
 
         'start writting the image row by row ....
         For i = 0 To intSquareSize - 1
@@ -145,7 +145,7 @@ Public Class frmFoto
 
                 'setting each pixel of the output image by the corresponding pixel of the original image
                 pixelColor = bmpInput.GetPixel(j, i)
-                bmpOutup.SetPixel(j, i, pixelColor)
+                bmpOutput.SetPixel(j, i, pixelColor)
 
             Next
         Next
