@@ -63,13 +63,13 @@ Public Shared Function DecriptaHexString(ByVal Value As String) As String
 
     ''' <summary>
     ''' Reduces the string to one hex digit by summing its digits until one remains. Example: "9A"
-    ''' gives 9+10=19, Hex "13", then 1+3=4, so "4". A non-hex character makes xorBytess return an
+    ''' gives 9+10=19, Hex "13", then 1+3=4, so "4". A non-hex character makes SommaCifreHex return an
     ''' empty string, which ends the loop.
     ''' </summary>
     Public Shared Function CalcolaCRC(ByVal value As String) As Char
         Try
             Do While value.Length > 1
-                value = xorBytess(value)
+                value = SommaCifreHex(value)
             Loop
 
             Return value
@@ -79,9 +79,9 @@ Public Shared Function DecriptaHexString(ByVal Value As String) As String
         End Try
     End Function
 
-    Private Shared Function xorBytess(ByVal a As String) As String
+    Private Shared Function SommaCifreHex(ByVal cifre As String) As String
         Try
-            Dim chars() As Char = a.ToCharArray
+            Dim chars() As Char = cifre.ToCharArray
             Dim tmp As Integer = 0
             For Each chr As Char In chars
                 ' Each character is read as one hex digit, so "F" adds 15. Hex() then turns the
@@ -121,15 +121,15 @@ Public Shared Function DecriptaHexString(ByVal Value As String) As String
             Try
                 Dim audioDevice As New Mic
                 Dim lastMicID As String = getConfigAttrib("WindowsAudioDeviceId", "")
-                Dim lastMicNAME As String = ""
+                Dim foundMicID As String = ""
                 For i As Integer = 0 To audioDevice.AudioAPI.myDeviceCollection.Count - 1
                     ' When the saved ID is present, its ID (not a name) is what InitMic receives.
                     ' Otherwise it gets an empty string.
                     If audioDevice.AudioAPI.myDeviceCollection(i).ID = lastMicID Then
-                        lastMicNAME = audioDevice.AudioAPI.myDeviceCollection(i).ID
+                        foundMicID = audioDevice.AudioAPI.myDeviceCollection(i).ID
                     End If
                 Next
-                audioDevice.InitMic(lastMicNAME)
+                audioDevice.InitMic(foundMicID)
                 ' Audio counts as working only if the input device is active and the LAME encoder
                 ' file exists in _AudioPath.
                 If audioDevice.IN_DeviceState = CoreAudioApi.EDeviceState.DEVICE_STATE_ACTIVE AndAlso File.Exists(System.IO.Path.Combine(_AudioPath, _LameEncoderFileName)) Then
@@ -158,8 +158,8 @@ Public Shared Function DecriptaHexString(ByVal Value As String) As String
             If webcam.Count = 0 Then
                 cbo.Items.Add("Camera non connessa")
             Else
-                For Each VideoCaptureDevice As FilterInfo In webcam
-                    cbo.Items.Add(VideoCaptureDevice.Name)
+                For Each device As FilterInfo In webcam
+                    cbo.Items.Add(device.Name)
                 Next
             End If
             ' Index 0 is either the first camera or the "not connected" placeholder.
@@ -344,10 +344,10 @@ Public Shared Function DecriptaHexString(ByVal Value As String) As String
         End Try
     End Function
 
-    Public Shared Sub ShowCameraPropertiesDialog_AF(ByVal Hnw As IntPtr)
+    Public Shared Sub ShowCameraPropertiesDialog_AF(ByVal hWnd As IntPtr)
         Try
             If videoDevice IsNot Nothing Then
-                videoDevice.DisplayPropertyPage(Hnw)
+                videoDevice.DisplayPropertyPage(hWnd)
             End If
         Catch ex As Exception
             LogToFile(ex.Message & vbCrLf & ex.StackTrace.ToString)
@@ -360,7 +360,6 @@ Public Shared Function DecriptaHexString(ByVal Value As String) As String
     ''' </summary>
     Public Shared Function SaveCompressedImage(ByVal imgsrc As Bitmap) As Byte()
         Try
-            Dim bmp As Bitmap = imgsrc
             ' JPEG quality 50 on a 0 to 100 scale. Lower means smaller output.
             Dim qualityparam As EncoderParameter = New EncoderParameter(System.Drawing.Imaging.Encoder.Quality, CType(50, Long))
             Dim jpegparms As EncoderParameters = New EncoderParameters(1)
@@ -369,7 +368,7 @@ Public Shared Function DecriptaHexString(ByVal Value As String) As String
             Dim jpegcodecinfo As ImageCodecInfo
 
             jpegcodecinfo = GetEncoder(System.Drawing.Imaging.ImageFormat.Jpeg)
-            bmp.Save(ms, jpegcodecinfo, jpegparms)
+            imgsrc.Save(ms, jpegcodecinfo, jpegparms)
             Return ms.ToArray ' TYPE Byte
 
 
@@ -512,7 +511,7 @@ Public Shared Function DecriptaHexString(ByVal Value As String) As String
             ' next recording.
             Dim CommandString2 As String = "close " & AUDIO_ALIAS
             Dim ErrString2 As String = ""
-            Dim ret2 As Integer = Audio.mciSendString(CommandString2, ErrString2, 0, 0)
+            Audio.mciSendString(CommandString2, ErrString2, 0, 0)
             _IsRecordingAudio = False
         Catch ex As Exception
         End Try
