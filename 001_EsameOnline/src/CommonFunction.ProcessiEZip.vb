@@ -13,7 +13,7 @@ Imports System.Data.SqlClient
 Partial Public Class CommonFunction
 
 #Region "Variables"
-    Private Shared E9jsSJnrJ2 As String
+    Private Shared ZipPassword As String
 #End Region
 
 #Region "Verifica Processi e manipolazione"
@@ -285,7 +285,7 @@ Partial Public Class CommonFunction
 #Region "Commonzip"
     Public Shared Function Unzip(zipFile As String, UnzipToFolder As String) As Boolean
         Dim zippedFS As ICSharpCode.SharpZipLib.Zip.ZipInputStream = Nothing
-        Dim labw As System.IO.FileStream = Nothing
+        Dim outStream As System.IO.FileStream = Nothing
         Dim filewriter As System.IO.BinaryWriter = Nothing
         Try
 
@@ -297,15 +297,15 @@ Partial Public Class CommonFunction
 
             zippedFS = New ICSharpCode.SharpZipLib.Zip.ZipInputStream(File.OpenRead(zipFile))
 
-            zippedFS.Password = E9jsSJnrJ2
+            zippedFS.Password = ZipPassword
 
             Dim ze = zippedFS.GetNextEntry
 
             Do While ze IsNot Nothing
                 ' Folder paths inside the archive are dropped, so entries with the same file name
                 ' overwrite each other. FileMode.Create also replaces existing files.
-                labw = New System.IO.FileStream(Path.Combine(UnzipToFolder, Path.GetFileName(ze.Name)), FileMode.Create)
-                filewriter = New System.IO.BinaryWriter(labw, System.Text.Encoding.ASCII)
+                outStream = New System.IO.FileStream(Path.Combine(UnzipToFolder, Path.GetFileName(ze.Name)), FileMode.Create)
+                filewriter = New System.IO.BinaryWriter(outStream, System.Text.Encoding.ASCII)
 
                 Dim r As Integer = zippedFS.Read(buffer, 0, buffer.GetLength(0))
 
@@ -314,7 +314,7 @@ Partial Public Class CommonFunction
                     r = zippedFS.Read(buffer, 0, buffer.GetLength(0))
                 End While
 
-                labw.Close()
+                outStream.Close()
                 filewriter.Close()
 
                 ze = zippedFS.GetNextEntry()
@@ -323,7 +323,7 @@ Partial Public Class CommonFunction
 
             Return True
         Catch ex As Exception
-            If labw IsNot Nothing Then labw.Close()
+            If outStream IsNot Nothing Then outStream.Close()
             If filewriter IsNot Nothing Then filewriter.Close()
 
             If zippedFS IsNot Nothing Then
@@ -342,7 +342,7 @@ Partial Public Class CommonFunction
 
             Dim lRet As New List(Of MyZippedFile)
             ' UsePassword must match how the archive was written by CreateZipFile.
-            If UsePassword Then zippedFS.Password = E9jsSJnrJ2
+            If UsePassword Then zippedFS.Password = ZipPassword
 
             Dim ze = zippedFS.GetNextEntry
             Do While Not IsNothing(ze)
@@ -366,8 +366,7 @@ Partial Public Class CommonFunction
         Try
             z = New ICSharpCode.SharpZipLib.Zip.ZipFile(zipFile)
             If lFilesToDelete.Count > 0 Then
-                z.Password = E9jsSJnrJ2
-                Dim N As Long = z.Count
+                z.Password = ZipPassword
                 Dim d As Long = 0
                 z.BeginUpdate()
                 For Each filename As String In lFilesToDelete
@@ -412,7 +411,7 @@ Partial Public Class CommonFunction
             ' With Zip64 off, the archive stays readable by tools without Zip64 support, but each
             ' entry is limited to 4 GB.
             s.UseZip64 = ICSharpCode.SharpZipLib.Zip.UseZip64.Off
-            s.Password = E9jsSJnrJ2
+            s.Password = ZipPassword
             Dim arrByte() As Byte
             Dim e As ICSharpCode.SharpZipLib.Zip.ZipEntry
 
@@ -460,7 +459,7 @@ Partial Public Class CommonFunction
 
             s.UseZip64 = ICSharpCode.SharpZipLib.Zip.UseZip64.Off
             ' UsePassword must match the setting GetZippedFiles uses to read the archive back.
-            If UsePassword Then s.Password = E9jsSJnrJ2
+            If UsePassword Then s.Password = ZipPassword
 
             For Each f As MyZippedFile In FilesToZip
 
@@ -510,7 +509,7 @@ Partial Public Class CommonFunction
             ' Standard error is drained until the encoder closes it, before WaitForExit, so a full
             ' pipe cannot block the encoder. DoEvents keeps the form responsive meanwhile.
             Do While Not myProcess.StandardError.EndOfStream
-                Dim line As String = myProcess.StandardError.ReadLine() & System.Environment.NewLine
+                myProcess.StandardError.ReadLine()
                 System.Windows.Forms.Application.DoEvents()
 
             Loop
