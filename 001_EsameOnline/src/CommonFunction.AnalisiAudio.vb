@@ -189,7 +189,7 @@ Partial Public Class CommonFunction
                 _SogliaSilenzio = Val(Replace(sVal, ",", "."))
 
                 sVal = ""
-                oWS.GetValoreImpostazioneWS(GetWsToken, My.Resources.NOTFOUND, sVal)
+                oWS.GetValoreImpostazioneWS(GetWsToken, My.Resources.EsameOnline_CommonFunction_ImpostazioneParteAudioInEccesso, sVal)
                 _ParteAudioInEccesso = Val(Replace(sVal, ",", "."))
 
                 sVal = ""

@@ -237,9 +237,9 @@ Namespace My.Resources
         '''<summary>
         '''  Looks up a localized string similar to AUDIO_PARTE_IN_ECCESSO.
         '''</summary>
-        Friend ReadOnly Property NOTFOUND() As String
+        Friend ReadOnly Property EsameOnline_CommonFunction_ImpostazioneParteAudioInEccesso() As String
             Get
-                Return ResourceManager.GetString("NOTFOUND", resourceCulture)
+                Return ResourceManager.GetString("EsameOnline_CommonFunction_ImpostazioneParteAudioInEccesso", resourceCulture)
             End Get
         End Property
         
