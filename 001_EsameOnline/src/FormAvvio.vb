@@ -32,7 +32,7 @@ Public Class FormAvvio
     End Sub
 
     Public Function ApplicazioneDaAggiornare() As Boolean
-        Dim stringaRitorno As Boolean = False
+        Dim daAggiornare As Boolean = False
         Try
             ' Element 0 is the executable path, so the first real argument is at index 1.
             Dim args() As String = System.Environment.GetCommandLineArgs()
@@ -51,8 +51,6 @@ Public Class FormAvvio
             ' With Option Compare Text these checks ignore case; any argument other than these two
             ' returns False.
             If comm = "standard" Then
-                Dim pathUpdater As String = Application.StartupPath
-
                 ' A newer updater replaces the current one before it is started.
                 If System.IO.File.Exists(IO.Path.Combine(Application.StartupPath, "updaterNext.exe")) Then
                     IO.File.Copy(IO.Path.Combine(Application.StartupPath, "updaterNext.exe"), IO.Path.Combine(Application.StartupPath, "updater.exe"), True)
@@ -64,17 +62,17 @@ Public Class FormAvvio
                     ' The updater receives this executable's file name.
                     Process.Start(New ProcessStartInfo(IO.Path.Combine(Application.StartupPath, "updater.exe"), System.IO.Path.GetFileName(Application.ExecutablePath)) With {.UseShellExecute = False, .Verb = "runas"})
                     System.Windows.Forms.Application.DoEvents()
-                    stringaRitorno = True
+                    daAggiornare = True
                 Else
-                    stringaRitorno = False
+                    daAggiornare = False
                 End If
 
             ElseIf comm = "passed" Then
-                stringaRitorno = False
+                daAggiornare = False
             End If
         Catch ex As Exception
-            stringaRitorno = False
+            daAggiornare = False
         End Try
-        Return stringaRitorno
+        Return daAggiornare
     End Function
 End Class
