@@ -9,7 +9,7 @@ Public Class Updater
     Dim PathUpdater As String
     Dim remoteserver As String
     Delegate Sub delegatefunc(ByVal str As String)
-    Dim variabile As delegatefunc = Sub(str) LogWrite(str)
+    Dim scriviLog As delegatefunc = Sub(str) LogWrite(str)
     Dim Applicazione As String
     Dim pathExe As String
     Private Timeout As TimeSpan = New TimeSpan(0, 1, 0)
@@ -103,7 +103,7 @@ Public Class Updater
             LogWrite(ex.Message & " - " & ex.StackTrace)
         End Try
     End Sub
-    Sub ProgressBar(ByVal Descrizione As String, Optional ByVal value As Integer = -1, Optional ByVal maximus As Integer = 0)
+    Sub ProgressBar(ByVal Descrizione As String, Optional ByVal value As Integer = -1, Optional ByVal maximum As Integer = 0)
         Try
             ProgressBar1.Text = Descrizione
             Application.DoEvents()
@@ -117,10 +117,10 @@ Public Class Updater
             Else
                 ProgressBar1.Enabled = False
                 ProgressBar1.Style = ProgressBarStyle.Continuous
-                If maximus < value Then
-                    maximus = value
+                If maximum < value Then
+                    maximum = value
                 End If
-                ProgressBar1.Maximum = maximus
+                ProgressBar1.Maximum = maximum
                 ProgressBar1.Value = value
                 BackgroundWorker1.CancelAsync()
             End If
@@ -197,7 +197,7 @@ Public Class Updater
             Dim pathfileold As String = ""
             Dim pathfileoldComplete As String = ""
             Dim dateNew As DateTime
-            Dim fileDateFTP As DateTime
+            Dim dateOld As DateTime
             Dim riga As String
             Dim bUpdate As Boolean = False
             Dim bUpdatePartial As Boolean = False
@@ -277,24 +277,24 @@ Public Class Updater
                                 Dim percorso As String = serverSezione
                                 Dim percorsoLocale As String = PathCurrentUpdater
                                 If pathfileold.StartsWith("server") Then
-                                    Dim slittateserver() As String = pathfileold.Split("=")
-                                    If slittateserver.Length > 1 Then
-                                        serverSezione = slittateserver(1)
+                                    Dim splittateserver() As String = pathfileold.Split("=")
+                                    If splittateserver.Length > 1 Then
+                                        serverSezione = splittateserver(1)
                                     End If
                                 ElseIf Not pathfileold.StartsWith("[") And pathfileold <> "" Then
                                     Dim App As String = pathfileold.ToString
-                                    Dim slittate() As String = Split(App, "\")
-                                    If slittate.Length > 1 Then
-                                        For i As Integer = 1 To slittate.Length - 2
-                                            percorso = percorso & IIf(FTPUpdater, "/", "\").ToString & slittate(i).ToString
-                                            percorsoLocale = percorsoLocale & "\" & slittate(i).ToString
+                                    Dim splittate() As String = Split(App, "\")
+                                    If splittate.Length > 1 Then
+                                        For i As Integer = 1 To splittate.Length - 2
+                                            percorso = percorso & IIf(FTPUpdater, "/", "\").ToString & splittate(i).ToString
+                                            percorsoLocale = percorsoLocale & "\" & splittate(i).ToString
                                             If Not IsInsideFolder(PathCurrentUpdater, percorsoLocale) Then
                                                 Throw New IOException("Percorso non valido: " & percorsoLocale)
                                             End If
                                             If Not Directory.Exists(percorsoLocale) Then Directory.CreateDirectory(percorsoLocale)
                                         Next
-                                        pathfilenew = percorso & IIf(FTPUpdater, "/", "\").ToString & slittate(slittate.Length - 1).ToString
-                                        pathfileoldComplete = Path.Combine(percorsoLocale, slittate(slittate.Length - 1).ToString)
+                                        pathfilenew = percorso & IIf(FTPUpdater, "/", "\").ToString & splittate(splittate.Length - 1).ToString
+                                        pathfileoldComplete = Path.Combine(percorsoLocale, splittate(splittate.Length - 1).ToString)
                                     Else
                                         pathfilenew = percorso & IIf(FTPUpdater, "/", "\").ToString & App
                                         pathfileoldComplete = Path.Combine(percorsoLocale, App)
@@ -305,12 +305,12 @@ Public Class Updater
                                     bUpdate = False
                                     If IO.File.Exists(pathfileoldComplete) Then
                                         oFileVersionOLD = FileVersionInfo.GetVersionInfo(pathfileoldComplete)
-                                        Dim objfileinfoFTP As New System.IO.FileInfo(pathfileoldComplete)
-                                        fileDateFTP = objfileinfoFTP.LastWriteTime
+                                        Dim objfileinfoOld As New System.IO.FileInfo(pathfileoldComplete)
+                                        dateOld = objfileinfoOld.LastWriteTime
                                         Dim pathFileOldHashFile As String = Crypto.ComputeHash(File.ReadAllBytes(pathfileoldComplete), Crypto.HashMethod.MD5)
                                         If FTPUpdater Then
                                             Try
-                                                If Not ftpFilesInfo(slittate(0).ToLower) = pathFileOldHashFile Then
+                                                If Not ftpFilesInfo(splittate(0).ToLower) = pathFileOldHashFile Then
                                                     bUpdate = True
                                                 End If
                                             Catch ex As Exception
@@ -323,7 +323,7 @@ Public Class Updater
                                                 Dim response As FtpWebResponse = DirectCast(ftpRequest.GetResponse(), FtpWebResponse)
                                                 Dim lastModifiedDate As DateTime = response.LastModified
                                                 response.Close()
-                                                If lastModifiedDate > fileDateFTP Then
+                                                If lastModifiedDate > dateOld Then
                                                     bUpdate = True
                                                 End If
                                             End If
@@ -331,7 +331,7 @@ Public Class Updater
                                             oFileVersionNEW = FileVersionInfo.GetVersionInfo(pathfilenew)
                                             Dim objfileinfo As New System.IO.FileInfo(pathfilenew)
                                             dateNew = objfileinfo.LastWriteTime
-                                            If oFileVersionNEW.FileVersion <> oFileVersionOLD.FileVersion OrElse dateNew <> fileDateFTP Then
+                                            If oFileVersionNEW.FileVersion <> oFileVersionOLD.FileVersion OrElse dateNew <> dateOld Then
                                                 bUpdate = True
                                             End If
                                         End If
@@ -364,7 +364,7 @@ Public Class Updater
             pathfileoldComplete = Path.Combine(PathCurrentUpdater, "updater.exe")
             oFileVersionOLD = FileVersionInfo.GetVersionInfo(pathfileoldComplete)
             Dim objfileinfo2 As New System.IO.FileInfo(pathfileoldComplete)
-            fileDateFTP = objfileinfo2.LastWriteTime
+            dateOld = objfileinfo2.LastWriteTime
             If FTPUpdater Then
                 Dim ftpRequest As FtpWebRequest = CType(WebRequest.Create(pathfilenew), FtpWebRequest)
                 ftpRequest.Credentials = New NetworkCredential(sFtpUserName, sFtpPassword)
@@ -372,14 +372,14 @@ Public Class Updater
                 Dim response As FtpWebResponse = DirectCast(ftpRequest.GetResponse(), FtpWebResponse)
                 Dim lastModifiedDate As DateTime = response.LastModified
                 response.Close()
-                If lastModifiedDate > fileDateFTP Then
+                If lastModifiedDate > dateOld Then
                     CopyFile(pathfilenew, Path.Combine(PathCurrentUpdater, "updaterNext.exe"))
                 End If
             Else
                 oFileVersionNEW = FileVersionInfo.GetVersionInfo(pathfilenew)
                 Dim objfileinfo As New System.IO.FileInfo(pathfilenew)
                 dateNew = objfileinfo.LastWriteTime
-                If New System.Version(oFileVersionNEW.FileVersion) > New System.Version(oFileVersionOLD.FileVersion) OrElse dateNew > fileDateFTP Then
+                If New System.Version(oFileVersionNEW.FileVersion) > New System.Version(oFileVersionOLD.FileVersion) OrElse dateNew > dateOld Then
                     CopyFile(pathfilenew, Path.Combine(PathCurrentUpdater, "updaterNext.exe"))
                 End If
             End If
@@ -450,8 +450,8 @@ Public Class Updater
 
     Function OpenApp() As Boolean
         Try
-            Dim customIstanceName As String = "start"
-            If (args.Length > 2) AndAlso args(2) IsNot Nothing AndAlso args(2).Trim.Length > 0 AndAlso Not args(2).Trim.ToLower().StartsWith("customistancename:") Then customIstanceName = args(2).Trim.ToLower()
+            Dim startArgument As String = "start"
+            If (args.Length > 2) AndAlso args(2) IsNot Nothing AndAlso args(2).Trim.Length > 0 AndAlso Not args(2).Trim.ToLower().StartsWith("customistancename:") Then startArgument = args(2).Trim.ToLower()
             If IO.File.Exists(pathExe) Then
                 Dim MyFileVersionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(pathExe)
                 Dim myVersion As String = String.Empty
@@ -464,7 +464,7 @@ Public Class Updater
             Select Case Applicazione
                 Case "CLIENTCOMMISSIONE.EXE"
                     lbupdate.Text = "Avvio applicazione " & Applicazione & " in corso..." : Application.DoEvents()
-                    Dim objProcessstartinfo As System.Diagnostics.ProcessStartInfo = New System.Diagnostics.ProcessStartInfo(Path.Combine(Application.StartupPath, Applicazione), customIstanceName)
+                    Dim objProcessstartinfo As System.Diagnostics.ProcessStartInfo = New System.Diagnostics.ProcessStartInfo(Path.Combine(Application.StartupPath, Applicazione), startArgument)
                     objProcessstartinfo.UseShellExecute = True
                     objProcessstartinfo.WindowStyle = ProcessWindowStyle.Normal
                     'FIX: miglioramento gestione UAC
@@ -477,7 +477,7 @@ Public Class Updater
                     LogWrite("Avvio applicazione: " & " " & Applicazione)
                 Case Else
                     lbupdate.Text = "Avvio applicazione " & Applicazione & " in corso..." : Application.DoEvents()
-                    Dim objProcessstartinfo As System.Diagnostics.ProcessStartInfo = New System.Diagnostics.ProcessStartInfo(Path.Combine(Application.StartupPath, Applicazione), customIstanceName)
+                    Dim objProcessstartinfo As System.Diagnostics.ProcessStartInfo = New System.Diagnostics.ProcessStartInfo(Path.Combine(Application.StartupPath, Applicazione), startArgument)
                     objProcessstartinfo.UseShellExecute = True
                     objProcessstartinfo.WindowStyle = ProcessWindowStyle.Normal
                     'FIX: miglioramento gestione UAC
