@@ -75,7 +75,7 @@ Public Class Updater
                         Dim MyFileVersionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(pathExe)
                         Dim myVersion As String = String.Empty
                         If MyFileVersionInfo.FileVersion IsNot Nothing Then
-                            myVersion = MyFileVersionInfo.FileVersion.ToString()
+                            myVersion = MyFileVersionInfo.FileVersion
                         End If
 
                         Version.Text = String.Format("Versione {0}", myVersion)
@@ -238,7 +238,7 @@ Public Class Updater
             If CopyFile(pathfileFTP & IIf(FTPUpdater, "/", "\").ToString & "updater.last", Path.Combine(PathCurrentUpdater, "updater.last")) Then
                 ftpFilesInfo = New Dictionary(Of String, String)
                 For Each line As String In File.ReadLines(Path.Combine(PathCurrentUpdater, "updater.last"))
-                    ftpFilesInfo.Add(line.Split("|")(0).ToString, line.Split("|")(1).ToString)
+                    ftpFilesInfo.Add(line.Split("|")(0), line.Split("|")(1))
                 Next
             Else
                 LogWrite("Si è verificato un errore. Aggiornamento non effettuato! (file: " & pathfileFTP & IIf(FTPUpdater, "/", "\").ToString & "updater.last" & ")")
@@ -282,22 +282,21 @@ Public Class Updater
                                         serverSezione = splittateserver(1)
                                     End If
                                 ElseIf Not pathfileold.StartsWith("[") And pathfileold <> "" Then
-                                    Dim App As String = pathfileold.ToString
-                                    Dim splittate() As String = Split(App, "\")
+                                    Dim splittate() As String = Split(pathfileold, "\")
                                     If splittate.Length > 1 Then
                                         For i As Integer = 1 To splittate.Length - 2
-                                            percorso = percorso & IIf(FTPUpdater, "/", "\").ToString & splittate(i).ToString
-                                            percorsoLocale = percorsoLocale & "\" & splittate(i).ToString
+                                            percorso = percorso & IIf(FTPUpdater, "/", "\").ToString & splittate(i)
+                                            percorsoLocale = percorsoLocale & "\" & splittate(i)
                                             If Not IsInsideFolder(PathCurrentUpdater, percorsoLocale) Then
                                                 Throw New IOException("Percorso non valido: " & percorsoLocale)
                                             End If
                                             If Not Directory.Exists(percorsoLocale) Then Directory.CreateDirectory(percorsoLocale)
                                         Next
-                                        pathfilenew = percorso & IIf(FTPUpdater, "/", "\").ToString & splittate(splittate.Length - 1).ToString
-                                        pathfileoldComplete = Path.Combine(percorsoLocale, splittate(splittate.Length - 1).ToString)
+                                        pathfilenew = percorso & IIf(FTPUpdater, "/", "\").ToString & splittate(splittate.Length - 1)
+                                        pathfileoldComplete = Path.Combine(percorsoLocale, splittate(splittate.Length - 1))
                                     Else
-                                        pathfilenew = percorso & IIf(FTPUpdater, "/", "\").ToString & App
-                                        pathfileoldComplete = Path.Combine(percorsoLocale, App)
+                                        pathfilenew = percorso & IIf(FTPUpdater, "/", "\").ToString & pathfileold
+                                        pathfileoldComplete = Path.Combine(percorsoLocale, pathfileold)
                                     End If
                                     If Not IsInsideFolder(PathCurrentUpdater, pathfileoldComplete) Then
                                         Throw New IOException("Percorso non valido: " & pathfileoldComplete)
@@ -344,7 +343,7 @@ Public Class Updater
                                             LogWrite("Si è verificato un errore. Aggiornamento non completato.")
                                         End If
                                         Application.DoEvents()
-                                        If App.ToUpper = Applicazione.ToUpper Then
+                                        If pathfileold.ToUpper = Applicazione.ToUpper Then
                                             Application.DoEvents()
                                             oFileVersionNEW = FileVersionInfo.GetVersionInfo(pathfileoldComplete)
                                             BackgroundWorker1.ReportProgress(30, "Aggiornamento alla versione " & oFileVersionNEW.FileVersion.ToString & " in corso...")
@@ -456,7 +455,7 @@ Public Class Updater
                 Dim MyFileVersionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(pathExe)
                 Dim myVersion As String = String.Empty
                 If MyFileVersionInfo.FileVersion IsNot Nothing Then
-                    myVersion = MyFileVersionInfo.FileVersion.ToString()
+                    myVersion = MyFileVersionInfo.FileVersion
                 End If
                 Version.Text = String.Format("Versione {0}", myVersion)
             End If
