@@ -146,7 +146,7 @@ Public Class Updater
                             Application.DoEvents()
                             LogWrite("Arresto processo " & processo.ProcessName)
                             processo.Kill()
-                            processo.WaitForExit(60000)
+                            processo.WaitForExit(CInt(Timeout.TotalMilliseconds))
                         Next
                     End If
                 Case Else
@@ -157,7 +157,7 @@ Public Class Updater
                             Application.DoEvents()
                             LogWrite("Arresto processo " & processo.ProcessName)
                             processo.Kill()
-                            processo.WaitForExit(60000)
+                            processo.WaitForExit(CInt(Timeout.TotalMilliseconds))
                         Next
                     End If
             End Select
