@@ -41,7 +41,7 @@ Public Module GenericFunctions
             cDateToDB = ""
             Exit Function
         ElseIf IsDate(sData) Then
-            cDateToDB = Format(CDate(sData), "yyyyMMdd").ToString()
+            cDateToDB = Format(CDate(sData), "yyyyMMdd")
         Else
             cDateToDB = ""
             Exit Function
