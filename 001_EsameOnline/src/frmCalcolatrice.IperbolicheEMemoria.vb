@@ -8,23 +8,23 @@ Partial Public Class frmCalcolatrice
     Dim V_DBL_TREE_NumeroBaseMemory As Double 'Usare questa in Base, Memory, e btn_Mem* al posto della label 1
     Dim V_DBL_TREE_NumeroAggiungereOSottraere As Double 'Usare questo per make upgrade memory value
 
-    Private Sub btntan_MouseDown(a As Object, e As System.Windows.Forms.MouseEventArgs) Handles btntan.MouseDown
+    Private Sub btntan_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles btntan.MouseDown
         MDown_MHover(64, 1)
 
     End Sub
 
-    Private Sub btntan_MouseHover(a As Object, e As System.EventArgs) Handles btntan.MouseHover
+    Private Sub btntan_MouseHover(sender As Object, e As System.EventArgs) Handles btntan.MouseHover
         MDown_MHover(64, 2)
     End Sub
 
-    Private Sub btntan_MouseLeave(a As Object, e As System.EventArgs) Handles btntan.MouseLeave
+    Private Sub btntan_MouseLeave(sender As Object, e As System.EventArgs) Handles btntan.MouseLeave
     End Sub
 
-    Private Sub btntan_MouseUp(a As Object, e As System.Windows.Forms.MouseEventArgs) Handles btntan.MouseUp
+    Private Sub btntan_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles btntan.MouseUp
 
     End Sub
 
-    Private Sub btnsinh_Click(a As Object, e As System.EventArgs) Handles btnsinh.Click
+    Private Sub btnsinh_Click(sender As Object, e As System.EventArgs) Handles btnsinh.Click
         Dim V_BOOL_TREE_FirstCalc As Boolean = V_BOOL_TREE_IsCalendar
         Try
             ' An empty display leaves both the display and the history unchanged.
@@ -44,16 +44,16 @@ Partial Public Class frmCalcolatrice
         btnEquals.Select()
     End Sub
 
-    Private Sub btnsinh_MouseDown(a As Object, e As System.Windows.Forms.MouseEventArgs) Handles btnsinh.MouseDown
+    Private Sub btnsinh_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles btnsinh.MouseDown
         MDown_MHover(65, 1)
 
     End Sub
 
-    Private Sub btnsinh_MouseHover(a As Object, e As System.EventArgs) Handles btnsinh.MouseHover
+    Private Sub btnsinh_MouseHover(sender As Object, e As System.EventArgs) Handles btnsinh.MouseHover
         MDown_MHover(65, 2)
     End Sub
 
-    Private Sub btncosh_Click(a As Object, e As System.EventArgs) Handles btncosh.Click
+    Private Sub btncosh_Click(sender As Object, e As System.EventArgs) Handles btncosh.Click
         Dim V_BOOL_TREE_FirstCalc As Boolean = V_BOOL_TREE_IsCalendar
         Try
             If Len(txtDisplay.Text) = 0 Then
@@ -68,21 +68,21 @@ Partial Public Class frmCalcolatrice
         btnEquals.Select()
     End Sub
 
-    Private Sub btncosh_MouseDown(a As Object, e As System.Windows.Forms.MouseEventArgs) Handles btncosh.MouseDown
+    Private Sub btncosh_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles btncosh.MouseDown
         MDown_MHover(66, 1)
     End Sub
 
-    Private Sub btncosh_MouseHover(a As Object, e As System.EventArgs) Handles btncosh.MouseHover
+    Private Sub btncosh_MouseHover(sender As Object, e As System.EventArgs) Handles btncosh.MouseHover
         MDown_MHover(66, 2)
     End Sub
 
-    Private Sub btncosh_MouseLeave(a As Object, e As System.EventArgs) Handles btncosh.MouseLeave
+    Private Sub btncosh_MouseLeave(sender As Object, e As System.EventArgs) Handles btncosh.MouseLeave
     End Sub
 
-    Private Sub btncosh_MouseUp(a As Object, e As System.Windows.Forms.MouseEventArgs) Handles btncosh.MouseUp
+    Private Sub btncosh_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles btncosh.MouseUp
     End Sub
 
-    Private Sub btntanh_Click(a As Object, e As System.EventArgs) Handles btntanh.Click
+    Private Sub btntanh_Click(sender As Object, e As System.EventArgs) Handles btntanh.Click
         Try
             Dim V_BOOL_TREE_FirstCalc As Boolean = V_BOOL_TREE_IsCalendar
             If Len(txtDisplay.Text) = 0 Then
@@ -101,12 +101,12 @@ Partial Public Class frmCalcolatrice
         End Try
     End Sub
 
-    Private Sub btntanh_MouseDown(a As Object, e As System.Windows.Forms.MouseEventArgs) Handles btntanh.MouseDown
+    Private Sub btntanh_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles btntanh.MouseDown
         MDown_MHover(67, 1)
     End Sub
 
 
-    Private Sub txtDisplay_TextChanged(a As Object, e As System.EventArgs) Handles txtDisplay.TextChanged
+    Private Sub txtDisplay_TextChanged(sender As Object, e As System.EventArgs) Handles txtDisplay.TextChanged
         Try
             If txtDisplay.Text.Length > 30 Then
                 ' Setting Text here raises this event again; that second pass finds 30 characters
@@ -121,7 +121,7 @@ Partial Public Class frmCalcolatrice
         End Try
     End Sub
 
-    Private Sub txtHistory_TextChanged(a As Object, e As System.EventArgs) Handles txtHistory.TextChanged
+    Private Sub txtHistory_TextChanged(sender As Object, e As System.EventArgs) Handles txtHistory.TextChanged
         Try
             If txtHistory.TextLength > 10000 Then
                 ' Keeps the newest 10,000 characters. Setting Text raises this event again, which
@@ -136,26 +136,26 @@ Partial Public Class frmCalcolatrice
         End Try
     End Sub
 
-    Private Sub btntan_MouseLeave_1(a As Object, e As System.EventArgs)
+    Private Sub btntan_MouseLeave_1(sender As Object, e As System.EventArgs)
 
     End Sub
 
-    Private Sub btntan_MouseHover_1(a As Object, e As System.EventArgs)
+    Private Sub btntan_MouseHover_1(sender As Object, e As System.EventArgs)
 
     End Sub
 
-    Private Sub btnsinh_MouseLeave(a As Object, e As System.EventArgs) Handles btnsinh.MouseLeave
+    Private Sub btnsinh_MouseLeave(sender As Object, e As System.EventArgs) Handles btnsinh.MouseLeave
 
     End Sub
 
-    Private Sub btntanh_MouseHover(a As Object, e As System.EventArgs) Handles btntanh.MouseHover
+    Private Sub btntanh_MouseHover(sender As Object, e As System.EventArgs) Handles btntanh.MouseHover
         MDown_MHover(67, 2)
     End Sub
 
-    Private Sub btntanh_MouseLeave(a As Object, e As System.EventArgs) Handles btntanh.MouseLeave
+    Private Sub btntanh_MouseLeave(sender As Object, e As System.EventArgs) Handles btntanh.MouseLeave
     End Sub
 
-    Private Sub Button2_Click(a As Object, e As System.EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(sender As Object, e As System.EventArgs) Handles Button2.Click
         Try
             txtHistory.Text = ""
             btnEquals.Select()
@@ -164,20 +164,20 @@ Partial Public Class frmCalcolatrice
 
     End Sub
 
-    Private Sub btntanh_MouseUp(a As Object, e As System.Windows.Forms.MouseEventArgs) Handles btntanh.MouseUp
+    Private Sub btntanh_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles btntanh.MouseUp
     End Sub
 
-    Private Sub Button1_Click(a As Object, e As System.EventArgs)
+    Private Sub Button1_Click(sender As Object, e As System.EventArgs)
         Try
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub Button1_Click_1(a As Object, e As System.EventArgs)
+    Private Sub Button1_Click_1(sender As Object, e As System.EventArgs)
 
     End Sub
 
-    Private Sub btn_MemClear_Click(a As Object, e As System.EventArgs) Handles btn_MemClear.Click
+    Private Sub btn_MemClear_Click(sender As Object, e As System.EventArgs) Handles btn_MemClear.Click
         Try
             ' Memory and the add/subtract value both go to 0, and the next memory operation counts
             ' as the first.
@@ -190,7 +190,7 @@ Partial Public Class frmCalcolatrice
         End Try
     End Sub
 
-    Private Sub frmCalculator_KeyPress(a As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmCalculator_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Try
             Select Case e.KeyChar.ToString
                 Case Chr(49)
