@@ -193,25 +193,25 @@ Partial Public Class frmCalcolatrice
     Private Sub frmCalculator_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Try
             Select Case e.KeyChar.ToString
-                Case Chr(49)
+                Case btn1.Text
                     btn1.PerformClick()
-                Case Chr(50)
+                Case btn2.Text
                     btn2.PerformClick()
-                Case Chr(51)
+                Case btn3.Text
                     btn3.PerformClick()
-                Case Chr(52)
+                Case btn4.Text
                     btn4.PerformClick()
-                Case Chr(53)
+                Case btn5.Text
                     btn5.PerformClick()
-                Case Chr(54)
+                Case btn6.Text
                     btn6.PerformClick()
-                Case Chr(55)
+                Case btn7.Text
                     btn7.PerformClick()
-                Case Chr(56)
+                Case btn8.Text
                     btn8.PerformClick()
-                Case Chr(57)
+                Case btn9.Text
                     btn9.PerformClick()
-                Case Chr(48)
+                Case btn0.Text
                     btn0.PerformClick()
                 Case vbCr
                     btnEquals.PerformClick()
