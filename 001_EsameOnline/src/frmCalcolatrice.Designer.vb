@@ -12,7 +12,7 @@ Partial Class frmCalcolatrice
     Friend WithEvents btnDecimal As System.Windows.Forms.Button
     Friend WithEvents btn00 As System.Windows.Forms.Button
     Friend WithEvents btnEquals As System.Windows.Forms.Button
-    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lblHistory As System.Windows.Forms.Label
     Friend WithEvents txtDisplay As System.Windows.Forms.TextBox
     Friend WithEvents StandardToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HistoryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -62,7 +62,7 @@ Partial Class frmCalcolatrice
         menu.Items.Add(Me.StandardToolStripMenuItem)
         Me.txtDisplay = New TextBox With {.Location = New Point(10, 32), .Width = 545, .ReadOnly = True, .BackColor = Color.White,
             .TextAlign = HorizontalAlignment.Right, .Font = New Font(Me.Font.FontFamily, 16), .Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right}
-        Me.Label3 = New Label With {.Text = "M", .Location = New Point(10, 66), .AutoSize = True, .Visible = False}
+        Me.lblMemory = New Label With {.Text = "M", .Location = New Point(10, 66), .AutoSize = True, .Visible = False}
         Dim pnlStandard As New Panel With {.Location = New Point(10, 85), .Size = New Size(270, 220)}
         Me.btn7 = Tasto("7", 0, 0, pnlStandard) : Me.btn8 = Tasto("8", 1, 0, pnlStandard) : Me.btn9 = Tasto("9", 2, 0, pnlStandard)
         Me.btnDivide = Tasto("/", 3, 0, pnlStandard) : Me.btnClear = Tasto("C", 4, 0, pnlStandard)
@@ -83,11 +83,11 @@ Partial Class frmCalcolatrice
         Me.btnPi = Tasto("π", 0, 3, pnlScientifica) : Me.btne = Tasto("e", 1, 3, pnlScientifica) : Me.btnRound = Tasto("Round", 2, 3, pnlScientifica)
         Me.btnFloor = Tasto("Floor", 3, 3, pnlScientifica) : Me.btnTruncate = Tasto("Trunc", 4, 3, pnlScientifica)
         Me.btnCeiling = Tasto("Ceil", 0, 4, pnlScientifica)
-        Me.Label1 = New Label With {.Text = "Cronologia", .Location = New Point(10, 318), .AutoSize = True}
-        Me.Button2 = New Button With {.Text = "Cancella", .Location = New Point(475, 312), .Size = New Size(80, 24), .Anchor = AnchorStyles.Top Or AnchorStyles.Right}
+        Me.lblHistory = New Label With {.Text = "Cronologia", .Location = New Point(10, 318), .AutoSize = True}
+        Me.btnClearHistory = New Button With {.Text = "Cancella", .Location = New Point(475, 312), .Size = New Size(80, 24), .Anchor = AnchorStyles.Top Or AnchorStyles.Right}
         Me.txtHistory = New TextBox With {.Location = New Point(10, 340), .Size = New Size(545, 100), .Multiline = True, .ReadOnly = True,
             .ScrollBars = ScrollBars.Vertical, .Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right}
-        Me.Controls.AddRange(New Control() {Me.txtDisplay, Me.Label3, pnlStandard, Me.pnlScientifica, Me.Label1, Me.Button2, Me.txtHistory, menu})
+        Me.Controls.AddRange(New Control() {Me.txtDisplay, Me.lblMemory, pnlStandard, Me.pnlScientifica, Me.lblHistory, Me.btnClearHistory, Me.txtHistory, menu})
         Me.MainMenuStrip = menu
         Me.AcceptButton = Me.btnEquals
     End Sub

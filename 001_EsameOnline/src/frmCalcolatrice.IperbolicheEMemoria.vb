@@ -155,7 +155,7 @@ Partial Public Class frmCalcolatrice
     Private Sub btntanh_MouseLeave(sender As Object, e As System.EventArgs) Handles btntanh.MouseLeave
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As System.EventArgs) Handles Button2.Click
+    Private Sub btnClearHistory_Click(sender As Object, e As System.EventArgs) Handles btnClearHistory.Click
         Try
             txtHistory.Text = ""
             btnEquals.Select()
@@ -184,7 +184,7 @@ Partial Public Class frmCalcolatrice
             V_DBL_TREE_NumeroBaseMemory = 0
             V_DBL_TREE_NumeroAggiungereOSottraere = V_DBL_TREE_NumeroBaseMemory
             V_BOOL_TREE_FirstCalc = True
-            Label3.Visible = False
+            lblMemory.Visible = False
             btnEquals.Select()
         Catch ex As Exception
         End Try

@@ -15,11 +15,11 @@ Partial Public Class frmCalcolatrice
     Friend WithEvents btncosh As System.Windows.Forms.Button
     Friend WithEvents btnsinh As System.Windows.Forms.Button
     Friend WithEvents btntanh As System.Windows.Forms.Button
-    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents lblMemory As System.Windows.Forms.Label
     Friend WithEvents btn_MemClear As System.Windows.Forms.Button
     Friend WithEvents tt_Tooltip As System.Windows.Forms.ToolTip
     Friend WithEvents BindingSource1 As System.Windows.Forms.BindingSource
-    Friend WithEvents Button2 As Button
+    Friend WithEvents btnClearHistory As Button
 
     Dim Menu_Checked As Boolean
     Dim Number_1 As Double
@@ -74,7 +74,7 @@ Partial Public Class frmCalcolatrice
             closeBrack = 0
             method_Name = ""
             prevFunc = ""
-            Label3.Visible = False
+            lblMemory.Visible = False
             oprChosen = False
             result = 0
             lastOperator = Nothing

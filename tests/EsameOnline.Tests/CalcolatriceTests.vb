@@ -64,9 +64,9 @@ Public Class CalcolatriceTests
     <Fact>
     Public Sub MemoriaAzzerata()
         Using f = Calcolatrice()
-            f.Label3.Visible = True
+            f.lblMemory.Visible = True
             f.btn_MemClear.PerformClick()
-            Assert.False(f.Label3.Visible)
+            Assert.False(f.lblMemory.Visible)
         End Using
     End Sub
 
