@@ -30,7 +30,7 @@ Partial Public Class frmCalcolatrice
     ' Minus and Mod work as btnPlus_Click: apply the pending operator, write the history, wait for the next number.
     Private Sub btnMinus_Click(sender As Object, e As EventArgs) Handles btnMinus.Click, btnMod.Click
         Dim operatore As String = If(sender Is btnMod, "%", "-")
-        percentOf = False
+        powerOf = False
         If txtDisplay.TextLength > 0 Then
             performCalculation()
             txtHistory.AppendText(txtDisplay.Text & " " & operatore & " ")

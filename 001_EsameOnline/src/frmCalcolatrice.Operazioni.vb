@@ -4,9 +4,9 @@ Partial Public Class frmCalcolatrice
     Inherits Form
 
     ''' <summary>
-    ''' When set, digit keys always append, and equals raises percentBase to the typed value.
+    ''' When set, digit keys always append, and equals raises powerBase to the typed value.
     ''' </summary>
-    Dim percentOf As Boolean
+    Dim powerOf As Boolean
     Dim firstNumber As Double
     Dim secondNumber As Double
     ''' <summary>
@@ -26,7 +26,7 @@ Partial Public Class frmCalcolatrice
     Dim newOperation As Boolean
     Dim baseNumber As Double
     Dim CurrentOpStart As Double
-    Dim percentBase As Double
+    Dim powerBase As Double
     Dim fattore1 As Double
     ''' <summary>
     ''' Running total built up as operators are pressed.
@@ -35,7 +35,7 @@ Partial Public Class frmCalcolatrice
 
     Private Sub btn3_Click(sender As Object, e As EventArgs) Handles btn3.Click
         Try
-            If (percentOf) Then
+            If (powerOf) Then
                 txtDisplay.Text &= "3"
             Else
                 ' After equals, a digit replaces the shown result rather than appending to it.
@@ -53,7 +53,7 @@ Partial Public Class frmCalcolatrice
 
     Private Sub btn2_Click(sender As Object, e As EventArgs) Handles btn2.Click
         Try
-            If (percentOf) Then
+            If (powerOf) Then
                 txtDisplay.Text &= "2"
             Else
                 If (isEqualClicked) Then
@@ -69,7 +69,7 @@ Partial Public Class frmCalcolatrice
 
     Private Sub btn0_Click(sender As Object, e As EventArgs) Handles btn0.Click
         Try
-            If (percentOf) Then
+            If (powerOf) Then
                 txtDisplay.Text &= "0"
             Else
                 If (isEqualClicked) Then
@@ -85,7 +85,7 @@ Partial Public Class frmCalcolatrice
 
     Private Sub btn00_Click(sender As Object, e As EventArgs) Handles btn00.Click
         Try
-            If (percentOf) Then
+            If (powerOf) Then
                 txtDisplay.Text &= "00"
             Else
                 If (isEqualClicked) Then
@@ -148,12 +148,12 @@ Partial Public Class frmCalcolatrice
     Private Sub btnEquals_Click(sender As Object, e As EventArgs) Handles btnEquals.Click
         Try
 
-            If (percentOf) Then
-                ' In this mode the display holds an exponent for percentBase: base 2 and display
+            If (powerOf) Then
+                ' In this mode the display holds an exponent for powerBase: base 2 and display
                 ' "3" give 8.
-                txtDisplay.Text = percentBase ^ (ValoreDisplay())
+                txtDisplay.Text = powerBase ^ (ValoreDisplay())
 
-                percentOf = False
+                powerOf = False
                 result = 0
                 isEqualClicked = True
                 ' Return leaves the method here, so the reset steps after the Try block do not run
@@ -234,7 +234,7 @@ Partial Public Class frmCalcolatrice
     End Sub
     Private Sub btnMulti_Click(sender As Object, e As EventArgs) Handles btnMulti.Click
         Try
-            percentOf = False
+            powerOf = False
 
             If txtDisplay.Text <> "" Then
                 firstNumber = ValoreDisplay()
@@ -290,7 +290,7 @@ Partial Public Class frmCalcolatrice
     End Sub
     Private Sub btnPlus_Click(sender As Object, e As EventArgs) Handles btnPlus.Click
         Try
-            percentOf = False
+            powerOf = False
 
             If txtDisplay.Text <> "" Then
                 firstNumber = ValoreDisplay()
@@ -337,7 +337,7 @@ Partial Public Class frmCalcolatrice
 
     Private Sub btnDivide_Click(sender As Object, e As EventArgs) Handles btnDivide.Click
         Try
-            percentOf = False
+            powerOf = False
 
             If txtDisplay.Text <> "" Then
                 firstNumber = ValoreDisplay()

@@ -276,8 +276,8 @@ Partial Public Class frmCalcolatrice
             ' The base is captured before the display is cleared, so the next number typed is the
             ' exponent.
             secondValue = ValoreDisplay()
-            percentOf = True
-            percentBase = secondValue
+            powerOf = True
+            powerBase = secondValue
             If Trim(myNextOperator) <> "" Then
                 ' No line break is added here, so the exponent is expected to complete this
                 ' history line.

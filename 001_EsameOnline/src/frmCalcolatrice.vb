@@ -79,7 +79,7 @@ Partial Public Class frmCalcolatrice
             result = 0
             lastOperator = Nothing
             lastNumber = Nothing
-            percentOf = False
+            powerOf = False
 
         Catch exception As Exception
 
