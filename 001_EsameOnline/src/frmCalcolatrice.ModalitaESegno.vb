@@ -37,7 +37,7 @@ Partial Public Class frmCalcolatrice
             txtDisplay.Clear()
         End If
         lastOperator = operatore
-        lastNumber = operatore
+        lastShownOperator = operatore
         btnEquals.Select()
     End Sub
 End Class

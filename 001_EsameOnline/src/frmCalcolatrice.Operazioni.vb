@@ -16,7 +16,7 @@ Partial Public Class frmCalcolatrice
     ''' <summary>
     ''' Symbol of the last operator shown in the history; empty means none since the last equals.
     ''' </summary>
-    Dim lastNumber As String
+    Dim lastShownOperator As String
     Dim lastProcess As String
     Dim isOperatorClicked As Boolean
     ''' <summary>
@@ -192,7 +192,7 @@ Partial Public Class frmCalcolatrice
                         txtDisplay.Text = result Mod secondNumber
                         baseNumber = ValoreDisplay()
                     Case Else
-                        If lastNumber = "" Then
+                        If lastShownOperator = "" Then
                             baseNumber = ValoreDisplay()
                         End If
                         fattore1 = 0
@@ -202,7 +202,7 @@ Partial Public Class frmCalcolatrice
                 End Select
                 ' With a pending operator the history line is completed with the second operand.
                 ' Example: "6 * " becomes "6 * 7 = 42".
-                If lastNumber = "" Then
+                If lastShownOperator = "" Then
                     txtHistory.Text &= " = " & baseNumber & vbCrLf
                 Else
                     txtHistory.Text &= CurrentOpStart & " = " & baseNumber & vbCrLf
@@ -225,7 +225,7 @@ Partial Public Class frmCalcolatrice
         baseNumber = 0
         result = 0
         btnEquals.Select()
-        lastNumber = ""
+        lastShownOperator = ""
         lastProcess = ""
         lastOperator = ""
         fattore1 = 0
@@ -248,8 +248,8 @@ Partial Public Class frmCalcolatrice
                 isOperatorClicked = False
                 fattore1 = ValoreDisplay()
                 lastProcess = "moltiplicazione"
-                lastNumber = "*"
-                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastNumber & " "
+                lastShownOperator = "*"
+                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastShownOperator & " "
                 ' Moves the caret to the end so the newest history entry stays visible.
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
@@ -257,7 +257,7 @@ Partial Public Class frmCalcolatrice
             End If
             ' An operator pressed with an empty display and one still pending replaces that one
             ' instead of stacking a second.
-            If (txtDisplay.Text = "" And lastNumber <> "") Then
+            If (txtDisplay.Text = "" And lastShownOperator <> "") Then
                 performCalculation()
                 Dim tmpStr As String
                 ' Drops the last three characters (" * ") that the previous operator press left in
@@ -271,8 +271,8 @@ Partial Public Class frmCalcolatrice
                 lastOperator = "*"
                 isOperatorClicked = False
                 lastProcess = "moltiplicazione"
-                lastNumber = "*"
-                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastNumber & " "
+                lastShownOperator = "*"
+                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastShownOperator & " "
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
 
@@ -301,13 +301,13 @@ Partial Public Class frmCalcolatrice
                 isOperatorClicked = False
                 fattore1 = ValoreDisplay()
                 lastProcess = "addizione"
-                lastNumber = "+"
-                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastNumber & " "
+                lastShownOperator = "+"
+                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastShownOperator & " "
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
 
             End If
-            If (txtDisplay.Text = "" And lastNumber <> "") Then
+            If (txtDisplay.Text = "" And lastShownOperator <> "") Then
                 performCalculation()
                 Dim tmpStr As String
                 tmpStr = txtHistory.Text.Substring(0, txtHistory.TextLength - 3)
@@ -319,8 +319,8 @@ Partial Public Class frmCalcolatrice
                 lastOperator = "+"
                 isOperatorClicked = False
                 lastProcess = "addizione"
-                lastNumber = "+"
-                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastNumber & " "
+                lastShownOperator = "+"
+                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastShownOperator & " "
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
 
@@ -348,12 +348,12 @@ Partial Public Class frmCalcolatrice
 
                 fattore1 = firstNumber
                 lastProcess = "divisione"
-                lastNumber = "/"
-                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastNumber & " "
+                lastShownOperator = "/"
+                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastShownOperator & " "
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
             End If
-            If (txtDisplay.Text = "" And lastNumber <> "") Then
+            If (txtDisplay.Text = "" And lastShownOperator <> "") Then
                 performCalculation()
 
                 Dim tmpStr As String
@@ -366,8 +366,8 @@ Partial Public Class frmCalcolatrice
                 lastOperator = "/"
                 isOperatorClicked = False
                 lastProcess = "divisione"
-                lastNumber = "/"
-                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastNumber & " "
+                lastShownOperator = "/"
+                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastShownOperator & " "
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
             Else

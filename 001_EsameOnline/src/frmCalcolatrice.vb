@@ -78,7 +78,7 @@ Partial Public Class frmCalcolatrice
             oprChosen = False
             result = 0
             lastOperator = Nothing
-            lastNumber = Nothing
+            lastShownOperator = Nothing
             powerOf = False
 
         Catch exception As Exception
