@@ -236,7 +236,7 @@ Partial Public Class frmCalcolatrice
 
     End Sub
 
-    Function MDown_MHover(ByVal btnName As Integer, ByVal SCase As Integer) As Integer
+    Function MDown_MHover(ByVal btnIndex As Integer, ByVal SCase As Integer) As Integer
     End Function
 
 End Class
