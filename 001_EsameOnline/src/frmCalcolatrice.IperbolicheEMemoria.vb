@@ -25,7 +25,6 @@ Partial Public Class frmCalcolatrice
     End Sub
 
     Private Sub btnsinh_Click(sender As Object, e As System.EventArgs) Handles btnsinh.Click
-        Dim V_BOOL_TREE_FirstCalc As Boolean = V_BOOL_TREE_IsCalendar
         Try
             ' An empty display leaves both the display and the history unchanged.
             If Len(txtDisplay.Text) = 0 Then
@@ -54,7 +53,6 @@ Partial Public Class frmCalcolatrice
     End Sub
 
     Private Sub btncosh_Click(sender As Object, e As System.EventArgs) Handles btncosh.Click
-        Dim V_BOOL_TREE_FirstCalc As Boolean = V_BOOL_TREE_IsCalendar
         Try
             If Len(txtDisplay.Text) = 0 Then
             Else
@@ -84,7 +82,6 @@ Partial Public Class frmCalcolatrice
 
     Private Sub btntanh_Click(sender As Object, e As System.EventArgs) Handles btntanh.Click
         Try
-            Dim V_BOOL_TREE_FirstCalc As Boolean = V_BOOL_TREE_IsCalendar
             If Len(txtDisplay.Text) = 0 Then
             Else
                 txtHistory.Text += vbNewLine & "Tanh" & vbNewLine & ValoreDisplay() & vbNewLine
