@@ -249,7 +249,7 @@ Partial Public Class frmCalcolatrice
                 fattore1 = ValoreDisplay()
                 lastProcess = "moltiplicazione"
                 lastShownOperator = "*"
-                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastShownOperator & " "
+                txtHistory.Text &= txtDisplay.Text & " " & lastShownOperator & " "
                 ' Moves the caret to the end so the newest history entry stays visible.
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
@@ -272,7 +272,7 @@ Partial Public Class frmCalcolatrice
                 isOperatorClicked = False
                 lastProcess = "moltiplicazione"
                 lastShownOperator = "*"
-                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastShownOperator & " "
+                txtHistory.Text &= txtDisplay.Text & " " & lastShownOperator & " "
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
 
@@ -302,7 +302,7 @@ Partial Public Class frmCalcolatrice
                 fattore1 = ValoreDisplay()
                 lastProcess = "addizione"
                 lastShownOperator = "+"
-                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastShownOperator & " "
+                txtHistory.Text &= txtDisplay.Text & " " & lastShownOperator & " "
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
 
@@ -320,7 +320,7 @@ Partial Public Class frmCalcolatrice
                 isOperatorClicked = False
                 lastProcess = "addizione"
                 lastShownOperator = "+"
-                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastShownOperator & " "
+                txtHistory.Text &= txtDisplay.Text & " " & lastShownOperator & " "
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
 
@@ -349,7 +349,7 @@ Partial Public Class frmCalcolatrice
                 fattore1 = firstNumber
                 lastProcess = "divisione"
                 lastShownOperator = "/"
-                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastShownOperator & " "
+                txtHistory.Text &= txtDisplay.Text & " " & lastShownOperator & " "
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
             End If
@@ -367,7 +367,7 @@ Partial Public Class frmCalcolatrice
                 isOperatorClicked = False
                 lastProcess = "divisione"
                 lastShownOperator = "/"
-                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastShownOperator & " "
+                txtHistory.Text &= txtDisplay.Text & " " & lastShownOperator & " "
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
             Else
