@@ -4,9 +4,9 @@ Partial Public Class frmCalcolatrice
     Inherits Form
 
     ''' <summary>
-    ''' When set, digit keys always append, and equals raises percentBase to the typed value.
+    ''' When set, digit keys always append, and equals raises powerBase to the typed value.
     ''' </summary>
-    Dim percentOf As Boolean
+    Dim powerOf As Boolean
     Dim firstNumber As Double
     Dim secondNumber As Double
     ''' <summary>
@@ -16,7 +16,7 @@ Partial Public Class frmCalcolatrice
     ''' <summary>
     ''' Symbol of the last operator shown in the history; empty means none since the last equals.
     ''' </summary>
-    Dim lastNumber As String
+    Dim lastShownOperator As String
     Dim lastProcess As String
     Dim isOperatorClicked As Boolean
     ''' <summary>
@@ -26,7 +26,7 @@ Partial Public Class frmCalcolatrice
     Dim newOperation As Boolean
     Dim baseNumber As Double
     Dim CurrentOpStart As Double
-    Dim percentBase As Double
+    Dim powerBase As Double
     Dim fattore1 As Double
     ''' <summary>
     ''' Running total built up as operators are pressed.
@@ -35,7 +35,7 @@ Partial Public Class frmCalcolatrice
 
     Private Sub btn3_Click(sender As Object, e As EventArgs) Handles btn3.Click
         Try
-            If (percentOf) Then
+            If (powerOf) Then
                 txtDisplay.Text &= "3"
             Else
                 ' After equals, a digit replaces the shown result rather than appending to it.
@@ -53,7 +53,7 @@ Partial Public Class frmCalcolatrice
 
     Private Sub btn2_Click(sender As Object, e As EventArgs) Handles btn2.Click
         Try
-            If (percentOf) Then
+            If (powerOf) Then
                 txtDisplay.Text &= "2"
             Else
                 If (isEqualClicked) Then
@@ -69,7 +69,7 @@ Partial Public Class frmCalcolatrice
 
     Private Sub btn0_Click(sender As Object, e As EventArgs) Handles btn0.Click
         Try
-            If (percentOf) Then
+            If (powerOf) Then
                 txtDisplay.Text &= "0"
             Else
                 If (isEqualClicked) Then
@@ -85,7 +85,7 @@ Partial Public Class frmCalcolatrice
 
     Private Sub btn00_Click(sender As Object, e As EventArgs) Handles btn00.Click
         Try
-            If (percentOf) Then
+            If (powerOf) Then
                 txtDisplay.Text &= "00"
             Else
                 If (isEqualClicked) Then
@@ -148,12 +148,12 @@ Partial Public Class frmCalcolatrice
     Private Sub btnEquals_Click(sender As Object, e As EventArgs) Handles btnEquals.Click
         Try
 
-            If (percentOf) Then
-                ' In this mode the display holds an exponent for percentBase: base 2 and display
+            If (powerOf) Then
+                ' In this mode the display holds an exponent for powerBase: base 2 and display
                 ' "3" give 8.
-                txtDisplay.Text = percentBase ^ (ValoreDisplay())
+                txtDisplay.Text = powerBase ^ (ValoreDisplay())
 
-                percentOf = False
+                powerOf = False
                 result = 0
                 isEqualClicked = True
                 ' Return leaves the method here, so the reset steps after the Try block do not run
@@ -192,7 +192,7 @@ Partial Public Class frmCalcolatrice
                         txtDisplay.Text = result Mod secondNumber
                         baseNumber = ValoreDisplay()
                     Case Else
-                        If lastNumber = "" Then
+                        If lastShownOperator = "" Then
                             baseNumber = ValoreDisplay()
                         End If
                         fattore1 = 0
@@ -202,7 +202,7 @@ Partial Public Class frmCalcolatrice
                 End Select
                 ' With a pending operator the history line is completed with the second operand.
                 ' Example: "6 * " becomes "6 * 7 = 42".
-                If lastNumber = "" Then
+                If lastShownOperator = "" Then
                     txtHistory.Text &= " = " & baseNumber & vbCrLf
                 Else
                     txtHistory.Text &= CurrentOpStart & " = " & baseNumber & vbCrLf
@@ -225,7 +225,7 @@ Partial Public Class frmCalcolatrice
         baseNumber = 0
         result = 0
         btnEquals.Select()
-        lastNumber = ""
+        lastShownOperator = ""
         lastProcess = ""
         lastOperator = ""
         fattore1 = 0
@@ -234,7 +234,7 @@ Partial Public Class frmCalcolatrice
     End Sub
     Private Sub btnMulti_Click(sender As Object, e As EventArgs) Handles btnMulti.Click
         Try
-            percentOf = False
+            powerOf = False
 
             If txtDisplay.Text <> "" Then
                 firstNumber = ValoreDisplay()
@@ -248,8 +248,8 @@ Partial Public Class frmCalcolatrice
                 isOperatorClicked = False
                 fattore1 = ValoreDisplay()
                 lastProcess = "moltiplicazione"
-                lastNumber = "*"
-                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastNumber & " "
+                lastShownOperator = "*"
+                txtHistory.Text &= txtDisplay.Text & " " & lastShownOperator & " "
                 ' Moves the caret to the end so the newest history entry stays visible.
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
@@ -257,7 +257,7 @@ Partial Public Class frmCalcolatrice
             End If
             ' An operator pressed with an empty display and one still pending replaces that one
             ' instead of stacking a second.
-            If (txtDisplay.Text = "" And lastNumber <> "") Then
+            If (txtDisplay.Text = "" And lastShownOperator <> "") Then
                 performCalculation()
                 Dim tmpStr As String
                 ' Drops the last three characters (" * ") that the previous operator press left in
@@ -271,8 +271,8 @@ Partial Public Class frmCalcolatrice
                 lastOperator = "*"
                 isOperatorClicked = False
                 lastProcess = "moltiplicazione"
-                lastNumber = "*"
-                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastNumber & " "
+                lastShownOperator = "*"
+                txtHistory.Text &= txtDisplay.Text & " " & lastShownOperator & " "
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
 
@@ -290,7 +290,7 @@ Partial Public Class frmCalcolatrice
     End Sub
     Private Sub btnPlus_Click(sender As Object, e As EventArgs) Handles btnPlus.Click
         Try
-            percentOf = False
+            powerOf = False
 
             If txtDisplay.Text <> "" Then
                 firstNumber = ValoreDisplay()
@@ -301,13 +301,13 @@ Partial Public Class frmCalcolatrice
                 isOperatorClicked = False
                 fattore1 = ValoreDisplay()
                 lastProcess = "addizione"
-                lastNumber = "+"
-                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastNumber & " "
+                lastShownOperator = "+"
+                txtHistory.Text &= txtDisplay.Text & " " & lastShownOperator & " "
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
 
             End If
-            If (txtDisplay.Text = "" And lastNumber <> "") Then
+            If (txtDisplay.Text = "" And lastShownOperator <> "") Then
                 performCalculation()
                 Dim tmpStr As String
                 tmpStr = txtHistory.Text.Substring(0, txtHistory.TextLength - 3)
@@ -319,8 +319,8 @@ Partial Public Class frmCalcolatrice
                 lastOperator = "+"
                 isOperatorClicked = False
                 lastProcess = "addizione"
-                lastNumber = "+"
-                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastNumber & " "
+                lastShownOperator = "+"
+                txtHistory.Text &= txtDisplay.Text & " " & lastShownOperator & " "
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
 
@@ -337,7 +337,7 @@ Partial Public Class frmCalcolatrice
 
     Private Sub btnDivide_Click(sender As Object, e As EventArgs) Handles btnDivide.Click
         Try
-            percentOf = False
+            powerOf = False
 
             If txtDisplay.Text <> "" Then
                 firstNumber = ValoreDisplay()
@@ -348,12 +348,12 @@ Partial Public Class frmCalcolatrice
 
                 fattore1 = firstNumber
                 lastProcess = "divisione"
-                lastNumber = "/"
-                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastNumber & " "
+                lastShownOperator = "/"
+                txtHistory.Text &= txtDisplay.Text & " " & lastShownOperator & " "
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
             End If
-            If (txtDisplay.Text = "" And lastNumber <> "") Then
+            If (txtDisplay.Text = "" And lastShownOperator <> "") Then
                 performCalculation()
 
                 Dim tmpStr As String
@@ -366,8 +366,8 @@ Partial Public Class frmCalcolatrice
                 lastOperator = "/"
                 isOperatorClicked = False
                 lastProcess = "divisione"
-                lastNumber = "/"
-                txtHistory.Text &= txtDisplay.Text.Replace(",", ",") & " " & lastNumber & " "
+                lastShownOperator = "/"
+                txtHistory.Text &= txtDisplay.Text & " " & lastShownOperator & " "
                 txtHistory.SelectionStart = txtHistory.TextLength
                 txtHistory.ScrollToCaret()
             Else
