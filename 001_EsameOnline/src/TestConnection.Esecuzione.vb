@@ -12,16 +12,16 @@ Partial Public Class TestConnection
 
 #Region "Thread Background Operativo"
 
-    Private Sub DoInfoImagesAsync(ByVal sender As Object, ByVal e As DoWorkEventArgs) Handles bgwTest.DoWork
+    Private Sub TestConnection_DoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs) Handles bgwTest.DoWork
 
         Dim wsResult As Integer
         Dim wsResultString As String = ""
         Dim serverTime As Date
-        Dim DownloadTime, DownloadRating, UploadTime, ConnSpeed As Integer
+        Dim DownloadTime, DownloadRating, UploadTime, UploadRating As Integer
         Dim ConnStability As Integer
         Dim minImageDistance As Integer()
         Dim totImageDistance, resVideoCapturePhase, resAudioCaptureetime, VoteAudio As Integer
-        Dim ImgFile As Byte() = Nothing
+        Dim bytesAudio As Byte() = Nothing
         Dim resIdProvaVal As Integer
         Dim WebCamSel As String = ""
         Dim BytesPerSec As Long
@@ -40,10 +40,10 @@ Partial Public Class TestConnection
 
             Dim ScreenHeight As Integer = My.Computer.Screen.Bounds.Height
             Dim ScreenWidth As Integer = My.Computer.Screen.Bounds.Width
-            Dim ScreenCulture As System.Globalization.CultureInfo = My.Application.Culture
-            Dim ScreenUICulture As System.Globalization.CultureInfo = My.Application.UICulture
+            Dim AppCulture As System.Globalization.CultureInfo = My.Application.Culture
+            Dim AppUICulture As System.Globalization.CultureInfo = My.Application.UICulture
             ' Free space on drive C only, in GB.
-            Dim ScreenFreeSpace As Double = My.Computer.FileSystem.GetDriveInfo("c").AvailableFreeSpace / 1024 / 1024 / 1024
+            Dim DiskFreeSpace As Double = My.Computer.FileSystem.GetDriveInfo("c").AvailableFreeSpace / 1024 / 1024 / 1024
             ' CInt rounds after each division, so 7.6 GB of RAM is logged as 8.
             Dim TotalRAM As Integer = CInt(CInt(CInt(My.Computer.Info.TotalPhysicalMemory / 1024) / 1024) / 1024)
             Dim appVersion As String = System.Windows.Forms.Application.ProductVersion.ToString()
@@ -58,8 +58,8 @@ Partial Public Class TestConnection
             LogToFile("Sistema Operativo: " + so_name + " " + so_version)
             LogToFile("RAM di sistema: " + TotalRAM.ToString() + " GB")
             LogToFile("Monitor principale: " & ScreenWidth & "x" & ScreenHeight)
-            LogToFile("Cultura d'installazione / interfaccia: " & ScreenCulture.ToString & " - " & ScreenUICulture.ToString)
-            LogToFile("Spazio libero su disco C:/: " & ScreenFreeSpace.ToString & " GB")
+            LogToFile("Cultura d'installazione / interfaccia: " & AppCulture.ToString & " - " & AppUICulture.ToString)
+            LogToFile("Spazio libero su disco C:/: " & DiskFreeSpace.ToString & " GB")
             LogToFile("# ----------")
         Catch ex As Exception
             LogToFile("Errore durante la raccolta informazioni PC:")
@@ -228,17 +228,17 @@ Partial Public Class TestConnection
             If BytesPerSec > 0 Then
                 Select Case BytesPerSec
                     Case Is < 30
-                        ConnSpeed = 1       'Basso"
+                        UploadRating = 1       'Basso"
                     Case 30 To 300
-                        ConnSpeed = 2       'Normale"
+                        UploadRating = 2       'Normale"
                     Case Is > 300
-                        ConnSpeed = 3       'Alto"
+                        UploadRating = 3       'Alto"
                 End Select
             Else
-                ConnSpeed = -1
+                UploadRating = -1
             End If
-            LogToFile("Stato Upload: " & ConnSpeed & " - Velocita' in Kbytes: " & BytesPerSec & " KB/s")
-            GetWorker().ReportProgress(-2, ConnSpeed)
+            LogToFile("Stato Upload: " & UploadRating & " - Velocita' in Kbytes: " & BytesPerSec & " KB/s")
+            GetWorker().ReportProgress(-2, UploadRating)
             If GetWorker().CancellationPending Then
                 e.Cancel = True
                 Exit Sub
@@ -387,7 +387,7 @@ Partial Public Class TestConnection
                 ' The returned id identifies this test run. Every later attachment and the AV
                 ' results are sent against it.
                 resIdProvaVal = objService.InvioRisultatiTestConnessione(
-                                  login_id, hash_sessione, Now, macAddress, DownloadTime, DownloadRating, UploadTime, ConnSpeed,
+                                  login_id, hash_sessione, Now, macAddress, DownloadTime, DownloadRating, UploadTime, UploadRating,
                                   ConnStatusxml, ConnStability
                               )
 
@@ -399,7 +399,7 @@ Partial Public Class TestConnection
                 Thread.Sleep(500)
                 Try
                     resIdProvaVal = objService.InvioRisultatiTestConnessione(
-                                        login_id, hash_sessione, Now, macAddress, DownloadTime, DownloadRating, UploadTime, ConnSpeed,
+                                        login_id, hash_sessione, Now, macAddress, DownloadTime, DownloadRating, UploadTime, UploadRating,
                                         ConnStatusxml, ConnStability
                                     )
                 Catch ex2 As Exception
@@ -630,10 +630,10 @@ Partial Public Class TestConnection
                 myStopWatch = Stopwatch.StartNew()
                 'conversione in mp3: sampling rates:8000, 11025, 12000, 16000, 22050, 24000, 32000, 44100
                 Dim audioFileName As String = CommonFunction.AudioFile
-                ImgFile = File.ReadAllBytes(audioFileName)
+                bytesAudio = File.ReadAllBytes(audioFileName)
 
                 'Compressione audio con esportazione file
-                File.WriteAllBytes(Replace(audioFileName, ".wav", ".mp3"), ImgFile)
+                File.WriteAllBytes(Replace(audioFileName, ".wav", ".mp3"), bytesAudio)
 
                 Dim ImgFileWave As Byte() = Nothing
                 Dim AudioWave As List(Of Single) = Nothing
@@ -641,7 +641,7 @@ Partial Public Class TestConnection
                     ' LAME riconosce il formato d'ingresso dal nome: la registrazione gli va data come .wav.
                     CommonFunction.CompressToMp3(audioFileName, Replace(audioFileName, ".wav", ".aac"))
                     If System.IO.File.Exists(Replace(audioFileName, ".wav", ".aac")) Then
-                        ImgFile = File.ReadAllBytes(Replace(audioFileName, ".wav", ".aac"))
+                        bytesAudio = File.ReadAllBytes(Replace(audioFileName, ".wav", ".aac"))
                         Dim flenVoce As Long = FileLen(Replace(audioFileName, ".wav", ".aac"))
                         ' Files up to 1000 bytes are treated as compromised and rated -1 without
                         ' analysing the wave.
@@ -677,9 +677,9 @@ Partial Public Class TestConnection
                     LogToFile("File audio iniziale assente")
                 End If
 
-                ' Kind 2 sends ImgFile. That is the .aac content when conversion produced one,
+                ' Kind 2 sends bytesAudio. That is the .aac content when conversion produced one,
                 ' otherwise the raw recording bytes read above.
-                wsResult = objService.InvioAllegatoTestConnessione(resIdProvaVal, 0, 2, ImgFile)
+                wsResult = objService.InvioAllegatoTestConnessione(resIdProvaVal, 0, 2, bytesAudio)
                 If (Not ImgFileWave Is Nothing) Then
                     wsResult = objService.InvioAllegatoTestConnessione(resIdProvaVal, 0, 4, ImgFileWave)
                 End If
@@ -739,14 +739,14 @@ Partial Public Class TestConnection
             Try
                 ' Ten semicolon-joined values in ms, e.g. "850;910;-1;0;0;0;0;0;0;0" after the
                 ' third capture fails.
-                Dim uplimgpresnd As String = String.Join(";", Array.ConvertAll(minImageDistance, Function(x) x.ToString()))
+                Dim fotoMs As String = String.Join(";", Array.ConvertAll(minImageDistance, Function(x) x.ToString()))
                 ' ****************************************************
                 ' Invio risultati audio, rumore e pressone foto
                 ' ****************************************************
                 LogToFile("INVIO RISULTATI AUDIO, RUMORE E PRESSIONE FOTO")
 
                 wsResult = objService.InvioRisultatiTestConnessioneAV(
-                                        resIdProvaVal, uplimgpresnd, resVideoCapturePhase,
+                                        resIdProvaVal, fotoMs, resVideoCapturePhase,
                                         resAudioCaptureetime, VoteAudio
                                     )
 
@@ -775,7 +775,7 @@ Partial Public Class TestConnection
             Dim resultList As List(Of Object) = New List(Of Object)
             resultList.Add(resIdProvaVal)
             resultList.Add(DownloadRating)
-            resultList.Add(ConnSpeed)
+            resultList.Add(UploadRating)
             resultList.Add(ConnStability)
             resultList.Add(resVideoCapturePhase)
             resultList.Add(VoteAudio)
