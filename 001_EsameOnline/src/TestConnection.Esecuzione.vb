@@ -46,7 +46,7 @@ Partial Public Class TestConnection
             Dim DiskFreeSpace As Double = My.Computer.FileSystem.GetDriveInfo("c").AvailableFreeSpace / 1024 / 1024 / 1024
             ' CInt rounds after each division, so 7.6 GB of RAM is logged as 8.
             Dim TotalRAM As Integer = CInt(CInt(CInt(My.Computer.Info.TotalPhysicalMemory / 1024) / 1024) / 1024)
-            Dim appVersion As String = System.Windows.Forms.Application.ProductVersion.ToString()
+            Dim appVersion As String = System.Windows.Forms.Application.ProductVersion
 
             ' log
             LogToFile("# INFO PC:")
@@ -665,15 +665,15 @@ Partial Public Class TestConnection
                             End If
                         Else
                             LogToFile("Dimensione del file temporaneo audio < 1KB " & flenVoce & "B: file compromesso")
-                            resAudioCaptureetime = -1
+                            resAudioCaptureetime = enDescrTestAudio.Audio_microfono_non_rilevato
                         End If
                         File.Delete(Replace(audioFileName, ".wav", ".mp3"))
                     Else
-                        resAudioCaptureetime = -1
+                        resAudioCaptureetime = enDescrTestAudio.Audio_microfono_non_rilevato
                         LogToFile("File audio waw non generato in conversione lame")
                     End If
                 Else
-                    resAudioCaptureetime = -1
+                    resAudioCaptureetime = enDescrTestAudio.Audio_microfono_non_rilevato
                     LogToFile("File audio iniziale assente")
                 End If
 
@@ -690,7 +690,7 @@ Partial Public Class TestConnection
                 myStopWatch.Stop()
                 LogToFile("Invio audio registrazione interrotto dopo: " & ex.Message & " - " & ex.StackTrace)
                 LogToFile("Sessione di test conclusa per problemi di connessione durante il ciclo in " & myStopWatch.ElapsedMilliseconds)
-                resAudioCaptureetime = -1
+                resAudioCaptureetime = enDescrTestAudio.Audio_microfono_non_rilevato
             Finally
                 If (IsRecordingAudio) Then
                     StopAudioRecord()
