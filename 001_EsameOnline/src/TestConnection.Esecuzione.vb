@@ -157,7 +157,7 @@ Partial Public Class TestConnection
                 Dim bytesDownload As Byte()
                 bytesDownload = Nothing
                 myStopWatch = Stopwatch.StartNew()
-                bytesDownload = objService.TestDownload(login_id, hash_sessione, macAddress)
+                bytesDownload = objService.TestDownload(login_id, password_cifrata, macAddress)
                 myStopWatch.Stop()
                 ' The downloaded payload is saved here and read back as the upload payload in test
                 ' 2. Upload therefore sends exactly the bytes just received.
@@ -210,7 +210,7 @@ Partial Public Class TestConnection
                 Dim bytesUpload As Byte()
                 bytesUpload = File.ReadAllBytes(Path.Combine(Application.StartupPath, My.Resources.lbl_sdl_mb))
                 myStopWatch = Stopwatch.StartNew()
-                wsResult = objService.TestUpload(login_id, hash_sessione, macAddress, bytesUpload)
+                wsResult = objService.TestUpload(login_id, password_cifrata, macAddress, bytesUpload)
                 myStopWatch.Stop()
                 UploadTime = myStopWatch.ElapsedMilliseconds
                 BytesPerSec = bytesUpload.Length / IIf(myStopWatch.Elapsed.TotalSeconds < 1, 1, myStopWatch.Elapsed.TotalSeconds)
@@ -335,7 +335,7 @@ Partial Public Class TestConnection
             For i = 0 To 29
                 Try
                     myStopWatch = Stopwatch.StartNew()
-                    wsResult = objService.TestConnection(login_id, hash_sessione, macAddress)
+                    wsResult = objService.TestConnection(login_id, password_cifrata, macAddress)
                     myStopWatch.Stop()
                 Catch ex As Exception
                     ' A failed call still stores its elapsed time up to the failure, so errors and
@@ -387,7 +387,7 @@ Partial Public Class TestConnection
                 ' The returned id identifies this test run. Every later attachment and the AV
                 ' results are sent against it.
                 resIdProvaVal = objService.InvioRisultatiTestConnessione(
-                                  login_id, hash_sessione, Now, macAddress, DownloadTime, DownloadRating, UploadTime, UploadRating,
+                                  login_id, password_cifrata, Now, macAddress, DownloadTime, DownloadRating, UploadTime, UploadRating,
                                   ConnStatusxml, ConnStability
                               )
 
@@ -399,7 +399,7 @@ Partial Public Class TestConnection
                 Thread.Sleep(500)
                 Try
                     resIdProvaVal = objService.InvioRisultatiTestConnessione(
-                                        login_id, hash_sessione, Now, macAddress, DownloadTime, DownloadRating, UploadTime, UploadRating,
+                                        login_id, password_cifrata, Now, macAddress, DownloadTime, DownloadRating, UploadTime, UploadRating,
                                         ConnStatusxml, ConnStability
                                     )
                 Catch ex2 As Exception

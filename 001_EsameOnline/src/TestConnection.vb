@@ -17,7 +17,7 @@ Partial Public Class TestConnection
     Dim _wsListaFormati As List(Of Integer) = Nothing
     ' Stato condiviso con il worker: credenziali (cifrate) per il servizio, esito del collegamento,
     ' ultima foto e livelli del microfono raccolti durante la registrazione.
-    Private login_id, hash_sessione As String
+    Private login_id, password_cifrata As String
     Private ConnStatus, SetImpostazioneAudio As Boolean
     Private ImgFullVideoFrame As Byte()
     Private myAudioLevels As List(Of Integer)
@@ -43,7 +43,7 @@ Partial Public Class TestConnection
         strWebPassword = _password
         strTokenIstanza = _token
         login_id = Encrypt(_userName)
-        hash_sessione = Encrypt(_password)
+        password_cifrata = Encrypt(_password)
         lblTestAudio.Text = MessaggioTestAudio()
         lblTestAudioBottom.Text = MessaggioTestAudioBottom()
         If ModMain.ExternalWebcamEnabled Then
