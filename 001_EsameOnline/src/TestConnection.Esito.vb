@@ -65,9 +65,9 @@ Partial Public Class TestConnection
                     Dim TotFoto As Integer = 0
                     ' foto_Ms is a comma-separated list of integers. An empty or non-numeric item
                     ' makes CInt throw, which reaches the outer Catch and fails the test.
-                    Dim a_byte As String() = foto_Ms.Split(CChar(","))
-                    For Each b_byte As String In a_byte
-                        TotFoto += CInt(b_byte)
+                    Dim tempiFoto As String() = foto_Ms.Split(","c)
+                    For Each tempoFoto As String In tempiFoto
+                        TotFoto += CInt(tempoFoto)
                     Next
 
                     ' The total is only scored when the dialog reported 0. Any other reported
@@ -201,14 +201,14 @@ Partial Public Class TestConnection
             End If
 
             Try
-                Dim buttons As frmMsgDialog
-                buttons = New frmMsgDialog()
+                Dim dlg As frmMsgDialog
+                dlg = New frmMsgDialog()
                 If risultato Then
                     Dim noteTestConn As String
                     noteTestConn = CommonFunction.MessaggioTestConnessione(True)
-                    buttons = New frmMsgDialog(noteTestConn, "Esito globale: TEST IDONEO", frmMsgDialog.enTipoDialog.Solo_OK, False)
-                    buttons.Height = Int(buttons.Height * 0.8)
-                    buttons.Width = Me.Width
+                    dlg = New frmMsgDialog(noteTestConn, "Esito globale: TEST IDONEO", frmMsgDialog.enTipoDialog.Solo_OK, False)
+                    dlg.Height = Int(dlg.Height * 0.8)
+                    dlg.Width = Me.Width
                     Me.lblEsito.Text = CommonFunction.DescrEsito(risultato)
                     Me.lblEsito.ForeColor = Color.Green
                     _isTestConnectionFinished = True
@@ -221,16 +221,16 @@ Partial Public Class TestConnection
                     Me.pnlTestInsufficiente.Visible = True
                     Dim noteTestConn As String
                     noteTestConn = CommonFunction.MessaggioTestConnessione(False)
-                    buttons = New frmMsgDialog(noteTestConn, "Esito globale: TEST INSUFFICIENTE", frmMsgDialog.enTipoDialog.Ok_Annulla, False)
-                    buttons.Height += 50
-                    buttons.Width = Me.Width
+                    dlg = New frmMsgDialog(noteTestConn, "Esito globale: TEST INSUFFICIENTE", frmMsgDialog.enTipoDialog.Ok_Annulla, False)
+                    dlg.Height += 50
+                    dlg.Width = Me.Width
                     ' The OK button and the relabelled Cancel button are repositioned to fit the
                     ' wider dialog.
-                    buttons.btnOk.Location = New Point(150, buttons.btnOk.Location.Y)
-                    buttons.btnAnnulla.Text = "Consulta la guida on-line ai test"
-                    buttons.btnAnnulla.Image = Nothing
-                    buttons.btnAnnulla.Size = New Size(250, 37)
-                    buttons.btnAnnulla.Location = New Point(300, buttons.btnAnnulla.Location.Y)
+                    dlg.btnOk.Location = New Point(150, dlg.btnOk.Location.Y)
+                    dlg.btnAnnulla.Text = "Consulta la guida on-line ai test"
+                    dlg.btnAnnulla.Image = Nothing
+                    dlg.btnAnnulla.Size = New Size(250, 37)
+                    dlg.btnAnnulla.Location = New Point(300, dlg.btnAnnulla.Location.Y)
                     Me.lblEsito.Text = CommonFunction.DescrEsito(risultato)
                     Me.lblEsito.ForeColor = Color.Red
                     Me.btnRiesegui.Enabled = True
@@ -240,7 +240,7 @@ Partial Public Class TestConnection
 
                 ' Cancel is the relabelled guide button, so choosing it opens the online test
                 ' guide.
-                If buttons.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
+                If dlg.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
                     System.Diagnostics.Process.Start(CommonFunction.getIstruzioniAddess())
                 End If
             Catch ex As Exception
@@ -256,7 +256,7 @@ Partial Public Class TestConnection
 
             ' The log file is always attached to the exam, whatever the outcome.
             Try
-                Dim retCode1 As Integer = wsTestSpeedX.InvioAllegatoTestConnessione(ExameId, 0, 3, CommonFunction.GetLogFile(False))
+                wsTestSpeedX.InvioAllegatoTestConnessione(ExameId, 0, 3, CommonFunction.GetLogFile(False))
             Catch ex As Exception
                 CommonFunction.LogToFile(ex.Message)
             End Try
