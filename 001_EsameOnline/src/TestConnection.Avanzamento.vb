@@ -17,12 +17,9 @@ Partial Public Class TestConnection
     Private Sub Worker_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bgwTest.ProgressChanged
         ' Any exception in here is swallowed, so a malformed report is simply dropped.
         Try
-            Dim ProgresVal As Integer
-            ProgresVal = e.ProgressPercentage
-
             ' A report of 0 always lands in the init case, so a tagged progress value of 0 never
             ' reaches the tag branch.
-            Select Case ProgresVal
+            Select Case e.ProgressPercentage
                 ' This code is accepted and deliberately ignored.
                 Case -999
 
