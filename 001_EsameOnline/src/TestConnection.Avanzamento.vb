@@ -177,7 +177,7 @@ Partial Public Class TestConnection
                                 ' For photo reports the progress value is the photo index, so a
                                 ' value of 3 targets pbox3. A missing box (the tenth photo) leaves
                                 ' mControl Nothing and the report is lost in the Catch.
-                                Dim mControl As PictureBox = CType(TableLayoutPanel1.Controls("pbox" & pBarFoto.Value), PictureBox)
+                                Dim mControl As PictureBox = CType(tlpMiniature.Controls("pbox" & pBarFoto.Value), PictureBox)
                                 Application.DoEvents()
 
                                 ' The second list item holds the encoded image bytes. Nothing
@@ -206,7 +206,7 @@ Partial Public Class TestConnection
         Try
             pBarFoto.Value = 0
             ' Resets every bar and label so a rerun starts from the same state as the first run.
-            ProgressBar1.Value = 0
+            pBarFotoExt.Value = 0
             pBarAudio.Value = 0
             pbarDownload.Value = 0
             pbarUpload.Value = 0
@@ -253,7 +253,7 @@ Partial Public Class TestConnection
             ' Clears pbox1 to pbox9, the range the photo reports fill. Missing boxes are
             ' skipped.
             For iCounter As Integer = 1 To 9
-                mControl = TableLayoutPanel1.Controls("pbox" & iCounter)
+                mControl = tlpMiniature.Controls("pbox" & iCounter)
                 If mControl IsNot Nothing Then
                     mControl.Image = Nothing
                 End If

@@ -28,42 +28,42 @@ Partial Class TestConnection
         'pnlTestGenerale: una riga per prova (nome, barra, velocità o tempo, esito, nota)
         '
         Me.pnlTestGenerale = New System.Windows.Forms.Panel() With {.Name = "pnlTestGenerale", .Location = New System.Drawing.Point(10, 50), .Size = New System.Drawing.Size(840, 480), .BackColor = System.Drawing.SystemColors.Control}
-        Me.Label1 = New System.Windows.Forms.Label() With {.Name = "Label1", .Location = New System.Drawing.Point(10, 15), .Size = New System.Drawing.Size(200, 23), .Text = "Download"}
+        Me.lblNomeDownload = New System.Windows.Forms.Label() With {.Name = "lblNomeDownload", .Location = New System.Drawing.Point(10, 15), .Size = New System.Drawing.Size(200, 23), .Text = "Download"}
         Me.pbarDownload = New System.Windows.Forms.ProgressBar() With {.Name = "pbarDownload", .Location = New System.Drawing.Point(220, 15), .Size = New System.Drawing.Size(300, 23)}
         Me.lblVelDown = New System.Windows.Forms.Label() With {.Name = "lblVelDown", .Location = New System.Drawing.Point(530, 15), .Size = New System.Drawing.Size(120, 23)}
         Me.lblEsitoDownload = New System.Windows.Forms.Label() With {.Name = "lblEsitoDownload", .Location = New System.Drawing.Point(660, 15), .Size = New System.Drawing.Size(160, 23), .TextAlign = System.Drawing.ContentAlignment.MiddleCenter, .Visible = False}
         Me.lblDownRes = New System.Windows.Forms.Label() With {.Name = "lblDownRes", .Location = New System.Drawing.Point(220, 40), .Size = New System.Drawing.Size(430, 18)}
-        Me.Label3 = New System.Windows.Forms.Label() With {.Name = "Label3", .Location = New System.Drawing.Point(10, 70), .Size = New System.Drawing.Size(200, 23), .Text = "Upload"}
+        Me.lblNomeUpload = New System.Windows.Forms.Label() With {.Name = "lblNomeUpload", .Location = New System.Drawing.Point(10, 70), .Size = New System.Drawing.Size(200, 23), .Text = "Upload"}
         Me.pbarUpload = New System.Windows.Forms.ProgressBar() With {.Name = "pbarUpload", .Location = New System.Drawing.Point(220, 70), .Size = New System.Drawing.Size(300, 23)}
         Me.lblVelUp = New System.Windows.Forms.Label() With {.Name = "lblVelUp", .Location = New System.Drawing.Point(530, 70), .Size = New System.Drawing.Size(120, 23)}
         Me.lblEsitoUpload = New System.Windows.Forms.Label() With {.Name = "lblEsitoUpload", .Location = New System.Drawing.Point(660, 70), .Size = New System.Drawing.Size(160, 23), .TextAlign = System.Drawing.ContentAlignment.MiddleCenter, .Visible = False}
         Me.lblUpRes = New System.Windows.Forms.Label() With {.Name = "lblUpRes", .Location = New System.Drawing.Point(220, 95), .Size = New System.Drawing.Size(430, 18)}
-        Me.Label4 = New System.Windows.Forms.Label() With {.Name = "Label4", .Location = New System.Drawing.Point(10, 125), .Size = New System.Drawing.Size(200, 23), .Text = "Stabilità della connessione"}
+        Me.lblNomeStabilita = New System.Windows.Forms.Label() With {.Name = "lblNomeStabilita", .Location = New System.Drawing.Point(10, 125), .Size = New System.Drawing.Size(200, 23), .Text = "Stabilità della connessione"}
         Me.pbarCallWs = New System.Windows.Forms.ProgressBar() With {.Name = "pbarCallWs", .Location = New System.Drawing.Point(220, 125), .Size = New System.Drawing.Size(300, 23), .Maximum = 30}
         Me.lblEsitoAff = New System.Windows.Forms.Label() With {.Name = "lblEsitoAff", .Location = New System.Drawing.Point(660, 125), .Size = New System.Drawing.Size(160, 23), .TextAlign = System.Drawing.ContentAlignment.MiddleCenter, .Visible = False}
         Me.lblCallWsRes = New System.Windows.Forms.Label() With {.Name = "lblCallWsRes", .Location = New System.Drawing.Point(220, 150), .Size = New System.Drawing.Size(430, 18)}
-        Me.Label9 = New System.Windows.Forms.Label() With {.Name = "Label9", .Location = New System.Drawing.Point(10, 180), .Size = New System.Drawing.Size(200, 23), .Text = "Fotografie dalla webcam"}
+        Me.lblNomeFoto = New System.Windows.Forms.Label() With {.Name = "lblNomeFoto", .Location = New System.Drawing.Point(10, 180), .Size = New System.Drawing.Size(200, 23), .Text = "Fotografie dalla webcam"}
         Me.lblEsitoFoto = New System.Windows.Forms.Label() With {.Name = "lblEsitoFoto", .Location = New System.Drawing.Point(660, 180), .Size = New System.Drawing.Size(160, 23), .TextAlign = System.Drawing.ContentAlignment.MiddleCenter, .Visible = False}
         Me.lblFotoRes = New System.Windows.Forms.Label() With {.Name = "lblFotoRes", .Location = New System.Drawing.Point(220, 180), .Size = New System.Drawing.Size(430, 23)}
-        Me.Label6 = New System.Windows.Forms.Label() With {.Name = "Label6", .Location = New System.Drawing.Point(10, 235), .Size = New System.Drawing.Size(200, 23), .Text = "Registrazione audio"}
+        Me.lblNomeAudio = New System.Windows.Forms.Label() With {.Name = "lblNomeAudio", .Location = New System.Drawing.Point(10, 235), .Size = New System.Drawing.Size(200, 23), .Text = "Registrazione audio"}
         Me.pBarAudio = New System.Windows.Forms.ProgressBar() With {.Name = "pBarAudio", .Location = New System.Drawing.Point(220, 235), .Size = New System.Drawing.Size(300, 23)}
         Me.lblTimeAudio = New System.Windows.Forms.Label() With {.Name = "lblTimeAudio", .Location = New System.Drawing.Point(530, 235), .Size = New System.Drawing.Size(120, 23)}
         Me.lblEsitoAudio = New System.Windows.Forms.Label() With {.Name = "lblEsitoAudio", .Location = New System.Drawing.Point(660, 235), .Size = New System.Drawing.Size(160, 23), .TextAlign = System.Drawing.ContentAlignment.MiddleCenter, .Visible = False}
         Me.lblAudioRes = New System.Windows.Forms.Label() With {.Name = "lblAudioRes", .Location = New System.Drawing.Point(220, 260), .Size = New System.Drawing.Size(600, 18)}
         Me.pnlExtWebcam = New System.Windows.Forms.Panel() With {.Name = "pnlExtWebcam", .Location = New System.Drawing.Point(0, 285), .Size = New System.Drawing.Size(840, 55)}
-        Me.Label10 = New System.Windows.Forms.Label() With {.Name = "Label10", .Location = New System.Drawing.Point(10, 5), .Size = New System.Drawing.Size(200, 23), .Text = "Fotografia dal telefono"}
-        Me.ProgressBar1 = New System.Windows.Forms.ProgressBar() With {.Name = "ProgressBar1", .Location = New System.Drawing.Point(220, 5), .Size = New System.Drawing.Size(300, 23)}
+        Me.lblNomeFotoExt = New System.Windows.Forms.Label() With {.Name = "lblNomeFotoExt", .Location = New System.Drawing.Point(10, 5), .Size = New System.Drawing.Size(200, 23), .Text = "Fotografia dal telefono"}
+        Me.pBarFotoExt = New System.Windows.Forms.ProgressBar() With {.Name = "pBarFotoExt", .Location = New System.Drawing.Point(220, 5), .Size = New System.Drawing.Size(300, 23)}
         Me.lblTimeFotoExt = New System.Windows.Forms.Label() With {.Name = "lblTimeFotoExt", .Location = New System.Drawing.Point(530, 5), .Size = New System.Drawing.Size(120, 23)}
         Me.lblEsitoFotoExt = New System.Windows.Forms.Label() With {.Name = "lblEsitoFotoExt", .Location = New System.Drawing.Point(660, 5), .Size = New System.Drawing.Size(160, 23), .TextAlign = System.Drawing.ContentAlignment.MiddleCenter, .Visible = False}
         Me.lblFotoExtRes = New System.Windows.Forms.Label() With {.Name = "lblFotoExtRes", .Location = New System.Drawing.Point(220, 30), .Size = New System.Drawing.Size(600, 18)}
-        Me.pnlExtWebcam.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label10, Me.ProgressBar1, Me.lblTimeFotoExt, Me.lblEsitoFotoExt, Me.lblFotoExtRes})
+        Me.pnlExtWebcam.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblNomeFotoExt, Me.pBarFotoExt, Me.lblTimeFotoExt, Me.lblEsitoFotoExt, Me.lblFotoExtRes})
         Me.lblEsito = New System.Windows.Forms.Label() With {.Name = "lblEsito", .Location = New System.Drawing.Point(10, 345), .Size = New System.Drawing.Size(820, 40), .Font = New System.Drawing.Font("Microsoft Sans Serif", 20.0!, System.Drawing.FontStyle.Bold), .TextAlign = System.Drawing.ContentAlignment.MiddleCenter}
         Me.pnlTestInsufficiente = New System.Windows.Forms.Panel() With {.Name = "pnlTestInsufficiente", .Location = New System.Drawing.Point(10, 390), .Size = New System.Drawing.Size(820, 85), .Visible = False}
         Me.lblDescrizioneNonIdoneo = New System.Windows.Forms.Label() With {.Name = "lblDescrizioneNonIdoneo", .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(820, 50), .Text = "Il computer non risulta idoneo alla prova: controllare la connessione, la webcam e il microfono, poi premere Riesegui."}
         Me.lnkChat = New System.Windows.Forms.LinkLabel() With {.Name = "lnkChat", .Location = New System.Drawing.Point(0, 55), .Size = New System.Drawing.Size(400, 23), .Text = "Consulta la guida on-line ai test"}
         Me.pnlTestInsufficiente.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblDescrizioneNonIdoneo, Me.lnkChat})
-        Me.pnlTestGenerale.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label1, Me.pbarDownload, Me.lblVelDown, Me.lblEsitoDownload, Me.lblDownRes, Me.Label3, Me.pbarUpload, Me.lblVelUp, Me.lblEsitoUpload, Me.lblUpRes,
-            Me.Label4, Me.pbarCallWs, Me.lblEsitoAff, Me.lblCallWsRes, Me.Label9, Me.lblEsitoFoto, Me.lblFotoRes, Me.Label6, Me.pBarAudio, Me.lblTimeAudio, Me.lblEsitoAudio, Me.lblAudioRes,
+        Me.pnlTestGenerale.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblNomeDownload, Me.pbarDownload, Me.lblVelDown, Me.lblEsitoDownload, Me.lblDownRes, Me.lblNomeUpload, Me.pbarUpload, Me.lblVelUp, Me.lblEsitoUpload, Me.lblUpRes,
+            Me.lblNomeStabilita, Me.pbarCallWs, Me.lblEsitoAff, Me.lblCallWsRes, Me.lblNomeFoto, Me.lblEsitoFoto, Me.lblFotoRes, Me.lblNomeAudio, Me.pBarAudio, Me.lblTimeAudio, Me.lblEsitoAudio, Me.lblAudioRes,
             Me.pnlExtWebcam, Me.lblEsito, Me.pnlTestInsufficiente})
         '
         'pnlTestFoto: l'immagine della webcam e le miniature delle foto inviate
@@ -71,7 +71,7 @@ Partial Class TestConnection
         Me.pnlTestFoto = New System.Windows.Forms.Panel() With {.Name = "pnlTestFoto", .Location = New System.Drawing.Point(10, 50), .Size = New System.Drawing.Size(840, 480), .BackColor = System.Drawing.SystemColors.Control}
         Me.lblTitoloTestFoto = New System.Windows.Forms.Label() With {.Name = "lblTitoloTestFoto", .Location = New System.Drawing.Point(10, 10), .Size = New System.Drawing.Size(820, 25), .Font = titolo, .Text = "Test della webcam: restare davanti alla webcam, in silenzio"}
         Me.vspFoto = New AForge.Controls.VideoSourcePlayer() With {.Name = "vspFoto", .Location = New System.Drawing.Point(10, 45), .Size = New System.Drawing.Size(400, 300)}
-        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel() With {.Name = "TableLayoutPanel1", .Location = New System.Drawing.Point(420, 45), .Size = New System.Drawing.Size(410, 300), .ColumnCount = 3, .RowCount = 3}
+        Me.tlpMiniature = New System.Windows.Forms.TableLayoutPanel() With {.Name = "tlpMiniature", .Location = New System.Drawing.Point(420, 45), .Size = New System.Drawing.Size(410, 300), .ColumnCount = 3, .RowCount = 3}
         Me.pbox1 = New System.Windows.Forms.PictureBox()
         Me.pbox2 = New System.Windows.Forms.PictureBox()
         Me.pbox3 = New System.Windows.Forms.PictureBox()
@@ -83,28 +83,28 @@ Partial Class TestConnection
         Me.pbox9 = New System.Windows.Forms.PictureBox()
         Dim miniature() As System.Windows.Forms.PictureBox = {Me.pbox1, Me.pbox2, Me.pbox3, Me.pbox4, Me.pbox5, Me.pbox6, Me.pbox7, Me.pbox8, Me.pbox9}
         For i As Integer = 0 To 8
-            If i < 3 Then Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 33.3!))
-            If i < 3 Then Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 33.3!))
+            If i < 3 Then Me.tlpMiniature.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 33.3!))
+            If i < 3 Then Me.tlpMiniature.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 33.3!))
             miniature(i).Name = "pbox" & (i + 1)
             miniature(i).Dock = System.Windows.Forms.DockStyle.Fill
             miniature(i).SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
             miniature(i).BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-            Me.TableLayoutPanel1.Controls.Add(miniature(i), i Mod 3, i \ 3)
+            Me.tlpMiniature.Controls.Add(miniature(i), i Mod 3, i \ 3)
         Next
         Me.pBarFoto = New System.Windows.Forms.ProgressBar() With {.Name = "pBarFoto", .Location = New System.Drawing.Point(10, 355), .Size = New System.Drawing.Size(400, 23), .Maximum = 10}
         Me.lblTimeFoto = New System.Windows.Forms.Label() With {.Name = "lblTimeFoto", .Location = New System.Drawing.Point(420, 355), .Size = New System.Drawing.Size(200, 23)}
         Me.lblFooterFoto = New System.Windows.Forms.Label() With {.Name = "lblFooterFoto", .Location = New System.Drawing.Point(10, 395), .Size = New System.Drawing.Size(820, 40), .Visible = False, .Text = "Non parlare durante le fotografie: la registrazione del microfono è già in corso."}
-        Me.pnlTestFoto.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitoloTestFoto, Me.vspFoto, Me.TableLayoutPanel1, Me.pBarFoto, Me.lblTimeFoto, Me.lblFooterFoto})
+        Me.pnlTestFoto.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitoloTestFoto, Me.vspFoto, Me.tlpMiniature, Me.pBarFoto, Me.lblTimeFoto, Me.lblFooterFoto})
         '
         'pnlTestAudio: istruzioni, conto alla rovescia e livello del microfono
         '
         Me.pnlTestAudio = New System.Windows.Forms.Panel() With {.Name = "pnlTestAudio", .Location = New System.Drawing.Point(10, 50), .Size = New System.Drawing.Size(840, 480), .BackColor = System.Drawing.SystemColors.Control}
-        Me.Label5 = New System.Windows.Forms.Label() With {.Name = "Label5", .Location = New System.Drawing.Point(10, 10), .Size = New System.Drawing.Size(820, 25), .Font = titolo, .Text = "Test del microfono: parlare ad alta voce durante il conto alla rovescia"}
+        Me.lblTitoloTestAudio = New System.Windows.Forms.Label() With {.Name = "lblTitoloTestAudio", .Location = New System.Drawing.Point(10, 10), .Size = New System.Drawing.Size(820, 25), .Font = titolo, .Text = "Test del microfono: parlare ad alta voce durante il conto alla rovescia"}
         Me.lblTestAudio = New System.Windows.Forms.Label() With {.Name = "lblTestAudio", .Location = New System.Drawing.Point(10, 45), .Size = New System.Drawing.Size(740, 200)}
         Me.vpbMicVolume = New VerticalProgressBar() With {.Name = "vpbMicVolume", .Location = New System.Drawing.Point(780, 45), .Size = New System.Drawing.Size(30, 200)}
         Me.lblCountdown = New System.Windows.Forms.Label() With {.Name = "lblCountdown", .Location = New System.Drawing.Point(10, 255), .Size = New System.Drawing.Size(820, 80), .Font = New System.Drawing.Font("Microsoft Sans Serif", 40.0!, System.Drawing.FontStyle.Bold), .TextAlign = System.Drawing.ContentAlignment.MiddleCenter}
         Me.lblTestAudioBottom = New System.Windows.Forms.Label() With {.Name = "lblTestAudioBottom", .Location = New System.Drawing.Point(10, 345), .Size = New System.Drawing.Size(820, 80)}
-        Me.pnlTestAudio.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label5, Me.lblTestAudio, Me.vpbMicVolume, Me.lblCountdown, Me.lblTestAudioBottom})
+        Me.pnlTestAudio.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitoloTestAudio, Me.lblTestAudio, Me.vpbMicVolume, Me.lblCountdown, Me.lblTestAudioBottom})
         '
         'Pulsanti e modulo
         '
@@ -122,12 +122,12 @@ Partial Class TestConnection
     Friend WithEvents pbarDownload As System.Windows.Forms.ProgressBar
     Friend WithEvents pbarUpload As System.Windows.Forms.ProgressBar
     Friend WithEvents pbarCallWs As System.Windows.Forms.ProgressBar
-    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lblNomeDownload As System.Windows.Forms.Label
     Friend WithEvents lblVelDown As System.Windows.Forms.Label
     Friend WithEvents lblVelUp As System.Windows.Forms.Label
-    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents lblNomeUpload As System.Windows.Forms.Label
     Friend WithEvents lblCallWsRes As System.Windows.Forms.Label
-    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lblNomeStabilita As System.Windows.Forms.Label
     Friend WithEvents bgwTest As System.ComponentModel.BackgroundWorker
     Friend WithEvents lblDownRes As System.Windows.Forms.Label
     Friend WithEvents lblUpRes As System.Windows.Forms.Label
@@ -135,11 +135,11 @@ Partial Class TestConnection
     Friend WithEvents btnChiudi As System.Windows.Forms.Button
     Friend WithEvents lblAudioRes As System.Windows.Forms.Label
     Friend WithEvents lblTimeAudio As System.Windows.Forms.Label
-    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents lblNomeAudio As System.Windows.Forms.Label
     Friend WithEvents pBarAudio As System.Windows.Forms.ProgressBar
     Friend WithEvents lblFotoRes As System.Windows.Forms.Label
     Friend WithEvents lblTimeFoto As System.Windows.Forms.Label
-    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents lblNomeFoto As System.Windows.Forms.Label
     Friend WithEvents pBarFoto As System.Windows.Forms.ProgressBar
     Friend WithEvents lblTitolo As System.Windows.Forms.Label
     Friend WithEvents vspFoto As AForge.Controls.VideoSourcePlayer
@@ -147,7 +147,7 @@ Partial Class TestConnection
     Friend WithEvents pnlTestFoto As System.Windows.Forms.Panel
     Friend WithEvents lblTitoloTestFoto As System.Windows.Forms.Label
     Friend WithEvents pnlTestAudio As System.Windows.Forms.Panel
-    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpMiniature As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents pbox1 As System.Windows.Forms.PictureBox
     Friend WithEvents pbox2 As System.Windows.Forms.PictureBox
     Friend WithEvents vpbMicVolume As VerticalProgressBar
@@ -160,7 +160,7 @@ Partial Class TestConnection
     Friend WithEvents pbox4 As System.Windows.Forms.PictureBox
     Friend WithEvents pbox3 As System.Windows.Forms.PictureBox
     Friend WithEvents lblTestAudioBottom As System.Windows.Forms.Label
-    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents lblTitoloTestAudio As System.Windows.Forms.Label
     Friend WithEvents lnkChat As System.Windows.Forms.LinkLabel
     Friend WithEvents pnlTestInsufficiente As System.Windows.Forms.Panel
     Friend WithEvents lblCountdown As System.Windows.Forms.Label
@@ -173,9 +173,9 @@ Partial Class TestConnection
     Friend WithEvents pnlExtWebcam As System.Windows.Forms.Panel
     Friend WithEvents lblTimeFotoExt As System.Windows.Forms.Label
     Friend WithEvents lblEsitoFotoExt As System.Windows.Forms.Label
-    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents lblNomeFotoExt As System.Windows.Forms.Label
     Friend WithEvents lblFotoExtRes As System.Windows.Forms.Label
-    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents pBarFotoExt As System.Windows.Forms.ProgressBar
     Friend WithEvents lblDescrizioneNonIdoneo As System.Windows.Forms.Label
     Friend WithEvents lblFooterFoto As System.Windows.Forms.Label
 

@@ -86,7 +86,7 @@ Partial Public Class TestConnection
                         testQualitàVideoFotoExterna = 0
                     End If
 
-                    ProgressBar1.Value = ProgressBar1.Maximum
+                    pBarFotoExt.Value = pBarFotoExt.Maximum
                     ' Scores of 1 or below, including 0 and negatives, are shown as not
                     ' acceptable.
                     Select Case testQualitàVideoFotoExterna
