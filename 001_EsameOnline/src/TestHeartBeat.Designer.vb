@@ -23,10 +23,10 @@ Partial Class TestHeartBeat
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.pBar = New System.Windows.Forms.ProgressBar()
-        Me.Button1 = New System.Windows.Forms.Button()
-        Me.NumericUpDown1 = New System.Windows.Forms.NumericUpDown()
-        Me.Button2 = New System.Windows.Forms.Button()
-        CType(Me.NumericUpDown1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.btnEcg = New System.Windows.Forms.Button()
+        Me.nudPacchetti = New System.Windows.Forms.NumericUpDown()
+        Me.btnEar = New System.Windows.Forms.Button()
+        CType(Me.nudPacchetti, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'pBar
@@ -38,54 +38,54 @@ Partial Class TestHeartBeat
         Me.pBar.Size = New System.Drawing.Size(512, 23)
         Me.pBar.TabIndex = 0
         '
-        'Button1
+        'btnEcg
         '
-        Me.Button1.Location = New System.Drawing.Point(153, 23)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(84, 23)
-        Me.Button1.TabIndex = 1
-        Me.Button1.Text = "ECG + EAR"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btnEcg.Location = New System.Drawing.Point(153, 23)
+        Me.btnEcg.Name = "btnEcg"
+        Me.btnEcg.Size = New System.Drawing.Size(84, 23)
+        Me.btnEcg.TabIndex = 1
+        Me.btnEcg.Text = "ECG + EAR"
+        Me.btnEcg.UseVisualStyleBackColor = True
         '
-        'NumericUpDown1
+        'nudPacchetti
         '
-        Me.NumericUpDown1.Increment = New Decimal(New Integer() {10, 0, 0, 0})
-        Me.NumericUpDown1.Location = New System.Drawing.Point(12, 23)
-        Me.NumericUpDown1.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
-        Me.NumericUpDown1.Name = "NumericUpDown1"
-        Me.NumericUpDown1.Size = New System.Drawing.Size(120, 20)
-        Me.NumericUpDown1.TabIndex = 2
-        Me.NumericUpDown1.Value = New Decimal(New Integer() {600, 0, 0, 0})
+        Me.nudPacchetti.Increment = New Decimal(New Integer() {10, 0, 0, 0})
+        Me.nudPacchetti.Location = New System.Drawing.Point(12, 23)
+        Me.nudPacchetti.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
+        Me.nudPacchetti.Name = "nudPacchetti"
+        Me.nudPacchetti.Size = New System.Drawing.Size(120, 20)
+        Me.nudPacchetti.TabIndex = 2
+        Me.nudPacchetti.Value = New Decimal(New Integer() {600, 0, 0, 0})
         '
-        'Button2
+        'btnEar
         '
-        Me.Button2.Location = New System.Drawing.Point(243, 23)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(84, 23)
-        Me.Button2.TabIndex = 3
-        Me.Button2.Text = "ECG + IMPED."
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.btnEar.Location = New System.Drawing.Point(243, 23)
+        Me.btnEar.Name = "btnEar"
+        Me.btnEar.Size = New System.Drawing.Size(84, 23)
+        Me.btnEar.TabIndex = 3
+        Me.btnEar.Text = "ECG + IMPED."
+        Me.btnEar.UseVisualStyleBackColor = True
         '
         'TestHeartBeat
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(536, 111)
-        Me.Controls.Add(Me.Button2)
-        Me.Controls.Add(Me.NumericUpDown1)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.btnEar)
+        Me.Controls.Add(Me.nudPacchetti)
+        Me.Controls.Add(Me.btnEcg)
         Me.Controls.Add(Me.pBar)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "TestHeartBeat"
         Me.Text = "TestHeartBeat"
-        CType(Me.NumericUpDown1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudPacchetti, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 
     End Sub
 
     Friend WithEvents pBar As ProgressBar
-    Friend WithEvents Button1 As Button
-    Friend WithEvents NumericUpDown1 As NumericUpDown
-    Friend WithEvents Button2 As Button
+    Friend WithEvents btnEcg As Button
+    Friend WithEvents nudPacchetti As NumericUpDown
+    Friend WithEvents btnEar As Button
 End Class

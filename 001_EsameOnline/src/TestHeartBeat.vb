@@ -19,17 +19,16 @@ Public Class TestHeartBeat
     Private Function send_expire(ByVal Sequence As Integer, ByVal tipo As TipoTest) As Boolean
         Try
             Dim toLogError As Integer
-            Dim dtProval As DateTime
+            Dim dtSent As DateTime
             Dim dtReceived As DateTime
             ' Only ECG calls the service. For EAR both times keep their default value, so the
             ' logged time is 0 and the result is True.
             If tipo = TipoTest.ECG Then
                 Dim svc As New ServiceReference.ProveValutativeWSSoapClient("ProveValutativeWSSoap", CommonFunction.GetWsAddress(0))
                 ' Taken after the client is built, so only the GetServerTime round trip is timed.
-                dtProval = DateTime.Now
-                Dim dt As String
+                dtSent = DateTime.Now
                 Try
-                    dt = svc.GetServerTime(Nothing)
+                    svc.GetServerTime(Nothing)
                 Catch ex As Exception
                     ' A failed call is still logged, with the time until the exception.
                     toLogError = -1
@@ -38,10 +37,10 @@ Public Class TestHeartBeat
                 dtReceived = DateTime.Now
                 CommonFunction.ChiudiClient(svc)
             End If
-            Dim timeExpire As TimeSpan = dtReceived.Subtract(dtProval)
+            Dim timeExpire As TimeSpan = dtReceived.Subtract(dtSent)
 
             Dim log As String
-            log = String.Format("Inviato pacchetto {0} ore: {1} ricevuto: {2} tempo impiegato {3}", Sequence, dtProval.ToLongTimeString, dtReceived.ToLongTimeString, timeExpire.TotalSeconds)
+            log = String.Format("Inviato pacchetto {0} ore: {1} ricevuto: {2} tempo impiegato {3}", Sequence, dtSent.ToLongTimeString, dtReceived.ToLongTimeString, timeExpire.TotalSeconds)
             Dim logDir As String ' For the final location of logs
 
             logDir = IO.Path.Combine(Application.StartupPath, "Log")
@@ -51,7 +50,7 @@ Public Class TestHeartBeat
 
             Dim sName As String
 
-            sName = IO.Path.Combine(logDir, "heartbeat_" & tipo.ToString() & "_" & Format(Now, "yyyyMMdd").ToString() & ".log")
+            sName = IO.Path.Combine(logDir, "heartbeat_" & tipo.ToString() & "_" & Format(Now, "yyyyMMdd") & ".log")
 
             My.Computer.FileSystem.WriteAllText(sName, log & vbCrLf, True)
             If toLogError = 0 Then
@@ -68,7 +67,7 @@ Public Class TestHeartBeat
 
 
     End Function
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub btnEcg_Click(sender As Object, e As EventArgs) Handles btnEcg.Click
         Try
 
 
@@ -80,8 +79,8 @@ Public Class TestHeartBeat
             End If
             ' Maximum is set before the loop because Value must not exceed it. With 0 the loop
             ' does nothing.
-            pBar.Maximum = Convert.ToInt32(NumericUpDown1.Value)
-            For i As Integer = 1 To Convert.ToInt32(NumericUpDown1.Value)
+            pBar.Maximum = Convert.ToInt32(nudPacchetti.Value)
+            For i As Integer = 1 To Convert.ToInt32(nudPacchetti.Value)
 
                 pBar.Value = i
                 ' The loop runs on the UI thread, and DoEvents lets the bar repaint between
@@ -101,11 +100,11 @@ Public Class TestHeartBeat
 
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+    Private Sub btnEar_Click(sender As Object, e As EventArgs) Handles btnEar.Click
         Try
 
-            pBar.Maximum = Convert.ToInt32(NumericUpDown1.Value)
-            For i As Integer = 1 To Convert.ToInt32(NumericUpDown1.Value)
+            pBar.Maximum = Convert.ToInt32(nudPacchetti.Value)
+            For i As Integer = 1 To Convert.ToInt32(nudPacchetti.Value)
 
                 pBar.Value = i
                 Application.DoEvents()
