@@ -41,19 +41,19 @@ Public NotInheritable Class SimplifiedAudioAPI
         End Property
         Public ReadOnly Property StatoString As String
             Get
-                Dim gg As String = ""
+                Dim descrizione As String = ""
                 ' States without a case here give an empty string. The constructor only adds
                 ' active and unplugged devices, but Stato can be set to any value.
                 Select Case vStato
                     Case EDeviceState.DEVICE_STATE_ACTIVE
-                        gg = "ATTIVO"
+                        descrizione = "ATTIVO"
                     Case EDeviceState.DEVICE_STATE_NOTPRESENT
-                        gg = "NON PRESENTE"
+                        descrizione = "NON PRESENTE"
                     Case EDeviceState.DEVICE_STATE_UNPLUGGED
-                        gg = "SCOLLEGATO"
+                        descrizione = "SCOLLEGATO"
                 End Select
 
-                Return gg
+                Return descrizione
             End Get
         End Property
         Public ReadOnly Property NomeCompleto As String
@@ -103,22 +103,22 @@ Public NotInheritable Class SimplifiedAudioAPI
         myMMDeviceEnumerator = New MMDeviceEnumerator()
         'Import devices to collection.
         Try
-            Dim gg As Integer
+            Dim idx As Integer
             myDeviceCollection = New List(Of DeviceCollection)
             myMMDeviceCollection = myMMDeviceEnumerator.EnumerateAudioEndPoints(EDataFlow.eCapture, EDeviceState.DEVICE_STATE_ACTIVE)
 
             ' idx is 1-based and runs across both passes. With 2 active and 1 unplugged
             ' microphone the numbers are 1, 2 and 3.
-            gg = 0
+            idx = 0
             For i As Integer = 0 To myMMDeviceCollection.Count - 1
-                gg += 1
-                myDeviceCollection.Add(New DeviceCollection(myMMDeviceCollection(i).ID, myMMDeviceCollection(i).FriendlyName, myMMDeviceCollection(i).Properties(2).Value.ToString, myMMDeviceCollection(i).State, gg))
+                idx += 1
+                myDeviceCollection.Add(New DeviceCollection(myMMDeviceCollection(i).ID, myMMDeviceCollection(i).FriendlyName, myMMDeviceCollection(i).Properties(2).Value.ToString, myMMDeviceCollection(i).State, idx))
             Next
             myMMDeviceCollection = myMMDeviceEnumerator.EnumerateAudioEndPoints(EDataFlow.eCapture, EDeviceState.DEVICE_STATE_UNPLUGGED)
 
             For i As Integer = 0 To myMMDeviceCollection.Count - 1
-                gg += 1
-                myDeviceCollection.Add(New DeviceCollection(myMMDeviceCollection(i).ID, myMMDeviceCollection(i).FriendlyName, myMMDeviceCollection(i).Properties(2).Value.ToString, myMMDeviceCollection(i).State, gg))
+                idx += 1
+                myDeviceCollection.Add(New DeviceCollection(myMMDeviceCollection(i).ID, myMMDeviceCollection(i).FriendlyName, myMMDeviceCollection(i).Properties(2).Value.ToString, myMMDeviceCollection(i).State, idx))
             Next
         Catch ex As Exception
             Throw ex
@@ -144,32 +144,32 @@ Public NotInheritable Class SimplifiedAudioAPI
     <ComponentModel.Description("Get Output Value of selected Audio Channel.")>
     <ComponentModel.Browsable(True)>
     Public Function GetPeakValue(ByVal AudioChannel As AudioChannels) As Integer
-        Dim gg As Integer
+        Dim peak As Integer
         Select Case AudioChannel
             Case AudioChannels.GET_IN_LeftPeak
-                gg = CInt(myMMDevice_IN.AudioMeterInformation.PeakValues(0) * 100)
+                peak = CInt(myMMDevice_IN.AudioMeterInformation.PeakValues(0) * 100)
 
             Case AudioChannels.GET_IN_RightPeak
-                gg = CInt(myMMDevice_IN.AudioMeterInformation.PeakValues(1) * 100)
+                peak = CInt(myMMDevice_IN.AudioMeterInformation.PeakValues(1) * 100)
 
             Case AudioChannels.GET_IN_MasterPeak
-                gg = CInt(myMMDevice_IN.AudioMeterInformation.MasterPeakValue * 100)
+                peak = CInt(myMMDevice_IN.AudioMeterInformation.MasterPeakValue * 100)
 
             Case AudioChannels.GET_OUT_LeftPeak
-                gg = CInt(myMMDevice_OUT.AudioMeterInformation.PeakValues(0) * 100)
+                peak = CInt(myMMDevice_OUT.AudioMeterInformation.PeakValues(0) * 100)
 
             Case AudioChannels.GET_OUT_RightPeak
-                gg = CInt(myMMDevice_OUT.AudioMeterInformation.PeakValues(1) * 100)
+                peak = CInt(myMMDevice_OUT.AudioMeterInformation.PeakValues(1) * 100)
 
             Case AudioChannels.GET_OUT_MasterPeak
-                gg = CInt(myMMDevice_OUT.AudioMeterInformation.MasterPeakValue * 100)
+                peak = CInt(myMMDevice_OUT.AudioMeterInformation.MasterPeakValue * 100)
             ' Reached only by integers cast to AudioChannels that match no named member.
             Case Else
                 Throw New ArgumentOutOfRangeException("AudioChannel", "Audio Channel " & AudioChannel.ToString & " is missing.")
         End Select
 
 
-        Return gg
+        Return peak
     End Function
     ''' <summary>
     ''' Core Audio takes this scalar in the range 0.0 to 1.0, not as a percentage.
