@@ -12,16 +12,16 @@ Partial Public Class TestConnection
 
 #Region "Thread Background Operativo"
 
-    Private Sub DoInfoImagesAsync(ByVal sender As Object, ByVal e As DoWorkEventArgs) Handles bgwTest.DoWork
+    Private Sub TestConnection_DoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs) Handles bgwTest.DoWork
 
         Dim wsResult As Integer
         Dim wsResultString As String = ""
         Dim serverTime As Date
-        Dim DownloadTime, DownloadRating, UploadTime, ConnSpeed As Integer
+        Dim DownloadTime, DownloadRating, UploadTime, UploadRating As Integer
         Dim ConnStability As Integer
         Dim minImageDistance As Integer()
         Dim totImageDistance, resVideoCapturePhase, resAudioCaptureetime, VoteAudio As Integer
-        Dim ImgFile As Byte() = Nothing
+        Dim bytesAudio As Byte() = Nothing
         Dim resIdProvaVal As Integer
         Dim WebCamSel As String = ""
         Dim BytesPerSec As Long
@@ -40,13 +40,13 @@ Partial Public Class TestConnection
 
             Dim ScreenHeight As Integer = My.Computer.Screen.Bounds.Height
             Dim ScreenWidth As Integer = My.Computer.Screen.Bounds.Width
-            Dim ScreenCulture As System.Globalization.CultureInfo = My.Application.Culture
-            Dim ScreenUICulture As System.Globalization.CultureInfo = My.Application.UICulture
+            Dim AppCulture As System.Globalization.CultureInfo = My.Application.Culture
+            Dim AppUICulture As System.Globalization.CultureInfo = My.Application.UICulture
             ' Free space on drive C only, in GB.
-            Dim ScreenFreeSpace As Double = My.Computer.FileSystem.GetDriveInfo("c").AvailableFreeSpace / 1024 / 1024 / 1024
+            Dim DiskFreeSpace As Double = My.Computer.FileSystem.GetDriveInfo("c").AvailableFreeSpace / 1024 / 1024 / 1024
             ' CInt rounds after each division, so 7.6 GB of RAM is logged as 8.
             Dim TotalRAM As Integer = CInt(CInt(CInt(My.Computer.Info.TotalPhysicalMemory / 1024) / 1024) / 1024)
-            Dim appVersion As String = System.Windows.Forms.Application.ProductVersion.ToString()
+            Dim appVersion As String = System.Windows.Forms.Application.ProductVersion
 
             ' log
             LogToFile("# INFO PC:")
@@ -58,8 +58,8 @@ Partial Public Class TestConnection
             LogToFile("Sistema Operativo: " + so_name + " " + so_version)
             LogToFile("RAM di sistema: " + TotalRAM.ToString() + " GB")
             LogToFile("Monitor principale: " & ScreenWidth & "x" & ScreenHeight)
-            LogToFile("Cultura d'installazione / interfaccia: " & ScreenCulture.ToString & " - " & ScreenUICulture.ToString)
-            LogToFile("Spazio libero su disco C:/: " & ScreenFreeSpace.ToString & " GB")
+            LogToFile("Cultura d'installazione / interfaccia: " & AppCulture.ToString & " - " & AppUICulture.ToString)
+            LogToFile("Spazio libero su disco C:/: " & DiskFreeSpace.ToString & " GB")
             LogToFile("# ----------")
         Catch ex As Exception
             LogToFile("Errore durante la raccolta informazioni PC:")
@@ -157,7 +157,7 @@ Partial Public Class TestConnection
                 Dim bytesDownload As Byte()
                 bytesDownload = Nothing
                 myStopWatch = Stopwatch.StartNew()
-                bytesDownload = objService.TestDownload(login_id, hash_sessione, macAddress)
+                bytesDownload = objService.TestDownload(login_id, password_cifrata, macAddress)
                 myStopWatch.Stop()
                 ' The downloaded payload is saved here and read back as the upload payload in test
                 ' 2. Upload therefore sends exactly the bytes just received.
@@ -210,7 +210,7 @@ Partial Public Class TestConnection
                 Dim bytesUpload As Byte()
                 bytesUpload = File.ReadAllBytes(Path.Combine(Application.StartupPath, My.Resources.lbl_sdl_mb))
                 myStopWatch = Stopwatch.StartNew()
-                wsResult = objService.TestUpload(login_id, hash_sessione, macAddress, bytesUpload)
+                wsResult = objService.TestUpload(login_id, password_cifrata, macAddress, bytesUpload)
                 myStopWatch.Stop()
                 UploadTime = myStopWatch.ElapsedMilliseconds
                 BytesPerSec = bytesUpload.Length / IIf(myStopWatch.Elapsed.TotalSeconds < 1, 1, myStopWatch.Elapsed.TotalSeconds)
@@ -228,17 +228,17 @@ Partial Public Class TestConnection
             If BytesPerSec > 0 Then
                 Select Case BytesPerSec
                     Case Is < 30
-                        ConnSpeed = 1       'Basso"
+                        UploadRating = 1       'Basso"
                     Case 30 To 300
-                        ConnSpeed = 2       'Normale"
+                        UploadRating = 2       'Normale"
                     Case Is > 300
-                        ConnSpeed = 3       'Alto"
+                        UploadRating = 3       'Alto"
                 End Select
             Else
-                ConnSpeed = -1
+                UploadRating = -1
             End If
-            LogToFile("Stato Upload: " & ConnSpeed & " - Velocita' in Kbytes: " & BytesPerSec & " KB/s")
-            GetWorker().ReportProgress(-2, ConnSpeed)
+            LogToFile("Stato Upload: " & UploadRating & " - Velocita' in Kbytes: " & BytesPerSec & " KB/s")
+            GetWorker().ReportProgress(-2, UploadRating)
             If GetWorker().CancellationPending Then
                 e.Cancel = True
                 Exit Sub
@@ -335,7 +335,7 @@ Partial Public Class TestConnection
             For i = 0 To 29
                 Try
                     myStopWatch = Stopwatch.StartNew()
-                    wsResult = objService.TestConnection(login_id, hash_sessione, macAddress)
+                    wsResult = objService.TestConnection(login_id, password_cifrata, macAddress)
                     myStopWatch.Stop()
                 Catch ex As Exception
                     ' A failed call still stores its elapsed time up to the failure, so errors and
@@ -387,7 +387,7 @@ Partial Public Class TestConnection
                 ' The returned id identifies this test run. Every later attachment and the AV
                 ' results are sent against it.
                 resIdProvaVal = objService.InvioRisultatiTestConnessione(
-                                  login_id, hash_sessione, Now, macAddress, DownloadTime, DownloadRating, UploadTime, ConnSpeed,
+                                  login_id, password_cifrata, Now, macAddress, DownloadTime, DownloadRating, UploadTime, UploadRating,
                                   ConnStatusxml, ConnStability
                               )
 
@@ -399,7 +399,7 @@ Partial Public Class TestConnection
                 Thread.Sleep(500)
                 Try
                     resIdProvaVal = objService.InvioRisultatiTestConnessione(
-                                        login_id, hash_sessione, Now, macAddress, DownloadTime, DownloadRating, UploadTime, ConnSpeed,
+                                        login_id, password_cifrata, Now, macAddress, DownloadTime, DownloadRating, UploadTime, UploadRating,
                                         ConnStatusxml, ConnStability
                                     )
                 Catch ex2 As Exception
@@ -630,10 +630,10 @@ Partial Public Class TestConnection
                 myStopWatch = Stopwatch.StartNew()
                 'conversione in mp3: sampling rates:8000, 11025, 12000, 16000, 22050, 24000, 32000, 44100
                 Dim audioFileName As String = CommonFunction.AudioFile
-                ImgFile = File.ReadAllBytes(audioFileName)
+                bytesAudio = File.ReadAllBytes(audioFileName)
 
                 'Compressione audio con esportazione file
-                File.WriteAllBytes(Replace(audioFileName, ".wav", ".mp3"), ImgFile)
+                File.WriteAllBytes(Replace(audioFileName, ".wav", ".mp3"), bytesAudio)
 
                 Dim ImgFileWave As Byte() = Nothing
                 Dim AudioWave As List(Of Single) = Nothing
@@ -641,7 +641,7 @@ Partial Public Class TestConnection
                     ' LAME riconosce il formato d'ingresso dal nome: la registrazione gli va data come .wav.
                     CommonFunction.CompressToMp3(audioFileName, Replace(audioFileName, ".wav", ".aac"))
                     If System.IO.File.Exists(Replace(audioFileName, ".wav", ".aac")) Then
-                        ImgFile = File.ReadAllBytes(Replace(audioFileName, ".wav", ".aac"))
+                        bytesAudio = File.ReadAllBytes(Replace(audioFileName, ".wav", ".aac"))
                         Dim flenVoce As Long = FileLen(Replace(audioFileName, ".wav", ".aac"))
                         ' Files up to 1000 bytes are treated as compromised and rated -1 without
                         ' analysing the wave.
@@ -665,21 +665,21 @@ Partial Public Class TestConnection
                             End If
                         Else
                             LogToFile("Dimensione del file temporaneo audio < 1KB " & flenVoce & "B: file compromesso")
-                            resAudioCaptureetime = -1
+                            resAudioCaptureetime = enDescrTestAudio.Audio_microfono_non_rilevato
                         End If
                         File.Delete(Replace(audioFileName, ".wav", ".mp3"))
                     Else
-                        resAudioCaptureetime = -1
+                        resAudioCaptureetime = enDescrTestAudio.Audio_microfono_non_rilevato
                         LogToFile("File audio waw non generato in conversione lame")
                     End If
                 Else
-                    resAudioCaptureetime = -1
+                    resAudioCaptureetime = enDescrTestAudio.Audio_microfono_non_rilevato
                     LogToFile("File audio iniziale assente")
                 End If
 
-                ' Kind 2 sends ImgFile. That is the .aac content when conversion produced one,
+                ' Kind 2 sends bytesAudio. That is the .aac content when conversion produced one,
                 ' otherwise the raw recording bytes read above.
-                wsResult = objService.InvioAllegatoTestConnessione(resIdProvaVal, 0, 2, ImgFile)
+                wsResult = objService.InvioAllegatoTestConnessione(resIdProvaVal, 0, 2, bytesAudio)
                 If (Not ImgFileWave Is Nothing) Then
                     wsResult = objService.InvioAllegatoTestConnessione(resIdProvaVal, 0, 4, ImgFileWave)
                 End If
@@ -690,7 +690,7 @@ Partial Public Class TestConnection
                 myStopWatch.Stop()
                 LogToFile("Invio audio registrazione interrotto dopo: " & ex.Message & " - " & ex.StackTrace)
                 LogToFile("Sessione di test conclusa per problemi di connessione durante il ciclo in " & myStopWatch.ElapsedMilliseconds)
-                resAudioCaptureetime = -1
+                resAudioCaptureetime = enDescrTestAudio.Audio_microfono_non_rilevato
             Finally
                 If (IsRecordingAudio) Then
                     StopAudioRecord()
@@ -739,14 +739,14 @@ Partial Public Class TestConnection
             Try
                 ' Ten semicolon-joined values in ms, e.g. "850;910;-1;0;0;0;0;0;0;0" after the
                 ' third capture fails.
-                Dim uplimgpresnd As String = String.Join(";", Array.ConvertAll(minImageDistance, Function(x) x.ToString()))
+                Dim fotoMs As String = String.Join(";", Array.ConvertAll(minImageDistance, Function(x) x.ToString()))
                 ' ****************************************************
                 ' Invio risultati audio, rumore e pressone foto
                 ' ****************************************************
                 LogToFile("INVIO RISULTATI AUDIO, RUMORE E PRESSIONE FOTO")
 
                 wsResult = objService.InvioRisultatiTestConnessioneAV(
-                                        resIdProvaVal, uplimgpresnd, resVideoCapturePhase,
+                                        resIdProvaVal, fotoMs, resVideoCapturePhase,
                                         resAudioCaptureetime, VoteAudio
                                     )
 
@@ -775,7 +775,7 @@ Partial Public Class TestConnection
             Dim resultList As List(Of Object) = New List(Of Object)
             resultList.Add(resIdProvaVal)
             resultList.Add(DownloadRating)
-            resultList.Add(ConnSpeed)
+            resultList.Add(UploadRating)
             resultList.Add(ConnStability)
             resultList.Add(resVideoCapturePhase)
             resultList.Add(VoteAudio)
