@@ -154,7 +154,7 @@ Partial Public Class CommonFunction
     End Function
 
     ''' <summary>L'indirizzo della guida in linea ai test (impostazione "IndirizzoIstruzioni").</summary>
-    Public Shared Function getIstruzioniAddess() As String
+    Public Shared Function getIstruzioniAddress() As String
         Return getConfigAttrib("IndirizzoIstruzioni", "")
     End Function
 

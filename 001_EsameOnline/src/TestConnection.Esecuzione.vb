@@ -161,7 +161,7 @@ Partial Public Class TestConnection
                 myStopWatch.Stop()
                 ' The downloaded payload is saved here and read back as the upload payload in test
                 ' 2. Upload therefore sends exactly the bytes just received.
-                File.WriteAllBytes(Path.Combine(Application.StartupPath, My.Resources.lbl_sdl_mb), bytesDownload)
+                File.WriteAllBytes(Path.Combine(Application.StartupPath, My.Resources.FileTestDownload), bytesDownload)
                 'dato il tempo di riposta che ne deriva si accettata tempo "minimum", int. a 1 sec
                 DownloadTime = myStopWatch.ElapsedMilliseconds
                 ' The elapsed time is raised to 1 s when below a second. For example, 512000 bytes
@@ -208,7 +208,7 @@ Partial Public Class TestConnection
             BytesPerSec = 0
             Try
                 Dim bytesUpload As Byte()
-                bytesUpload = File.ReadAllBytes(Path.Combine(Application.StartupPath, My.Resources.lbl_sdl_mb))
+                bytesUpload = File.ReadAllBytes(Path.Combine(Application.StartupPath, My.Resources.FileTestDownload))
                 myStopWatch = Stopwatch.StartNew()
                 wsResult = objService.TestUpload(login_id, password_cifrata, macAddress, bytesUpload)
                 myStopWatch.Stop()

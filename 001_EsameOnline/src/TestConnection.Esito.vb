@@ -241,7 +241,7 @@ Partial Public Class TestConnection
                 ' Cancel is the relabelled guide button, so choosing it opens the online test
                 ' guide.
                 If dlg.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
-                    System.Diagnostics.Process.Start(CommonFunction.getIstruzioniAddess())
+                    System.Diagnostics.Process.Start(CommonFunction.getIstruzioniAddress())
                 End If
             Catch ex As Exception
                 CommonFunction.LogToFile(ex.Message & vbCrLf & ex.StackTrace)
@@ -267,7 +267,7 @@ Partial Public Class TestConnection
     Private Sub lnkChat_linkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkChat.LinkClicked
         Try
             ' Any failure to open the guide is ignored.
-            System.Diagnostics.Process.Start(CommonFunction.getIstruzioniAddess())
+            System.Diagnostics.Process.Start(CommonFunction.getIstruzioniAddress())
         Catch ex As Exception
         End Try
     End Sub
