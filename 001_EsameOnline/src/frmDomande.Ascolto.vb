@@ -38,7 +38,7 @@ Partial Public Class frmDomande
 
 #Region "Var Private"
 
-    Private vBfRfw4GiY As frmWait
+    Private frmWaitAudio As frmWait
 
 #End Region
 
@@ -46,12 +46,12 @@ Partial Public Class frmDomande
 
     Public ultimoFileRiprodotto As String
 
-    Private bQ8RAgN2ZJ As Color
+    Private colorePausa As Color
 
-    Private WxbRuIrwod As Integer
-    Private NpdRbX8TMj As Integer
+    Private secondiCorrenti As Integer
+    Private secondiPrecedenti As Integer
 
-    Private K6kROXVESv As Boolean
+    Private riproduzioneAutomatica As Boolean
 
 #End Region
 
@@ -74,7 +74,7 @@ Partial Public Class frmDomande
                     tlsbAcolta.Enabled = False
                     tlsbAvanza.Enabled = True
                     tlsbArretra.Enabled = True
-                    ' Restores the normal colour that USER_CLICK_PAUSE replaced with bQ8RAgN2ZJ.
+                    ' Restores the normal colour that USER_CLICK_PAUSE replaced with colorePausa.
                     tlsbPausa.BackColor = System.Drawing.SystemColors.Control
 
                 Case "USER_CLICK_PAUSE"
@@ -83,7 +83,7 @@ Partial Public Class frmDomande
                     tlsbStop.Enabled = False
                     'imposto
                     tlsbAcolta.Enabled = False
-                    tlsbPausa.BackColor = bQ8RAgN2ZJ
+                    tlsbPausa.BackColor = colorePausa
 
                     Player.controls.pause()
 
@@ -122,9 +122,9 @@ Partial Public Class frmDomande
             _Media = Player.currentMedia
 
             If _Media IsNot Nothing Then
-                Dim __Secondi As Integer = WxbRuIrwod
+                Dim __Secondi As Integer = secondiCorrenti
 
-                If __Secondi <> NpdRbX8TMj Then
+                If __Secondi <> secondiPrecedenti Then
                 End If
             End If
 
@@ -221,8 +221,8 @@ Partial Public Class frmDomande
         Try
 
             ' A Static local is initialised once, on the first call, so later changes to
-            ' K6kROXVESv do not reach it.
-            Static prevState As Boolean = K6kROXVESv
+            ' riproduzioneAutomatica do not reach it.
+            Static prevState As Boolean = riproduzioneAutomatica
 
             Select Case CType(NewState, WMPLib.WMPPlayState)
                 ' Stopping at the end re-enables Ascolta so the same file can be played again.
@@ -230,7 +230,7 @@ Partial Public Class frmDomande
                     Player.controls.stop()
                     GestioneLbl("USER_CLICK_STOP")
                 Case WMPLib.WMPPlayState.wmppsReady
-                    If K6kROXVESv Then
+                    If riproduzioneAutomatica Then
                         ' A failed automatic play is ignored so the state change does not open a
                         ' message box.
                         Try
@@ -375,10 +375,10 @@ Partial Public Class frmDomande
     Private Sub MoltoLentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MoltoLentoToolStripMenuItem.Click
 
         Try
-            vBfRfw4GiY = New frmWait
-            vBfRfw4GiY.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
-            vBfRfw4GiY.Show()
-            vBfRfw4GiY.BringToFront()
+            frmWaitAudio = New frmWait
+            frmWaitAudio.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
+            frmWaitAudio.Show()
+            frmWaitAudio.BringToFront()
             Application.DoEvents()
 
 
@@ -408,7 +408,7 @@ Partial Public Class frmDomande
 
             ' Finally closes the wait form even when regeneration fails, because errors are
             ' only logged above.
-            vBfRfw4GiY.Close()
+            frmWaitAudio.Close()
 
         End Try
     End Sub
@@ -419,10 +419,10 @@ Partial Public Class frmDomande
     Private Sub LentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LentoToolStripMenuItem.Click
 
         Try
-            vBfRfw4GiY = New frmWait
-            vBfRfw4GiY.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
-            vBfRfw4GiY.Show()
-            vBfRfw4GiY.BringToFront()
+            frmWaitAudio = New frmWait
+            frmWaitAudio.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
+            frmWaitAudio.Show()
+            frmWaitAudio.BringToFront()
             Application.DoEvents()
 
 
@@ -444,7 +444,7 @@ Partial Public Class frmDomande
             CommonFunction.LogToFile(ex)
         Finally
 
-            vBfRfw4GiY.Close()
+            frmWaitAudio.Close()
 
         End Try
 
@@ -453,10 +453,10 @@ Partial Public Class frmDomande
     Private Sub NormaleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NormaleToolStripMenuItem.Click
 
         Try
-            vBfRfw4GiY = New frmWait
-            vBfRfw4GiY.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
-            vBfRfw4GiY.Show()
-            vBfRfw4GiY.BringToFront()
+            frmWaitAudio = New frmWait
+            frmWaitAudio.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
+            frmWaitAudio.Show()
+            frmWaitAudio.BringToFront()
             Application.DoEvents()
 
             MoltoLentoToolStripMenuItem.Checked = False
@@ -477,7 +477,7 @@ Partial Public Class frmDomande
             CommonFunction.LogToFile(ex)
         Finally
 
-            vBfRfw4GiY.Close()
+            frmWaitAudio.Close()
 
         End Try
 
@@ -485,10 +485,10 @@ Partial Public Class frmDomande
 
     Private Sub VeloceToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VeloceToolStripMenuItem.Click
         Try
-            vBfRfw4GiY = New frmWait
-            vBfRfw4GiY.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
-            vBfRfw4GiY.Show()
-            vBfRfw4GiY.BringToFront()
+            frmWaitAudio = New frmWait
+            frmWaitAudio.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
+            frmWaitAudio.Show()
+            frmWaitAudio.BringToFront()
             Application.DoEvents()
 
             MoltoLentoToolStripMenuItem.Checked = False
@@ -509,17 +509,17 @@ Partial Public Class frmDomande
             CommonFunction.LogToFile(ex)
         Finally
 
-            vBfRfw4GiY.Close()
+            frmWaitAudio.Close()
 
         End Try
     End Sub
 
     Private Sub MoltoVeloceToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MoltoVeloceToolStripMenuItem.Click
         Try
-            vBfRfw4GiY = New frmWait
-            vBfRfw4GiY.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
-            vBfRfw4GiY.Show()
-            vBfRfw4GiY.BringToFront()
+            frmWaitAudio = New frmWait
+            frmWaitAudio.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
+            frmWaitAudio.Show()
+            frmWaitAudio.BringToFront()
             Application.DoEvents()
 
             MoltoLentoToolStripMenuItem.Checked = False
@@ -540,7 +540,7 @@ Partial Public Class frmDomande
             CommonFunction.LogToFile(ex)
         Finally
 
-            vBfRfw4GiY.Close()
+            frmWaitAudio.Close()
 
         End Try
     End Sub

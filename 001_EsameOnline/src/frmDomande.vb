@@ -41,8 +41,8 @@ Partial Public Class frmDomande
     Friend WithEvents MoltoVeloceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
     Private WithEvents _Mic As CommonFunction.Mic
-    Private uf8RV5Sp9i As Boolean
-    Private JeYRriSPkb As IntPtr
+    Private _isReady As Boolean
+    Private hookHandle As IntPtr
 
     <DllImport("user32.dll")>
     Private Shared Function CallNextHookEx(hhk As IntPtr, nCode As Integer, wParam As IntPtr, lParam As IntPtr) As IntPtr
@@ -50,7 +50,7 @@ Partial Public Class frmDomande
 
     Public ReadOnly Property IsReady As Boolean
         Get
-            Return Me.uf8RV5Sp9i
+            Return Me._isReady
         End Get
     End Property
 
@@ -69,8 +69,8 @@ Partial Public Class frmDomande
 
             End If
         End If
-        ' JeYRriSPkb must hold the handle in use when this runs. Every path reaches this line,
+        ' hookHandle must hold the handle in use when this runs. Every path reaches this line,
         ' including negative nCode.
-        Return CallNextHookEx(Me.JeYRriSPkb, nCode, wParam, lParam)
+        Return CallNextHookEx(Me.hookHandle, nCode, wParam, lParam)
     End Function
 End Class
