@@ -217,7 +217,7 @@ Partial Public Class frmDomande
 
     End Sub
 
-    Private Sub wmpCV_PlayStateChange(ByVal NewState As Integer) Handles Player.PlayStateChange
+    Private Sub Player_PlayStateChange(ByVal NewState As Integer) Handles Player.PlayStateChange
         Try
 
             ' A Static local is initialised once, on the first call, so later changes to

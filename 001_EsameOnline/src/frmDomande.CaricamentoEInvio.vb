@@ -55,7 +55,7 @@ Partial Public Class frmDomande
     ''' service returns 0. Every other outcome sets False and logs the reason, and no exception
     ''' leaves this method.
     ''' </summary>
-    Private Sub BackgroundWorkerSaveWebcamFile_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles bgwSendAudio.DoWork
+    Private Sub bgwSendAudio_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles bgwSendAudio.DoWork
         Try
 
             Dim wsEP As New ServiceReference.ProveValutativeWSSoapClient("ProveValutativeWSSoap", CommonFunction.GetWsAddress(0))
@@ -165,7 +165,7 @@ Partial Public Class frmDomande
     ''' A Nothing result leaves the exam running. A False result shows the dialog: Riprova sends the
     ''' same recording again, Termina ends the process.
     ''' </summary>
-    Private Sub BackgroundWorkerSaveWebcamFile_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwSendAudio.RunWorkerCompleted
+    Private Sub bgwSendAudio_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwSendAudio.RunWorkerCompleted
         Try
 
 

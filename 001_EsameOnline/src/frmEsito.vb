@@ -22,7 +22,7 @@ Public Class frmEsito
         Me.Text = CommonFunction.TitoloForm()
 
     End Sub
-    Private Sub Load1(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmEsito_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             Dim ws As New ServiceReference.ProveValutativeWSSoapClient(
                 "ProveValutativeWSSoap", CommonFunction.GetWsAddress(0))
