@@ -59,10 +59,10 @@ Partial Public Class frmDomande
     ''' Dispatches toolbar state by command string; under Option Compare Text the Case labels match
     ''' regardless of case, and an unknown value changes nothing.
     ''' </summary>
-    Sub GestioneLbl(ByRef a As String)
+    Sub GestioneLbl(ByRef comando As String)
 
         Try
-            Select Case a
+            Select Case comando
 
                 Case "USER_CLICK"
 
@@ -133,16 +133,16 @@ Partial Public Class frmDomande
         End Try
     End Sub
 
-    Private Function CaricaProssimoFile(ByVal path As String) As Boolean
+    Private Function CaricaProssimoFile(ByVal tipo As String) As Boolean
 
         Try
 
-            ' Builds pFilename_progDomanda_Corrente_path.mp3, for example "C:\q" with 7 and "R2" giving
-            ' "C:\q_7_R2.mp3"; a Nothing path gives "C:\q_7_.mp3".
-            Dim pathTEMP As String = pFilename & "_" & progDomanda_Corrente & "_" & path & ".mp3"
-            ' And evaluates both sides; with a Nothing path and a loaded URL, the current file is
+            ' Builds pFilename_progDomanda_Corrente_tipo.mp3, for example "C:\q" with 7 and "R2" giving
+            ' "C:\q_7_R2.mp3"; a Nothing tipo gives "C:\q_7_.mp3".
+            Dim pathTEMP As String = pFilename & "_" & progDomanda_Corrente & "_" & tipo & ".mp3"
+            ' And evaluates both sides; with a Nothing tipo and a loaded URL, the current file is
             ' replayed instead.
-            If ((path Is Nothing) And (Not Player.URL Is Nothing)) Then
+            If ((tipo Is Nothing) And (Not Player.URL Is Nothing)) Then
                 pathTEMP = Player.URL
             End If
             ' A missing file skips every later step, so the buttons and ultimoFileRiprodotto keep

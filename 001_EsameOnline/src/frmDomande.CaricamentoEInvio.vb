@@ -215,7 +215,7 @@ Partial Public Class frmDomande
         Try
             Dim da As DateTime = Now
 
-            Dim OpenForm As Integer = e.Argument
+            Dim numDomanda As Integer = e.Argument
             Dim wsEP As New ServiceReference.ProveValutativeWSSoapClient("ProveValutativeWSSoap", CommonFunction.GetWsAddress(0))
 
             Dim domanda As String = String.Empty
@@ -240,14 +240,14 @@ Partial Public Class frmDomande
                 End If
 
                 Dim dadom As DateTime = Now
-                numRis = wsEP.GetDomanda(CommonFunction.GetWsToken, TokenEsame, progDomandaFromDB, OpenForm, domanda)
+                numRis = wsEP.GetDomanda(CommonFunction.GetWsToken, TokenEsame, progDomandaFromDB, numDomanda, domanda)
                 Dim daris As DateTime = Now
 
                 LogToFile_Timing("GetDomanda", dadom, daris)
                 Dim dadomrisp As DateTime = Now
                 ' Each later call runs only while the earlier ones succeeded, so numRis keeps the
                 ' first failure.
-                If numRis = 0 Then numRis = wsEP.GetRisposta(CommonFunction.GetWsToken, progDomandaFromDB, OpenForm, idRispostaSelezionata, flagRisposta)
+                If numRis = 0 Then numRis = wsEP.GetRisposta(CommonFunction.GetWsToken, progDomandaFromDB, numDomanda, idRispostaSelezionata, flagRisposta)
                 Dim darisdomrisp As DateTime = Now
                 LogToFile_Timing("GetRisposta", dadomrisp, darisdomrisp)
 
@@ -256,7 +256,7 @@ Partial Public Class frmDomande
 
                     Dim risorsepronunciate As String = String.Empty
                     dadom = Now
-                    numRis = wsEP.GetDomandaSpeech(CommonFunction.GetWsToken, TokenEsame, progDomandaFromDB, OpenForm, risorsepronunciate)
+                    numRis = wsEP.GetDomandaSpeech(CommonFunction.GetWsToken, TokenEsame, progDomandaFromDB, numDomanda, risorsepronunciate)
                     daris = Now
                     LogToFile_Timing("GetDomanda", dadom, daris)
                     ' Expects at least three '|'-separated parts: the question and two answers.
@@ -265,18 +265,18 @@ Partial Public Class frmDomande
                     RisPronunciataDomanda = RP(0)
                     ' Each audio file is generated only once, because GenerateVoiceWavFromText
                     ' returns early when the file already exists.
-                    GenerateVoiceWavFromText(RP(0), CStr(OpenForm), enTipoDomRisp.D.ToString) 'questo controllo con verificataRisorsa validata per le risorse Ris1,2,3,4 che potrebbero variare  ad ogni diversa domanda
+                    GenerateVoiceWavFromText(RP(0), CStr(numDomanda), enTipoDomRisp.D.ToString) 'questo controllo con verificataRisorsa validata per le risorse Ris1,2,3,4 che potrebbero variare  ad ogni diversa domanda
                     RisPronunciataR1 = RP(1)
-                    GenerateVoiceWavFromText(RP(1), CStr(OpenForm), enTipoDomRisp.R1.ToString)
+                    GenerateVoiceWavFromText(RP(1), CStr(numDomanda), enTipoDomRisp.R1.ToString)
                     RisPronunciataR2 = RP(2)
-                    GenerateVoiceWavFromText(RP(2), CStr(OpenForm), enTipoDomRisp.R2.ToString)
+                    GenerateVoiceWavFromText(RP(2), CStr(numDomanda), enTipoDomRisp.R2.ToString)
                     If RP.Length > 3 Then
                         RisPronunciataR3 = RP(3)
-                        GenerateVoiceWavFromText(RP(3), CStr(OpenForm), enTipoDomRisp.R3.ToString)
+                        GenerateVoiceWavFromText(RP(3), CStr(numDomanda), enTipoDomRisp.R3.ToString)
                     End If
                     If RP.Length > 4 Then
                         RisPronunciataR4 = RP(4)
-                        GenerateVoiceWavFromText(RP(4), CStr(OpenForm), enTipoDomRisp.R4.ToString)
+                        GenerateVoiceWavFromText(RP(4), CStr(numDomanda), enTipoDomRisp.R4.ToString)
                     End If
 
                 End If
@@ -291,7 +291,7 @@ Partial Public Class frmDomande
             ' BackgroundWorkerDomande_RunWorkerCompleted.
             Dim RetArgs As New List(Of Object)
             RetArgs.Add(numRis)
-            RetArgs.Add(OpenForm)
+            RetArgs.Add(numDomanda)
             RetArgs.Add(domanda)
             RetArgs.Add(idRispostaSelezionata)
             RetArgs.Add(flagRisposta)
@@ -316,13 +316,13 @@ Partial Public Class frmDomande
 
             Dim domanda As String = String.Empty
             Dim ris As String()
-            Dim OpenForm As Integer
+            Dim numDomanda As Integer
 
             Dim RetArgs As New List(Of Object)
             RetArgs = e.Result
 
             Dim numRis As Integer = RetArgs(0)
-            OpenForm = RetArgs(1)
+            numDomanda = RetArgs(1)
             domanda = RetArgs(2)
             Dim idRispostaSelezionata As Integer? = RetArgs(3)
             Dim flagRisposta As Boolean? = RetArgs(4)
@@ -332,8 +332,8 @@ Partial Public Class frmDomande
             If numRis = 0 Then
                 Dim startTimeFrmCaricato As DateTime = Now
                 GestioneNumeroDomanda(progDomanda_Corrente)
-                GestioneSalvaNumeroDomanda(OpenForm)
-                progDomanda_Corrente = OpenForm
+                GestioneSalvaNumeroDomanda(numDomanda)
+                progDomanda_Corrente = numDomanda
 
                 domanda = CommonFunction.Decrypt(domanda)
                 ' Decrypted layout: subject, question, answers 1 and 2, then optional answers 3
@@ -350,7 +350,7 @@ Partial Public Class frmDomande
                 htxtRisp2.TextHtmlEncoded = ris(3)
                 If ris.Length > 4 Then htxtRisp3.TextHtmlEncoded = ris(4)
                 If ris.Length > 5 Then htxtRisp4.TextHtmlEncoded = ris(5)
-                lblNumDom.Text = "Domanda " + OpenForm.ToString
+                lblNumDom.Text = "Domanda " + numDomanda.ToString
                 ' The answer already chosen is highlighted only when both values came back. True
                 ' gives green on white, otherwise yellow on black. Ids outside 1 to 4 leave every
                 ' button unchanged.
@@ -386,7 +386,7 @@ Partial Public Class frmDomande
                 End If
 
 
-                If progDomanda_Corrente = OpenForm Then
+                If progDomanda_Corrente = numDomanda Then
                     btnDomPrec.Enabled = True
                     btnDomSucc.Enabled = True
                     ' Next is disabled on the last question and Previous on question 1.
@@ -515,23 +515,23 @@ Partial Public Class frmDomande
             Dim voce As VoiceId
             voce = VoiceId.Bianca
 
-            Dim pitchxStr As String = ""
+            Dim rateStr As String = ""
             ' The speed setting is applied as the prosody rate. A value outside these five cases
             ' leaves rate as an empty string.
             Select Case TmpEnumVelocita
                 Case enTipoVelocita.MoltoLento
-                    pitchxStr = "-20%"
+                    rateStr = "-20%"
                 Case enTipoVelocita.Lento
-                    pitchxStr = "-10%"
+                    rateStr = "-10%"
                 Case enTipoVelocita.Normale
-                    pitchxStr = "Medium"
+                    rateStr = "Medium"
                 Case enTipoVelocita.Veloce
-                    pitchxStr = "+10%"
+                    rateStr = "+10%"
                 Case enTipoVelocita.MoltoVeloce
-                    pitchxStr = "+20%"
+                    rateStr = "+20%"
             End Select
 
-            Dim pref As String = "<speak> <prosody rate=""" & pitchxStr & """>"
+            Dim pref As String = "<speak> <prosody rate=""" & rateStr & """>"
             Dim suff As String = "</prosody></speak>"
             ' The text is sent as SSML, so characters such as & and < must already be escaped in
             ' textMessage.
