@@ -118,13 +118,9 @@ Partial Public Class frmDomande
     Private Sub displayMedia()
         Try
 
-            Dim _Media As IWMPMedia
-            _Media = Player.currentMedia
+            If Player.currentMedia IsNot Nothing Then
 
-            If _Media IsNot Nothing Then
-                Dim __Secondi As Integer = secondiCorrenti
-
-                If __Secondi <> secondiPrecedenti Then
+                If secondiCorrenti <> secondiPrecedenti Then
                 End If
             End If
 
@@ -220,10 +216,6 @@ Partial Public Class frmDomande
     Private Sub Player_PlayStateChange(ByVal NewState As Integer) Handles Player.PlayStateChange
         Try
 
-            ' A Static local is initialised once, on the first call, so later changes to
-            ' riproduzioneAutomatica do not reach it.
-            Static prevState As Boolean = riproduzioneAutomatica
-
             Select Case CType(NewState, WMPLib.WMPPlayState)
                 ' Stopping at the end re-enables Ascolta so the same file can be played again.
                 Case WMPLib.WMPPlayState.wmppsMediaEnded
@@ -258,11 +250,10 @@ Partial Public Class frmDomande
 
             Player.controls.stop()
 
-            Dim mytimer As Timer = Timer1
             ' The timer ticks every 500 ms.
-            mytimer.Interval = 500
-            mytimer.Start()
-            mytimer.Enabled = True
+            Timer1.Interval = 500
+            Timer1.Start()
+            Timer1.Enabled = True
 
         Catch ex As Exception
             MsgBox(ex.Message & System.Environment.NewLine & ex.StackTrace)

@@ -90,11 +90,7 @@ Partial Public Class frmDomande
                             LogToFile_Timing("getAudioWave", da, ds)
                         End If
 
-                        Dim aa As String = Replace(argomento, ".wav", ".wavcopy")
-                        Dim bb As String = Replace(argomento, ".wav", ".mp3")
-
-
-                        CommonFunction.CompressToMp3(aa, bb)
+                        CommonFunction.CompressToMp3(Replace(argomento, ".wav", ".wavcopy"), Replace(argomento, ".wav", ".mp3"))
                         ' The only sign that compression worked is that the .mp3 file exists
                         ' afterwards.
                         If Not File.Exists(Replace(argomento, ".wav", ".mp3")) Then
@@ -318,8 +314,7 @@ Partial Public Class frmDomande
             Dim ris As String()
             Dim numDomanda As Integer
 
-            Dim RetArgs As New List(Of Object)
-            RetArgs = e.Result
+            Dim RetArgs As List(Of Object) = e.Result
 
             Dim numRis As Integer = RetArgs(0)
             numDomanda = RetArgs(1)
@@ -512,9 +507,6 @@ Partial Public Class frmDomande
 
             End If
 
-            Dim voce As VoiceId
-            voce = VoiceId.Bianca
-
             Dim rateStr As String = ""
             ' The speed setting is applied as the prosody rate. A value outside these five cases
             ' leaves rate as an empty string.
@@ -546,7 +538,7 @@ Partial Public Class frmDomande
             Dim pollyClient As New AmazonPollyClient(awsAccessKey, awsAccessSecret, config1)
             Dim synRequest As New SynthesizeSpeechRequest() With {
                   .OutputFormat = OutputFormat.Mp3,
-                  .VoiceId = voce,
+                  .VoiceId = VoiceId.Bianca,
                   .Text = textMessage,
                   .LanguageCode = LanguageCode.ItIT,
                   .Engine = Engine.Neural,

@@ -390,8 +390,7 @@ Partial Public Class frmDomande
                     ' Audio is stopped before the new question loads. Any failure here goes to the
                     ' outer handler, which re-enables the controls.
                     Player.controls.stop()
-                    Dim messaggio As String = ""
-                    GestioneLbl(messaggio)
+                    GestioneLbl("")
                 Catch ex As Exception
                     Throw ex
                 End Try
@@ -508,9 +507,9 @@ Partial Public Class frmDomande
             If selezionabile Then
                 ' All answers are reset first, so at most one answer button has Tag = True.
                 ResetPulsantiRisposta()
-                DirectCast(sender, Button).BackColor = Color.DarkGray
-                DirectCast(sender, Button).ForeColor = Color.White
-                DirectCast(sender, Button).Tag = True
+                btn.BackColor = Color.DarkGray
+                btn.ForeColor = Color.White
+                btn.Tag = True
             End If
         Catch ex As Exception
             CommonFunction.LogToFile(ex)
