@@ -251,9 +251,9 @@ Partial Public Class frmDomande
             Player.controls.stop()
 
             ' The timer ticks every 500 ms.
-            Timer1.Interval = 500
-            Timer1.Start()
-            Timer1.Enabled = True
+            tmrPlayer.Interval = 500
+            tmrPlayer.Start()
+            tmrPlayer.Enabled = True
 
         Catch ex As Exception
             MsgBox(ex.Message & System.Environment.NewLine & ex.StackTrace)

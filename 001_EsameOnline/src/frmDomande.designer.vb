@@ -107,7 +107,7 @@ Partial Class frmDomande
         Me.btnRispDaRivedere = New System.Windows.Forms.Button()
         Me.btnDomSucc = New System.Windows.Forms.Button()
         Me.btnTerminaProva = New System.Windows.Forms.Button()
-        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.tmrPlayer = New System.Windows.Forms.Timer(Me.components)
         Me.bgwGetDomanda = New System.ComponentModel.BackgroundWorker()
         Me.bgwSendAudio = New System.ComponentModel.BackgroundWorker()
         Me.tmrSendAudio = New System.Windows.Forms.Timer(Me.components)

@@ -32,7 +32,7 @@ Partial Public Class frmDomande
     Friend WithEvents tlsbPausa As System.Windows.Forms.ToolStripButton
     Friend WithEvents tlsbStop As System.Windows.Forms.ToolStripButton
     Friend WithEvents tlsbAvanza As System.Windows.Forms.ToolStripButton
-    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents tmrPlayer As System.Windows.Forms.Timer
     Friend WithEvents tsddbVelocitaLettura As System.Windows.Forms.ToolStripDropDownButton
     Friend WithEvents MoltoLentoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LentoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -27,7 +27,7 @@ Partial Class frmEsito
         Me.grpIstruzioni = New System.Windows.Forms.GroupBox()
         Me.lblstatus = New System.Windows.Forms.Label()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
-        Me.TextBox1 = New System.Windows.Forms.TextBox()
+        Me.txtEsito = New System.Windows.Forms.TextBox()
         Me.PictureBox2 = New System.Windows.Forms.PictureBox()
         CType(Me.pboxLogo, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.grpIstruzioni.SuspendLayout()
@@ -72,7 +72,7 @@ Partial Class frmEsito
         '
         'GroupBox1
         '
-        Me.GroupBox1.Controls.Add(Me.TextBox1)
+        Me.GroupBox1.Controls.Add(Me.txtEsito)
         Me.GroupBox1.Controls.Add(Me.PictureBox2)
         Me.GroupBox1.Location = New System.Drawing.Point(9, 94)
         Me.GroupBox1.Margin = New System.Windows.Forms.Padding(2)
@@ -82,25 +82,25 @@ Partial Class frmEsito
         Me.GroupBox1.TabIndex = 13
         Me.GroupBox1.TabStop = False
         '
-        'TextBox1
+        'txtEsito
         '
-        Me.TextBox1.AcceptsReturn = True
-        Me.TextBox1.AcceptsTab = True
-        Me.TextBox1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.txtEsito.AcceptsReturn = True
+        Me.txtEsito.AcceptsTab = True
+        Me.txtEsito.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.TextBox1.BackColor = System.Drawing.Color.White
-        Me.TextBox1.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.TextBox1.Font = New System.Drawing.Font("Segoe UI Semibold", 36.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TextBox1.Location = New System.Drawing.Point(125, 33)
-        Me.TextBox1.Margin = New System.Windows.Forms.Padding(2)
-        Me.TextBox1.Multiline = True
-        Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.ReadOnly = True
-        Me.TextBox1.Size = New System.Drawing.Size(621, 59)
-        Me.TextBox1.TabIndex = 1
-        Me.TextBox1.Text = "Esito della prova....."
-        Me.TextBox1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.txtEsito.BackColor = System.Drawing.Color.White
+        Me.txtEsito.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtEsito.Font = New System.Drawing.Font("Segoe UI Semibold", 36.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtEsito.Location = New System.Drawing.Point(125, 33)
+        Me.txtEsito.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtEsito.Multiline = True
+        Me.txtEsito.Name = "txtEsito"
+        Me.txtEsito.ReadOnly = True
+        Me.txtEsito.Size = New System.Drawing.Size(621, 59)
+        Me.txtEsito.TabIndex = 1
+        Me.txtEsito.Text = "Esito della prova....."
+        Me.txtEsito.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'PictureBox2
         '
@@ -137,7 +137,7 @@ Partial Class frmEsito
     Friend WithEvents pboxLogo As PictureBox
     Friend WithEvents grpIstruzioni As GroupBox
     Friend WithEvents GroupBox1 As GroupBox
-    Friend WithEvents TextBox1 As TextBox
+    Friend WithEvents txtEsito As TextBox
     Friend WithEvents PictureBox2 As PictureBox
     Friend WithEvents lblstatus As Label
 End Class

@@ -46,10 +46,10 @@ Public Class frmEsito
                 lblstatus.Text += "su quelle che hanno un punteggio maggiore di 0." + vbNewLine
                 lblstatus.Text += "Non è prevista la valanga di risposte pensate o indovinate e non sarà necessario sostenere una " +
                                  "prova d'esame del codice della strada."
-                TextBox1.Text = If(EsameSuperato, "Prova superata", "Prova non superata")
-                ' Clears the selection so none of TextBox1's text shows highlighted.
-                TextBox1.SelectionStart = 0
-                TextBox1.SelectionLength = 0
+                txtEsito.Text = If(EsameSuperato, "Prova superata", "Prova non superata")
+                ' Clears the selection so none of txtEsito's text shows highlighted.
+                txtEsito.SelectionStart = 0
+                txtEsito.SelectionLength = 0
             Else
 
                 MsgBox(Esito(RetCode))

@@ -132,7 +132,7 @@ Public Class EsameTests
         End Using
         Dim esito As frmEsito = Application.OpenForms.OfType(Of frmEsito)().Single()
         Assert.StartsWith("Hai risposto correttamente a 2 su  un totale di 12 domande", esito.lblstatus.Text)
-        Assert.Equal("Prova non superata", esito.TextBox1.Text)
+        Assert.Equal("Prova non superata", esito.txtEsito.Text)
         esito.Close()
     End Sub
 
