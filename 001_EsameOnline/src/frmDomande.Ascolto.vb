@@ -38,7 +38,7 @@ Partial Public Class frmDomande
 
 #Region "Var Private"
 
-    Private vBfRfw4GiY As frmWait
+    Private frmWaitAudio As frmWait
 
 #End Region
 
@@ -46,12 +46,12 @@ Partial Public Class frmDomande
 
     Public ultimoFileRiprodotto As String
 
-    Private bQ8RAgN2ZJ As Color
+    Private colorePausa As Color
 
-    Private WxbRuIrwod As Integer
-    Private NpdRbX8TMj As Integer
+    Private secondiCorrenti As Integer
+    Private secondiPrecedenti As Integer
 
-    Private K6kROXVESv As Boolean
+    Private riproduzioneAutomatica As Boolean
 
 #End Region
 
@@ -59,10 +59,10 @@ Partial Public Class frmDomande
     ''' Dispatches toolbar state by command string; under Option Compare Text the Case labels match
     ''' regardless of case, and an unknown value changes nothing.
     ''' </summary>
-    Sub GestioneLbl(ByRef a As String)
+    Sub GestioneLbl(ByRef comando As String)
 
         Try
-            Select Case a
+            Select Case comando
 
                 Case "USER_CLICK"
 
@@ -74,7 +74,7 @@ Partial Public Class frmDomande
                     tlsbAcolta.Enabled = False
                     tlsbAvanza.Enabled = True
                     tlsbArretra.Enabled = True
-                    ' Restores the normal colour that USER_CLICK_PAUSE replaced with bQ8RAgN2ZJ.
+                    ' Restores the normal colour that USER_CLICK_PAUSE replaced with colorePausa.
                     tlsbPausa.BackColor = System.Drawing.SystemColors.Control
 
                 Case "USER_CLICK_PAUSE"
@@ -83,7 +83,7 @@ Partial Public Class frmDomande
                     tlsbStop.Enabled = False
                     'imposto
                     tlsbAcolta.Enabled = False
-                    tlsbPausa.BackColor = bQ8RAgN2ZJ
+                    tlsbPausa.BackColor = colorePausa
 
                     Player.controls.pause()
 
@@ -118,13 +118,9 @@ Partial Public Class frmDomande
     Private Sub displayMedia()
         Try
 
-            Dim _Media As IWMPMedia
-            _Media = Player.currentMedia
+            If Player.currentMedia IsNot Nothing Then
 
-            If _Media IsNot Nothing Then
-                Dim __Secondi As Integer = WxbRuIrwod
-
-                If __Secondi <> NpdRbX8TMj Then
+                If secondiCorrenti <> secondiPrecedenti Then
                 End If
             End If
 
@@ -133,16 +129,16 @@ Partial Public Class frmDomande
         End Try
     End Sub
 
-    Private Function CaricaProssimoFile(ByVal path As String) As Boolean
+    Private Function CaricaProssimoFile(ByVal tipo As String) As Boolean
 
         Try
 
-            ' Builds pFilename_progDomanda_Corrente_path.mp3, for example "C:\q" with 7 and "R2" giving
-            ' "C:\q_7_R2.mp3"; a Nothing path gives "C:\q_7_.mp3".
-            Dim pathTEMP As String = pFilename & "_" & progDomanda_Corrente & "_" & path & ".mp3"
-            ' And evaluates both sides; with a Nothing path and a loaded URL, the current file is
+            ' Builds pFilename_progDomanda_Corrente_tipo.mp3, for example "C:\q" with 7 and "R2" giving
+            ' "C:\q_7_R2.mp3"; a Nothing tipo gives "C:\q_7_.mp3".
+            Dim pathTEMP As String = pFilename & "_" & progDomanda_Corrente & "_" & tipo & ".mp3"
+            ' And evaluates both sides; with a Nothing tipo and a loaded URL, the current file is
             ' replayed instead.
-            If ((path Is Nothing) And (Not Player.URL Is Nothing)) Then
+            If ((tipo Is Nothing) And (Not Player.URL Is Nothing)) Then
                 pathTEMP = Player.URL
             End If
             ' A missing file skips every later step, so the buttons and ultimoFileRiprodotto keep
@@ -217,12 +213,8 @@ Partial Public Class frmDomande
 
     End Sub
 
-    Private Sub wmpCV_PlayStateChange(ByVal NewState As Integer) Handles Player.PlayStateChange
+    Private Sub Player_PlayStateChange(ByVal NewState As Integer) Handles Player.PlayStateChange
         Try
-
-            ' A Static local is initialised once, on the first call, so later changes to
-            ' K6kROXVESv do not reach it.
-            Static prevState As Boolean = K6kROXVESv
 
             Select Case CType(NewState, WMPLib.WMPPlayState)
                 ' Stopping at the end re-enables Ascolta so the same file can be played again.
@@ -230,7 +222,7 @@ Partial Public Class frmDomande
                     Player.controls.stop()
                     GestioneLbl("USER_CLICK_STOP")
                 Case WMPLib.WMPPlayState.wmppsReady
-                    If K6kROXVESv Then
+                    If riproduzioneAutomatica Then
                         ' A failed automatic play is ignored so the state change does not open a
                         ' message box.
                         Try
@@ -258,11 +250,10 @@ Partial Public Class frmDomande
 
             Player.controls.stop()
 
-            Dim mytimer As Timer = Timer1
             ' The timer ticks every 500 ms.
-            mytimer.Interval = 500
-            mytimer.Start()
-            mytimer.Enabled = True
+            tmrPlayer.Interval = 500
+            tmrPlayer.Start()
+            tmrPlayer.Enabled = True
 
         Catch ex As Exception
             MsgBox(ex.Message & System.Environment.NewLine & ex.StackTrace)
@@ -375,10 +366,10 @@ Partial Public Class frmDomande
     Private Sub MoltoLentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MoltoLentoToolStripMenuItem.Click
 
         Try
-            vBfRfw4GiY = New frmWait
-            vBfRfw4GiY.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
-            vBfRfw4GiY.Show()
-            vBfRfw4GiY.BringToFront()
+            frmWaitAudio = New frmWait
+            frmWaitAudio.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
+            frmWaitAudio.Show()
+            frmWaitAudio.BringToFront()
             Application.DoEvents()
 
 
@@ -408,7 +399,7 @@ Partial Public Class frmDomande
 
             ' Finally closes the wait form even when regeneration fails, because errors are
             ' only logged above.
-            vBfRfw4GiY.Close()
+            frmWaitAudio.Close()
 
         End Try
     End Sub
@@ -419,10 +410,10 @@ Partial Public Class frmDomande
     Private Sub LentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LentoToolStripMenuItem.Click
 
         Try
-            vBfRfw4GiY = New frmWait
-            vBfRfw4GiY.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
-            vBfRfw4GiY.Show()
-            vBfRfw4GiY.BringToFront()
+            frmWaitAudio = New frmWait
+            frmWaitAudio.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
+            frmWaitAudio.Show()
+            frmWaitAudio.BringToFront()
             Application.DoEvents()
 
 
@@ -444,7 +435,7 @@ Partial Public Class frmDomande
             CommonFunction.LogToFile(ex)
         Finally
 
-            vBfRfw4GiY.Close()
+            frmWaitAudio.Close()
 
         End Try
 
@@ -453,10 +444,10 @@ Partial Public Class frmDomande
     Private Sub NormaleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NormaleToolStripMenuItem.Click
 
         Try
-            vBfRfw4GiY = New frmWait
-            vBfRfw4GiY.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
-            vBfRfw4GiY.Show()
-            vBfRfw4GiY.BringToFront()
+            frmWaitAudio = New frmWait
+            frmWaitAudio.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
+            frmWaitAudio.Show()
+            frmWaitAudio.BringToFront()
             Application.DoEvents()
 
             MoltoLentoToolStripMenuItem.Checked = False
@@ -477,7 +468,7 @@ Partial Public Class frmDomande
             CommonFunction.LogToFile(ex)
         Finally
 
-            vBfRfw4GiY.Close()
+            frmWaitAudio.Close()
 
         End Try
 
@@ -485,10 +476,10 @@ Partial Public Class frmDomande
 
     Private Sub VeloceToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VeloceToolStripMenuItem.Click
         Try
-            vBfRfw4GiY = New frmWait
-            vBfRfw4GiY.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
-            vBfRfw4GiY.Show()
-            vBfRfw4GiY.BringToFront()
+            frmWaitAudio = New frmWait
+            frmWaitAudio.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
+            frmWaitAudio.Show()
+            frmWaitAudio.BringToFront()
             Application.DoEvents()
 
             MoltoLentoToolStripMenuItem.Checked = False
@@ -509,17 +500,17 @@ Partial Public Class frmDomande
             CommonFunction.LogToFile(ex)
         Finally
 
-            vBfRfw4GiY.Close()
+            frmWaitAudio.Close()
 
         End Try
     End Sub
 
     Private Sub MoltoVeloceToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MoltoVeloceToolStripMenuItem.Click
         Try
-            vBfRfw4GiY = New frmWait
-            vBfRfw4GiY.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
-            vBfRfw4GiY.Show()
-            vBfRfw4GiY.BringToFront()
+            frmWaitAudio = New frmWait
+            frmWaitAudio.lblMessage.Text = "RIELABORAZIONE DEL TESTO IN AUDIO"
+            frmWaitAudio.Show()
+            frmWaitAudio.BringToFront()
             Application.DoEvents()
 
             MoltoLentoToolStripMenuItem.Checked = False
@@ -540,7 +531,7 @@ Partial Public Class frmDomande
             CommonFunction.LogToFile(ex)
         Finally
 
-            vBfRfw4GiY.Close()
+            frmWaitAudio.Close()
 
         End Try
     End Sub
