@@ -32,7 +32,7 @@ Public Class Updater
             End If
             Try
                 If args(1).ToLower = "encryptstring" Then
-                    If args.Length > 2 And args(2).Length > 0 Then
+                    If args.Length > 2 AndAlso args(2).Length > 0 Then
                         Crypto.EncryptString(args(2).Trim)
                         Clipboard.Clear()
                         Clipboard.SetText(Crypto.Content)
@@ -40,7 +40,7 @@ Public Class Updater
                         End
                     End If
                 ElseIf args(1).ToLower = "decryptstring" Then
-                    If args.Length > 2 And args(2).Length > 0 Then
+                    If args.Length > 2 AndAlso args(2).Length > 0 Then
                         Crypto.Content = args(2).Trim
                         Crypto.DecryptString()
                         Clipboard.Clear()
@@ -96,8 +96,8 @@ Public Class Updater
     End Sub
     Private Sub Updater_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Try
-            ' Con onlyrestart il Load ha già avviato l'applicazione e chiuso il form (sotto Mono Shown arriva lo stesso).
-            If OnlyRestart Then Exit Sub
+            ' Un form chiuso dal Load (onlyrestart, parametri mancanti o errati) non aggiorna: sotto Mono Shown arriva lo stesso.
+            If Me.IsDisposed Then Exit Sub
             ProgressBar("Verifica disponibilità aggiornamento in corso...")
         Catch ex As Exception
             LogWrite(ex.Message & " - " & ex.StackTrace)

@@ -161,4 +161,14 @@ Public Class AggiornamentoTests
         Assert.Equal("versione completa", File.ReadAllText(Path.Combine(Locale, "interrotto.txt")))
     End Sub
 
+    <Fact>
+    Public Sub EncryptstringSenzaTestoTerminaDaSolo()
+        ' Il Load chiude il form senza applicazione da aggiornare: il processo non deve restare vivo.
+        Using p As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Locale, "updater.exe") & """ encryptstring") With {.UseShellExecute = False})
+            Dim terminato As Boolean = p.WaitForExit(30000)
+            If Not terminato Then p.Kill()
+            Assert.True(terminato)
+        End Using
+    End Sub
+
 End Class
